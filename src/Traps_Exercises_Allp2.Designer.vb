@@ -1,0 +1,79 @@
+Partial Class Traps_Exercises_Allp2
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+    'Form overrides dispose to clean up the component list.
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        MyBase.Dispose(disposing)
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Button138 As System.Windows.Forms.Button
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.
+    'Do not modify it using the code editor.
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Traps_Exercises_Allp2))
+        Me.MainMenu1 = New System.Windows.Forms.MainMenu
+        Me.MenuItem1 = New System.Windows.Forms.MenuItem
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.Button138 = New System.Windows.Forms.Button
+        Me.Label87 = New System.Windows.Forms.Label
+        Me.Label86 = New System.Windows.Forms.Label
+        Me.MainMenu1.MenuItems.Add(Me.MenuItem1)
+        Me.MenuItem1.Text = "Home"
+        Me.Panel1.Controls.Add(Me.PictureBox1)
+        Me.Panel1.Controls.Add(Me.PictureBox2)
+        Me.Panel1.Controls.Add(Me.Label8)
+        Me.Panel1.Controls.Add(Me.Button138)
+        Me.Panel1.Controls.Add(Me.Label87)
+        Me.Panel1.Controls.Add(Me.Label86)
+        Me.Panel1.Location = New System.Drawing.Point(0, 16)
+        Me.Panel1.Size = New System.Drawing.Size(232, 256)
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.Location = New System.Drawing.Point(160, 96)
+        Me.PictureBox1.Size = New System.Drawing.Size(25, 22)
+        Me.PictureBox2.Image = CType(resources.GetObject("PictureBox2.Image"), System.Drawing.Image)
+        Me.PictureBox2.Location = New System.Drawing.Point(168, 72)
+        Me.PictureBox2.Size = New System.Drawing.Size(48, 16)
+        Me.Label8.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.Label8.Location = New System.Drawing.Point(8, 72)
+        Me.Label8.Size = New System.Drawing.Size(72, 16)
+        Me.Label8.Text = "(page 2 of 2)"
+        Me.Button138.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Button138.Location = New System.Drawing.Point(8, 96)
+        Me.Button138.Size = New System.Drawing.Size(144, 24)
+        Me.Button138.Text = "Dumbbell Shrugs"
+        Me.Label87.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Label87.Location = New System.Drawing.Point(8, 25)
+        Me.Label87.Size = New System.Drawing.Size(203, 43)
+        Me.Label87.Text = "Tap on any exercise to view a demonstration. Tap a worksheet to make a journal en" & _
+            "try."
+        Me.Label86.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Label86.ForeColor = System.Drawing.Color.Blue
+        Me.Label86.Location = New System.Drawing.Point(11, 0)
+        Me.Label86.Size = New System.Drawing.Size(192, 16)
+        Me.Label86.Text = "Trapezious Exercises"
+        Me.Label86.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(282, 712)
+        Me.Controls.Add(Me.Panel1)
+        Me.Menu = Me.MainMenu1
+        Me.Text = "Workout Wizard"
+
+    End Sub
+
+#End Region
+
+End Class

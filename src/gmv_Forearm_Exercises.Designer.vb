@@ -1,0 +1,135 @@
+Partial Public Class gmv_Forearm_Exercises
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        MyBase.Dispose(disposing)
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Button140 As System.Windows.Forms.Button
+    Friend WithEvents Button138 As System.Windows.Forms.Button
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(gmv_Forearm_Exercises))
+        Me.MainMenu1 = New System.Windows.Forms.MainMenu()
+        Me.MenuItem1 = New System.Windows.Forms.MenuItem()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.PictureBox3 = New System.Windows.Forms.PictureBox()
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox()
+        Me.Label96 = New System.Windows.Forms.Label()
+        Me.Label95 = New System.Windows.Forms.Label()
+        Me.Label92 = New System.Windows.Forms.Label()
+        Me.Label91 = New System.Windows.Forms.Label()
+        Me.Label90 = New System.Windows.Forms.Label()
+        Me.Label89 = New System.Windows.Forms.Label()
+        Me.Button140 = New System.Windows.Forms.Button()
+        Me.Button138 = New System.Windows.Forms.Button()
+        Me.Label88 = New System.Windows.Forms.Label()
+        Me.Label87 = New System.Windows.Forms.Label()
+        Me.Label86 = New System.Windows.Forms.Label()
+        Me.Button2 = New System.Windows.Forms.Button()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.MainMenu1.MenuItems.Add(Me.MenuItem1)
+        Me.MenuItem1.Text = "Home"
+        Me.Panel1.Controls.Add(Me.Label4)
+        Me.Panel1.Controls.Add(Me.Button2)
+        Me.Panel1.Controls.Add(Me.Button1)
+        Me.Panel1.Controls.Add(Me.PictureBox3)
+        Me.Panel1.Controls.Add(Me.PictureBox2)
+        Me.Panel1.Controls.Add(Me.Label96)
+        Me.Panel1.Controls.Add(Me.Label95)
+        Me.Panel1.Controls.Add(Me.Label92)
+        Me.Panel1.Controls.Add(Me.Label91)
+        Me.Panel1.Controls.Add(Me.Label90)
+        Me.Panel1.Controls.Add(Me.Label89)
+        Me.Panel1.Controls.Add(Me.Button140)
+        Me.Panel1.Controls.Add(Me.Button138)
+        Me.Panel1.Controls.Add(Me.Label88)
+        Me.Panel1.Controls.Add(Me.Label87)
+        Me.Panel1.Controls.Add(Me.Label86)
+        Me.Panel1.Location = New System.Drawing.Point(0, 16)
+        Me.Panel1.Size = New System.Drawing.Size(232, 256)
+        Me.Button1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Button1.Location = New System.Drawing.Point(4, 180)
+        Me.Button1.Size = New System.Drawing.Size(172, 22)
+        Me.Button1.Text = "Show All Forearm Exercises"
+        Me.PictureBox3.Image = CType(resources.GetObject("PictureBox3.Image"), System.Drawing.Image)
+        Me.PictureBox3.Location = New System.Drawing.Point(146, 144)
+        Me.PictureBox3.Size = New System.Drawing.Size(25, 22)
+        Me.PictureBox2.Image = CType(resources.GetObject("PictureBox2.Image"), System.Drawing.Image)
+        Me.PictureBox2.Location = New System.Drawing.Point(146, 112)
+        Me.PictureBox2.Size = New System.Drawing.Size(25, 22)
+        Me.Label96.Location = New System.Drawing.Point(192, 148)
+        Me.Label96.Size = New System.Drawing.Size(40, 20)
+        Me.Label96.Text = "12-15"
+        Me.Label95.Location = New System.Drawing.Point(200, 117)
+        Me.Label95.Size = New System.Drawing.Size(24, 20)
+        Me.Label95.Text = "10"
+        Me.Label95.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.Label92.Location = New System.Drawing.Point(172, 148)
+        Me.Label92.Size = New System.Drawing.Size(21, 20)
+        Me.Label92.Text = "3"
+        Me.Label92.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.Label91.Location = New System.Drawing.Point(176, 117)
+        Me.Label91.Size = New System.Drawing.Size(21, 20)
+        Me.Label91.Text = "10"
+        Me.Label90.Location = New System.Drawing.Point(200, 92)
+        Me.Label90.Size = New System.Drawing.Size(32, 20)
+        Me.Label90.Text = "Reps"
+        Me.Label89.Location = New System.Drawing.Point(168, 92)
+        Me.Label89.Size = New System.Drawing.Size(32, 20)
+        Me.Label89.Text = "Sets"
+        Me.Button140.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Button140.Location = New System.Drawing.Point(4, 144)
+        Me.Button140.Size = New System.Drawing.Size(136, 24)
+        Me.Button140.Text = "Hammer Curls"
+        Me.Button138.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Button138.Location = New System.Drawing.Point(4, 112)
+        Me.Button138.Size = New System.Drawing.Size(136, 24)
+        Me.Button138.Text = "Barbell Wrist Curls"
+        Me.Label88.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Label88.Location = New System.Drawing.Point(4, 92)
+        Me.Label88.Size = New System.Drawing.Size(136, 20)
+        Me.Label88.Text = "Exercises for: Forearms"
+        Me.Label87.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Label87.Location = New System.Drawing.Point(4, 36)
+        Me.Label87.Size = New System.Drawing.Size(203, 52)
+        Me.Label87.Text = "Tap on any exercise to view a demonstration and performance description."
+        Me.Label86.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Label86.ForeColor = System.Drawing.Color.Blue
+        Me.Label86.Location = New System.Drawing.Point(4, 0)
+        Me.Label86.Size = New System.Drawing.Size(192, 16)
+        Me.Label86.Text = "Muscle Gain - Forearm Exercises"
+        Me.Button2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Button2.Location = New System.Drawing.Point(168, 16)
+        Me.Button2.Size = New System.Drawing.Size(22, 19)
+        Me.Button2.Text = "?"
+        Me.Label4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Label4.ForeColor = System.Drawing.Color.Blue
+        Me.Label4.Location = New System.Drawing.Point(3, 16)
+        Me.Label4.Size = New System.Drawing.Size(157, 20)
+        Me.Label4.Text = "(German Volume Training) "
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(282, 689)
+        Me.Controls.Add(Me.Panel1)
+        Me.Menu = Me.MainMenu1
+        Me.Text = "Workout Wizard"
+    End Sub
+End Class

@@ -1,0 +1,84 @@
+Partial Class help_supersets
+    Inherits System.Windows.Forms.Form
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        MyBase.Dispose(disposing)
+    End Sub
+    Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(help_supersets))
+        Me.MainMenu1 = New System.Windows.Forms.MainMenu
+        Me.MenuItem1 = New System.Windows.Forms.MenuItem
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Label86 = New System.Windows.Forms.Label
+        Me.MainMenu1.MenuItems.Add(Me.MenuItem1)
+        Me.MenuItem1.Text = "Home"
+        Me.Panel1.Controls.Add(Me.PictureBox1)
+        Me.Panel1.Controls.Add(Me.Label6)
+        Me.Panel1.Controls.Add(Me.Label5)
+        Me.Panel1.Controls.Add(Me.Label4)
+        Me.Panel1.Controls.Add(Me.Label3)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.Label86)
+        Me.Panel1.Location = New System.Drawing.Point(0, 16)
+        Me.Panel1.Size = New System.Drawing.Size(232, 256)
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.Location = New System.Drawing.Point(184, 0)
+        Me.PictureBox1.Size = New System.Drawing.Size(56, 16)
+        Me.Label6.Location = New System.Drawing.Point(8, 216)
+        Me.Label6.Size = New System.Drawing.Size(216, 36)
+        Me.Label6.Text = "3) Rest 2-3 minutes and repeat steps 1 and 2."
+        Me.Label5.Location = New System.Drawing.Point(8, 180)
+        Me.Label5.Size = New System.Drawing.Size(216, 36)
+        Me.Label5.Text = "Note: Completing both of these exercises is considered one superset."
+        Me.Label4.Location = New System.Drawing.Point(8, 145)
+        Me.Label4.Size = New System.Drawing.Size(216, 32)
+        Me.Label4.Text = "2) Move immediately to the next exercise and perform 12 reps."
+        Me.Label3.Location = New System.Drawing.Point(8, 120)
+        Me.Label3.Size = New System.Drawing.Size(216, 20)
+        Me.Label3.Text = "1) Perform 6 reps of the first exercise."
+        Me.Label2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Underline)
+        Me.Label2.Location = New System.Drawing.Point(8, 94)
+        Me.Label2.Size = New System.Drawing.Size(144, 24)
+        Me.Label2.Text = "How To Do Supersets:"
+        Me.Label1.Location = New System.Drawing.Point(8, 26)
+        Me.Label1.Size = New System.Drawing.Size(208, 64)
+        Me.Label1.Text = "Purpose: Increase the intensity of your workout by performing two consecutive exer" & _
+            "cises for the same muscle group."
+        Me.Label86.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Label86.ForeColor = System.Drawing.Color.Blue
+        Me.Label86.Location = New System.Drawing.Point(62, 0)
+        Me.Label86.Size = New System.Drawing.Size(92, 16)
+        Me.Label86.Text = "Supersets"
+        Me.Label86.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(282, 700)
+        Me.Controls.Add(Me.Panel1)
+        Me.Menu = Me.MainMenu1
+        Me.Text = "Workout Wizard"
+
+    End Sub
+End Class
