@@ -180,7 +180,7 @@ Public Class Dumbbell_Pullovers_Sheet
             ' and 2. This form never fills the comment column, so it stays NULL.
             createtable_ppc = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
             Dim ceCommand As New SqlCeCommand(createtable_ppc, connection)
-            ceCommand.CommandType = CommandType.Text
+            ceCommand.CommandType = System.Data.CommandType.Text
             ceCommand.ExecuteNonQuery()
 
             connection.Close()

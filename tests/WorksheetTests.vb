@@ -1,0 +1,48 @@
+Public Class WorksheetTests
+    Inherits ProgramTest
+
+    ''' <summary>Presses the keypad's keys in turn: a digit, "next" or "clear".</summary>
+    Private Shared Sub Press(ByVal sheet As Squats_Sheet, ParamArray keys() As String)
+        Dim pad As New Dictionary(Of String, PictureBox) From {
+            {"1", sheet.PictureBox1}, {"2", sheet.PictureBox2}, {"3", sheet.PictureBox3}, {"4", sheet.PictureBox4},
+            {"5", sheet.PictureBox5}, {"6", sheet.PictureBox6}, {"7", sheet.PictureBox7}, {"8", sheet.PictureBox8},
+            {"9", sheet.PictureBox9}, {"0", sheet.PictureBox10}, {"next", sheet.PictureBox11}, {"clear", sheet.PictureBox12}}
+        For Each key As String In keys
+            Tap(pad(key))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub SavedSetsReachTheJournalTable()
+        Opened(New WorkoutWizard)
+        Dim sheet = Opened(New Squats_Sheet)
+        Press(sheet, "1", "next", "1", "3", "5", "next", "1", "0", "next", "2", "next", "1", "4", "0", "next", "8")
+        Answer("No")
+        Tap(sheet.PictureBox13)
+
+        Dim saved = Rows("SELECT user_name, date, exercise, set_number, weight, reps FROM workout_ppc ORDER BY exercise_id",
+                         "user_name", "date", "exercise", "set_number", "weight", "reps")
+        Assert.Equal(3, saved.Count)
+        Assert.All(saved, Sub(row)
+                              Assert.Equal("xxx", row(0))
+                              Assert.Equal(Date.Today, row(1))
+                              Assert.Equal("Squats", row(2))
+                          End Sub)
+        Assert.Equal({1, 135, 10}, saved(0).Skip(3).Select(Function(v) CInt(v)))
+        Assert.Equal({2, 140, 8}, saved(1).Skip(3).Select(Function(v) CInt(v)))
+        Assert.Equal({0, 0, 0}, saved(2).Skip(3).Select(Function(v) CInt(v)))
+        Assert.False(sheet.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ClearEmptiesTheFocusedBoxThenTheWholeSheet()
+        Dim sheet = Opened(New Squats_Sheet)
+        Press(sheet, "3", "next", "9", "5")
+        Press(sheet, "clear")
+        Assert.Equal("3", sheet.TextBox1.Text)
+        Assert.Equal("", sheet.TextBox2.Text)
+        Press(sheet, "clear")
+        Assert.Equal("", sheet.TextBox1.Text)
+    End Sub
+
+End Class
