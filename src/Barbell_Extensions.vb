@@ -23,7 +23,7 @@ Public Class Barbell_Extensions
         animCtl = New AnimateCtl
         ' The gif is loaded from the application folder when the form is built. If the file is
         ' missing, the Bitmap constructor throws and the form is never created.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\barbell_extension_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/barbell_extension_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -52,12 +52,12 @@ Public Class Barbell_Extensions
         ' viewcounter only ever holds 0 or 1. The bitmap must be replaced before StartAnimation,
         ' and PLAY reads viewcounter afterwards to pick fw1 or fw2 for the current view.
         If (viewcounter = 0) Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\barbell_extension_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/barbell_extension_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\barbell_extension_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/barbell_extension_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

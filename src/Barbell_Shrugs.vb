@@ -18,7 +18,7 @@ Public Class Barbell_Shrugs
         animCtl = New AnimateCtl
         ' Constructing the Bitmap throws if this GIF is missing from the application folder, so
         ' the form cannot be created without it.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\barbell_shrugs_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/barbell_shrugs_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -52,7 +52,7 @@ Public Class Barbell_Shrugs
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If (viewcounter = 0) Then
 
-            animCtl.Bitmap = New Bitmap(strAppDir + "\barbell_shrugs_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/barbell_shrugs_on2_sb.gif")
 
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
@@ -63,7 +63,7 @@ Public Class Barbell_Shrugs
 
         Else
 
-            animCtl.Bitmap = New Bitmap(strAppDir + "\barbell_shrugs_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/barbell_shrugs_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)
 

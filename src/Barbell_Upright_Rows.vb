@@ -12,7 +12,7 @@ Public Class Barbell_Upright_Rows
         ' Field initializers run before this, so strAppDir is already set. A missing image file
         ' makes the constructor throw.
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir + "\barbell_uprightrows_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/barbell_uprightrows_on_sb.gif")
         Me.Controls.Add(animCtl)
         'Add any initialization after the InitializeComponent() call
 
@@ -68,13 +68,13 @@ Public Class Barbell_Upright_Rows
         If viewcounter = 0 Then
 
 
-            animCtl.Bitmap = New Bitmap(strAppDir + "\barbell_uprightrows_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/barbell_uprightrows_on2_sb.gif")
             animCtl.Location = New Point(70, 15)
 
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\barbell_uprightrows_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/barbell_uprightrows_on_sb.gif")
             animCtl.Location = New Point(5, 15)
 
             animCtl.StartAnimation(fw1, 300, 30)

@@ -26,7 +26,7 @@ Public Class Bench_Kickbacks
          ' Created after InitializeComponent so the form and its panels already exist when the
          ' control is added.
          animCtl = New AnimateCtl()
-         animCtl.Bitmap = New Bitmap(strAppDir & "\bench_kickbacks_on_sb.gif")
+         animCtl.Bitmap = New Bitmap(strAppDir & "/bench_kickbacks_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -58,12 +58,12 @@ Public Class Bench_Kickbacks
   ''' </summary>
   Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
     If viewcounter = 0 Then
-      animCtl.Bitmap = New Bitmap(strAppDir & "\bench_kickbacks_on2_sb.gif")
+      animCtl.Bitmap = New Bitmap(strAppDir & "/bench_kickbacks_on2_sb.gif")
       animCtl.Location = New Point(5, 15)
       animCtl.StartAnimation(fw2, 300, 30)
       viewcounter = viewcounter + 1
     Else
-      animCtl.Bitmap = New Bitmap(strAppDir & "\bench_kickbacks_on_sb.gif")
+      animCtl.Bitmap = New Bitmap(strAppDir & "/bench_kickbacks_on_sb.gif")
       animCtl.Location = New Point(5, 15)
       animCtl.StartAnimation(fw1, 300, 30)
       viewcounter = 0

@@ -18,7 +18,7 @@ Public Class Bent_Knee_Leg_Raises
       animCtl = New AnimateCtl()
       ' strAppDir is set by its field initializer, which VB runs right after MyBase.New, so the
       ' path is ready before this line.
-      animCtl.Bitmap = New Bitmap(strAppDir + "\bent_knee_legraises_on_sb.gif")
+      animCtl.Bitmap = New Bitmap(strAppDir + "/bent_knee_legraises_on_sb.gif")
       Me.Controls.Add(animCtl)
 
     End Sub
@@ -57,13 +57,13 @@ Public Class Bent_Knee_Leg_Raises
         ' second GIF with fw2.
         If viewcounter = 0 Then
 
-        animCtl.Bitmap = New Bitmap(strAppDir + "\bent_knee_legraises_on2_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/bent_knee_legraises_on2_sb.gif")
         animCtl.Location = New Point(5, 15)
         animCtl.StartAnimation(fw2, 300, 30)
     viewcounter = viewcounter + 1
     Else
 
-        animCtl.Bitmap = New Bitmap(strAppDir + "\bent_knee_legraises_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/bent_knee_legraises_on_sb.gif")
         animCtl.Location = New Point(5, 15)
         animCtl.StartAnimation(fw1, 300, 30)
         viewcounter = 0

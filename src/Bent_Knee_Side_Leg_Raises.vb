@@ -23,7 +23,7 @@ Public Class Bent_Knee_Side_Leg_Raises
         Me.animCtl = New AnimateCtl
         ' The GIF must sit beside the executable; if it is missing, the Bitmap constructor throws
         ' and the form is never created.
-        Me.animCtl.Bitmap = New Bitmap(strAppDir + "\bent_knee_sidelegraises_on_sb.gif")
+        Me.animCtl.Bitmap = New Bitmap(strAppDir + "/bent_knee_sidelegraises_on_sb.gif")
         Me.Controls.Add(Me.animCtl)
     End Sub
 
@@ -52,12 +52,12 @@ Public Class Bent_Knee_Side_Leg_Raises
         ' viewcounter is only ever 0 or 1 and records which GIF is loaded; PLAY reads it to pick
         ' the matching width, so it must flip together with the bitmap.
         If viewcounter = 0 Then
-            Me.animCtl.Bitmap = New Bitmap(strAppDir + "\bent_knee_sidelegraises_on2_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir + "/bent_knee_sidelegraises_on2_sb.gif")
             Me.animCtl.Location = New System.Drawing.Point(5, 15)
             Me.animCtl.StartAnimation(fw2, 400, 30)
             viewcounter += 1
         Else
-            Me.animCtl.Bitmap = New Bitmap(strAppDir + "\bent_knee_sidelegraises_on_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir + "/bent_knee_sidelegraises_on_sb.gif")
             Me.animCtl.Location = New System.Drawing.Point(5, 15)
 
             Me.animCtl.StartAnimation(fw1, 400, 30)

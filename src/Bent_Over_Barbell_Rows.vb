@@ -36,7 +36,7 @@ Public Class Bent_Over_Barbell_Rows
 
 
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\barbell_rowsB_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/barbell_rowsB_on_sb.gif")
 
 
 
@@ -73,12 +73,12 @@ Public Class Bent_Over_Barbell_Rows
     Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         ' Swaps to the other GIF and starts it straight away.
         If (viewcounter = 0) Then
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\barbell_rowsB_on2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/barbell_rowsB_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\barbell_rowsB_on_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/barbell_rowsB_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -13,7 +13,7 @@ Public Class Cable_Abductors
 
         animCtl = New AnimateCtl
         ' This is for when the gif resides in the same directory as the .exe file
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\cable_abductors_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/cable_abductors_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -57,12 +57,12 @@ Public Class Cable_Abductors
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
             ' This is for when the gif resides in the same directory as the .exe file
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\cable_abductors_on2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/cable_abductors_on2_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\cable_abductors_on_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/cable_abductors_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

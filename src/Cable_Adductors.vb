@@ -8,7 +8,7 @@ Public Class Cable_Adductors
         animCtl = New AnimateCtl()
         ' The GIF must sit beside the executable; if it is missing, New Bitmap throws and the form
         ' cannot be constructed.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\cable_adductors_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/cable_adductors_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -55,12 +55,12 @@ Public Class Cable_Adductors
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\cable_adductors_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/cable_adductors_on2_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\cable_adductors_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/cable_adductors_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -19,7 +19,7 @@ Public Class Cable_Crossovers
         ' The path comes from the field initializer, which VB runs before this constructor body,
         ' so strAppDir is already set here. A missing file makes the Bitmap constructor throw, so
         ' the form cannot be created.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\" & "cable_crossovers_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/" & "cable_crossovers_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -58,7 +58,7 @@ Public Class Cable_Crossovers
         ' the two stay paired.
         If viewcounter = 0 Then
             ' Assign it to animCtl.Bitmap property
-            animCtl.Bitmap = New Bitmap(strAppDir & "\" & "cable_crossovers_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/" & "cable_crossovers_on2_sb.gif")
 
 
             animCtl.Location = New Point(5, 15)
@@ -68,7 +68,7 @@ Public Class Cable_Crossovers
         Else
 
             ' Assign it to animCtl.Bitmap property
-            animCtl.Bitmap = New Bitmap(strAppDir & "\" & "cable_crossovers_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/" & "cable_crossovers_on_sb.gif")
 
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)

@@ -14,7 +14,7 @@ Public Class Cable_Pull_Downs
 
         animCtl = New AnimateCtl()
         ' loads the gif into the animCtl object (gifs need to be in the bin folder to show up)
-        animCtl.Bitmap = New Bitmap(strAppDir & "\pulldowns_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/pulldowns_on_sb.gif")
 
         Me.Controls.Add(animCtl)
         ' Add any initialization after the InitializeComponent() call
@@ -65,12 +65,12 @@ Public Class Cable_Pull_Downs
     Public Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
 
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\pulldowns_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/pulldowns_on2_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\pulldowns_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/pulldowns_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -20,7 +20,7 @@ Public Class Chest_Dips
         'CREATE THE ANIMATION CONTROL
         animCtl = New AnimateCtl()
         ' Starts on the front GIF, which matches viewcounter = 0.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\chest_dips_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/chest_dips_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -48,12 +48,12 @@ Public Class Chest_Dips
         ' viewcounter is only ever 0 or 1. At 0 the front GIF is loaded, so this branch swaps to
         ' the back GIF. Each GIF goes with its own width: fw1 for front, fw2 for back.
         If viewcounter = 0 Then 'BACK
-            Me.animCtl.Bitmap = New Bitmap(strAppDir + "\chest_dips_on2_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir + "/chest_dips_on2_sb.gif")
             Me.animCtl.Location = New System.Drawing.Point(58, 15)
             Me.animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else 'FRONT
-            Me.animCtl.Bitmap = New Bitmap(strAppDir + "\chest_dips_on_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir + "/chest_dips_on_sb.gif")
             Me.animCtl.Location = New System.Drawing.Point(58, 15)
             Me.animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -12,7 +12,7 @@ Public Class Chins
 
         ' Insert code required on object creation below this point.
         animCtl = New AnimateCtl()
-        animCtl.Bitmap = New Bitmap(strAppDir + "\chins_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/chins_on_sb.gif")
         Me.Controls.Add(animCtl)
 
 
@@ -61,12 +61,12 @@ Public Class Chins
 
         ' viewcounter only ever holds 0 or 1; 0 is the chins_on_sb.gif view, paired with fw1.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\chins_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/chins_on2_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw2, delay2, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\chins_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/chins_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, delay2, 30)
             viewcounter = 0

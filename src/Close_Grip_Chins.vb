@@ -11,7 +11,7 @@ Public Class Close_Grip_Chins
 
         ' strAppDir is filled by its field initializer, which runs before this body, so it must
         ' stay a field initializer and not move below this line.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\close_grip_chins_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/close_grip_chins_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -61,14 +61,14 @@ Public Class Close_Grip_Chins
         ' viewcounter only ever holds 0 or 1.
         If viewcounter = 0 Then
 
-            animCtl.Bitmap = New Bitmap(strAppDir & "\close_grip_chins_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/close_grip_chins_on2_sb.gif")
 
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(Me.fw2, 300, 30)
             viewcounter += 1
         Else
 
-            animCtl.Bitmap = New Bitmap(strAppDir & "\close_grip_chins_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/close_grip_chins_on_sb.gif")
 
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(Me.fw1, 300, 30)

@@ -22,7 +22,7 @@ Partial Public Class Deadlifts
         InitializeComponent()
         animCtl = New AnimateCtl
         ' A missing or unreadable GIF throws here, and the form then cannot be constructed.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\real_deadlifts_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/real_deadlifts_on_sb.gif")
         Me.Controls.Add(animCtl)
 
         'Add any initialization after the InitializeComponent() call
@@ -61,12 +61,12 @@ Partial Public Class Deadlifts
     Public Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         'change view
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\real_deadlifts_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/real_deadlifts_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 350, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\real_deadlifts_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/real_deadlifts_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 350, 30)
             viewcounter = 0

@@ -24,7 +24,7 @@ Public Class Dumbbell_Bench_Press
         animCtl = New AnimateCtl
         ' The constructor loads the first view's GIF to match viewcounter = 0 and fw1, which Load
         ' then uses to start playback.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_bench_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_bench_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -54,12 +54,12 @@ Public Class Dumbbell_Bench_Press
 
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_bench_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_bench_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 400, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_bench_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_bench_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 400, 30)
             viewcounter = 0

@@ -23,7 +23,7 @@ Public Class Dumbbell_Concentration_Curls
         'Add any initialization after the InitializeComponent() call
         animCtl = New AnimateCtl
         ' The first view is loaded here so the Load handler can start it at once.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_concentration_curls_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_concentration_curls_on_sb.gif")
         Controls.Add(animCtl)
     End Sub
 
@@ -54,12 +54,12 @@ Public Class Dumbbell_Concentration_Curls
     Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         'Verify which view the current animation is set to then switch to the other view.
         If (viewcounter = 0) Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_concentration_curls_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_concentration_curls_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_concentration_curls_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_concentration_curls_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -31,7 +31,7 @@ GetModules()(0).FullyQualifiedName)
         ' Starts with the view 0 bitmap, matching viewcounter's initial value and the position set
         ' on Load.
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_extensions_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_extensions_on_sb.gif")
         Controls.Add(animCtl)
 
 	End Sub
@@ -63,12 +63,12 @@ GetModules()(0).FullyQualifiedName)
     End Sub
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_extensions_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_extensions_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 400, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_extensions_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_extensions_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 400, 30)
             viewcounter = 0

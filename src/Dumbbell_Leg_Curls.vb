@@ -38,7 +38,7 @@ Partial Public Class Dumbbell_Leg_Curls
 
         ' Opens the first view. A missing file makes the constructor throw, so the form is never
         ' built.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_legcurls_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_legcurls_on_sb.gif")
 
         Controls.Add(animCtl)
 
@@ -72,14 +72,14 @@ Partial Public Class Dumbbell_Leg_Curls
         ' sets the counter to match.
         If viewcounter = 0 Then
 
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_legcurls_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_legcurls_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
 
         Else
 
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_legcurls_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_legcurls_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -23,7 +23,7 @@ Public Class Dumbbell_Preacher_Curls
         ' create AnimateCtl and set bitmap
         Me.animCtl = New AnimateCtl()
         ' A missing file makes the Bitmap constructor throw, so the form cannot be built.
-        Me.animCtl.Bitmap = New Bitmap(strAppDir & "\Dumbbell_Preacher_Curls_on_sb.gif")
+        Me.animCtl.Bitmap = New Bitmap(strAppDir & "/dumbbell_preacher_curls_on_sb.gif")
         Me.Controls.Add(Me.animCtl)
 
     End Sub
@@ -57,12 +57,12 @@ Public Class Dumbbell_Preacher_Curls
         If Me.viewcounter = 0 Then
             ' viewcounter toggles between 0 and 1. Play reads it too, so each bitmap must stay
             ' paired with its frame width: the on2 file with fw2, the original with fw1.
-            animCtl.Bitmap = New Bitmap(strAppDir & "\dumbbell_preacher_curls_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/dumbbell_preacher_curls_on2_sb.gif")
             Me.animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\dumbbell_preacher_curls_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/dumbbell_preacher_curls_on_sb.gif")
             Me.animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

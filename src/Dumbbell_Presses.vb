@@ -13,7 +13,7 @@ Public Class Dumbbell_Presses
         animCtl = New AnimateCtl()
         ' Field initializers such as strAppDir run before this constructor body, so the path is
         ' already set when the first GIF is loaded here.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\dumbell_press_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/dumbell_press_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -52,12 +52,12 @@ Public Class Dumbbell_Presses
         ' Each call switches between the two GIFs and starts the new one at once.
         If viewcounter = 0 Then
 
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbell_press_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbell_press_on2_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbell_press_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbell_press_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

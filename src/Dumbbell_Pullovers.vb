@@ -12,7 +12,7 @@ Public Class Dumbbell_Pullovers
         'Add any initialization after the InitializeComponent() call
         animCtl = New AnimateCtl()
 
-        animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_pullovers_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_pullovers_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -41,12 +41,12 @@ Public Class Dumbbell_Pullovers
         ' Toggles between the two GIF views; viewcounter only ever holds 0 or 1, which PLAY relies
         ' on to pick the matching width argument.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_pullovers_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_pullovers_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 450, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_pullovers_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_pullovers_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 450, 30)
             viewcounter = 0

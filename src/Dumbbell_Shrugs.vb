@@ -19,7 +19,7 @@ Partial Public Class Dumbbell_Shrugs
         'This call is required by the Windows Form Designer.
         InitializeComponent()
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\dumbbell_shrugs_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/dumbbell_shrugs_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -48,12 +48,12 @@ Partial Public Class Dumbbell_Shrugs
     Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         'alternates clockwise and counter cockwise methods of animating gif
         If viewcounter = 0 Then
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\dumbbell_shrugs_on2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/dumbbell_shrugs_on2_sb.gif")
             animCtl.Location = New Point(70, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\dumbbell_shrugs_on_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/dumbbell_shrugs_on_sb.gif")
             animCtl.Location = New Point(70, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -32,7 +32,7 @@ Public Class Dumbbell_Squats
         animCtl = New AnimateCtl()
         ' The Bitmap constructor throws if this gif is missing from the application folder, so the
         ' form cannot be created without it.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\dumbbell_squats_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/dumbbell_squats_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -69,12 +69,12 @@ Public Class Dumbbell_Squats
         'changeviewpoint of workout by changing the gif being displayed
 
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\dumbbell_squats_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/dumbbell_squats_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\dumbbell_squats_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/dumbbell_squats_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

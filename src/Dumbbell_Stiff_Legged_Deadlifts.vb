@@ -31,7 +31,7 @@ Partial Public Class Dumbbell_Stiff_Legged_Deadlifts
       'Create the custom animation control
       animCtl = New AnimateCtl
       ' The first view is loaded here so that it matches viewcounter starting at 0.
-      animCtl.Bitmap = New Bitmap(strAppDir & "\dumbbell_deadlifts_on_sb.gif")
+      animCtl.Bitmap = New Bitmap(strAppDir & "/dumbbell_deadlifts_on_sb.gif")
       Me.Controls.Add(animCtl)
 
    End Sub
@@ -76,12 +76,12 @@ Partial Public Class Dumbbell_Stiff_Legged_Deadlifts
       '* CHANGE VIEW, main controls menu 
       '*********************************************
       If viewcounter = 0 Then
-         animCtl.Bitmap = New Bitmap(strAppDir & "\dumbbell_deadlifts_on2_sb.gif")
+         animCtl.Bitmap = New Bitmap(strAppDir & "/dumbbell_deadlifts_on2_sb.gif")
          animCtl.Location = New Point(58, 15)
          animCtl.StartAnimation(fw2, 300, 30)
          viewcounter = viewcounter + 1
       Else
-         animCtl.Bitmap = New Bitmap(strAppDir & "\dumbbell_deadlifts_on_sb.gif")
+         animCtl.Bitmap = New Bitmap(strAppDir & "/dumbbell_deadlifts_on_sb.gif")
          animCtl.Location = New Point(58, 15)
          animCtl.StartAnimation(fw1, 300, 30)
          viewcounter = 0

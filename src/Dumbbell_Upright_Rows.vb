@@ -6,7 +6,7 @@ Public Class Dumbbell_Upright_Rows
         'This call is required by the Windows Form Designer.
         InitializeComponent()
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir & "\dumbell_upright_rows_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/dumbell_upright_rows_on_sb.gif")
 
         Me.Controls.Add(animCtl)
 
@@ -64,13 +64,13 @@ Public Class Dumbbell_Upright_Rows
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
 
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\dumbbell_upright_rows_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/dumbbell_upright_rows_on2_sb.gif")
 
             animCtl.Location = New System.Drawing.Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\dumbell_upright_rows_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/dumbell_upright_rows_on_sb.gif")
 
             animCtl.Location = New System.Drawing.Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)

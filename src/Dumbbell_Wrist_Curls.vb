@@ -40,7 +40,7 @@ Public Class Dumbbell_Wrist_Curls
         '
         ' Set the image to be animated.
         '
-        animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_wristcurls_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_wristcurls_on_sb.gif")
         '
         ' Add the animCtl object to the form.
         '
@@ -88,7 +88,7 @@ Public Class Dumbbell_Wrist_Curls
 
         If viewcounter = 0 Then
 
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_wristcurls_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_wristcurls_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             ' Specifies current position
             animCtl.StartAnimation(fw2, 300, 30)
@@ -96,7 +96,7 @@ Public Class Dumbbell_Wrist_Curls
             ' Speed, (initial) delay
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\dumbbell_wristcurls_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/dumbbell_wristcurls_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(58, 15)
             ' Specifies current position
             animCtl.StartAnimation(fw1, 300, 30)

@@ -28,7 +28,7 @@ Partial Public Class Floor_Crunches
         'Add any initialization after the InitializeComponent() call
         animCtl = New AnimateCtl
 
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\floor_crunches_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/floor_crunches_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -54,12 +54,12 @@ Partial Public Class Floor_Crunches
         ' Swap the bitmap before restarting, then flip the counter so the next click switches
         ' back.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\floor_crunches_on2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/floor_crunches_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\floor_crunches_on_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/floor_crunches_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -12,7 +12,7 @@ Public Class Front_Dumbbell_Raises
         InitializeComponent()
 
         animCtl = New AnimateCtl()
-        animCtl.Bitmap = New Bitmap(strAppDir & "\front_dumbell_raises_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/front_dumbell_raises_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -47,12 +47,12 @@ Public Class Front_Dumbbell_Raises
 
         If viewcounter = 0 Then
 
-            animCtl.Bitmap = New Bitmap(strAppDir & "\front_dumbell_raises_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/front_dumbell_raises_on2_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\front_dumbell_raises_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/front_dumbell_raises_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

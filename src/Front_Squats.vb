@@ -22,7 +22,7 @@ Public Class Front_Squats
         InitializeComponent()
         animCtl = New AnimateCtl
         ' The Bitmap constructor throws if the file is missing, so the form fails to build.
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\front_squats_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/front_squats_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -57,12 +57,12 @@ Public Class Front_Squats
 
         ' Toggles between the two views; each branch loads the other bitmap and frame width.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\front_squats_on2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/front_squats_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\front_squats_on_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/front_squats_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -29,7 +29,7 @@ Public Class Good_Mornings
     animCtl = New AnimateCtl
     ' The Bitmap constructor throws if the file is missing, so the form cannot be built without
     ' this GIF.
-    animCtl.Bitmap = New Bitmap(strAppDir & "\good_mornings_on_sb.gif")
+    animCtl.Bitmap = New Bitmap(strAppDir & "/good_mornings_on_sb.gif")
     Me.Controls.Add(animCtl)
    
   End Sub
@@ -69,12 +69,12 @@ Public Class Good_Mornings
     'changing views
     '------------------------------------------------
     If viewcounter = 0 Then
-      animCtl.Bitmap = New Bitmap(strAppDir & "\good_mornings_on2_sb.gif")
+      animCtl.Bitmap = New Bitmap(strAppDir & "/good_mornings_on2_sb.gif")
       animCtl.Location = New Point(5, 15)
       animCtl.StartAnimation(fw2, 400, 30)
       viewcounter += 1
     Else
-      animCtl.Bitmap = New Bitmap(strAppDir & "\good_mornings_on_sb.gif")
+      animCtl.Bitmap = New Bitmap(strAppDir & "/good_mornings_on_sb.gif")
       animCtl.Location = New Point(5, 15)
       animCtl.StartAnimation(fw1, 400, 30)
       viewcounter = 0

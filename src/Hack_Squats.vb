@@ -26,7 +26,7 @@ Public Class Hack_Squats
 
         ' Throws if the GIF is missing from the executable's directory, so the form cannot be
         ' created.
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\hack_squat_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/hack_squat_on_sb.gif")
 
         ' Add AnimCtrl (a user control)
         Me.Controls.Add(animCtl)
@@ -64,12 +64,12 @@ Public Class Hack_Squats
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            Me.animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\hack_squat_on2_sb.gif")
+            Me.animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/hack_squat_on2_sb.gif")
             animCtl.Location = New Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            Me.animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\hack_squat_on_sb.gif")
+            Me.animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/hack_squat_on_sb.gif")
             animCtl.Location = New Drawing.Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -14,7 +14,7 @@ Public Class Hammer_Curls
         'Add any initialization after the InitializeComponent() call
         animCtl = New AnimateCtl
 
-		animCtl.Bitmap = New Bitmap(strAppDir + "\dumbell_hammercurls_on_new_sb.gif")
+		animCtl.Bitmap = New Bitmap(strAppDir + "/dumbell_hammercurls_on_new_sb.gif")
 		Me.Controls.Add(animCtl)
     End Sub
 
@@ -65,13 +65,13 @@ Public Class Hammer_Curls
 	Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
 		Dim dude_inc As New Drawing.Point
 		If viewcounter = 0 Then
-			animCtl.Bitmap = New Bitmap(strAppDir + "\dumbell_hammercurls_on_new2_sb.gif")
+			animCtl.Bitmap = New Bitmap(strAppDir + "/dumbell_hammercurls_on_new2_sb.gif")
 			dude_inc = New Drawing.Point(58, 15)
 			Me.animCtl.Location = dude_inc
 			animCtl.StartAnimation(fw2, 400, 30)
 			viewcounter = viewcounter + 1
 		Else
-			animCtl.Bitmap = New Bitmap(strAppDir + "\dumbell_hammercurls_on_new_sb.gif")
+			animCtl.Bitmap = New Bitmap(strAppDir + "/dumbell_hammercurls_on_new_sb.gif")
 			dude_inc = New Drawing.Point(58, 15)
 			Me.animCtl.Location = dude_inc
 			animCtl.StartAnimation(fw1, 400, 30)

@@ -24,7 +24,7 @@ Partial Public Class Hyperextensions
       'Add any initialization after the InitializeComponent() call
 
       animCtl = New AnimateCtl()
-      animCtl.Bitmap = New Bitmap(strAppDir & "\hyperextensions_on_sb.gif")
+      animCtl.Bitmap = New Bitmap(strAppDir & "/hyperextensions_on_sb.gif")
       Me.Controls.Add(animCtl)
 
     End Sub
@@ -60,12 +60,12 @@ Partial Public Class Hyperextensions
   ''' </summary>
   Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
     If (viewcounter = 0) Then
-			animCtl.Bitmap = New Bitmap(strAppDir & "\hyperextensions_on2_sb.gif")
+			animCtl.Bitmap = New Bitmap(strAppDir & "/hyperextensions_on2_sb.gif")
       animCtl.Location = New Point(5, 15)
       animCtl.StartAnimation(fw2, 400, 30)
       viewcounter = viewcounter + 1
     Else
-      animCtl.Bitmap = New Bitmap(strAppDir & "\hyperextensions_on_sb.gif")
+      animCtl.Bitmap = New Bitmap(strAppDir & "/hyperextensions_on_sb.gif")
       animCtl.Location = New Point(5, 15)
       animCtl.StartAnimation(fw1, 400, 30)
       viewcounter = 0

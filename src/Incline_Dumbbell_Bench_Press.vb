@@ -31,7 +31,7 @@ Public Class Incline_Dumbbell_Bench_Press
         InitializeComponent()
 
         animCtl = New AnimateCtl()
-        animCtl.Bitmap = New Bitmap(strAppDir & "\inline_dbench_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/inline_dbench_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -69,12 +69,12 @@ Public Class Incline_Dumbbell_Bench_Press
         ' restarts at once.
         If viewcounter = 0 Then
 
-            animCtl.Bitmap = New Bitmap(strAppDir & "\inline_dbench_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/inline_dbench_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\inline_dbench_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/inline_dbench_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

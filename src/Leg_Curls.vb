@@ -13,7 +13,7 @@ Public Class Leg_Curls
 
         'Add any initialization after the InitializeComponent() call
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir + "\leg_curls_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/leg_curls_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -57,14 +57,14 @@ Public Class Leg_Curls
 
     Public Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\leg_curls_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/leg_curls_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             ' viewcounter only ever holds 0 or 1: 0 means the first GIF is loaded, 1 means the
             ' second.
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\leg_curls_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/leg_curls_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -26,7 +26,7 @@ Partial Public Class Leg_Extensions
         'Create AnimateCtl here *after* InitializeComponent.
         Me.animCtl = New AnimateCtl
         'Construct and assign the animated GIF here.
-        Me.animCtl.Bitmap = New Bitmap(strAppDir & "\leg_extensions_on_sb.gif")
+        Me.animCtl.Bitmap = New Bitmap(strAppDir & "/leg_extensions_on_sb.gif")
         'Add in animation
         Me.Controls.Add(animCtl)
 
@@ -58,13 +58,13 @@ Partial Public Class Leg_Extensions
         ' pick that GIF's frame width, so the bitmap and the counter must always change together.
         If viewcounter = 0 Then
             'changes the animated GIF
-            Me.animCtl.Bitmap = New Bitmap(strAppDir & "\leg_extensions_on2_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir & "/leg_extensions_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
             'changes the animated GIF
-            Me.animCtl.Bitmap = New Bitmap(strAppDir & "\leg_extensions_on_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir & "/leg_extensions_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

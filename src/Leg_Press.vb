@@ -29,7 +29,7 @@ Public Class Leg_Press
         ' first create an instance of the animation control
         animCtl = New AnimateCtl
         '' second assign a .Bitmap (gif file) to the animControl
-        animCtl.Bitmap = New Bitmap(strAppDir & "\leg_press_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/leg_press_on_sb.gif")
         '' assign the animControl to this form
         Me.Controls.Add(animCtl)
 
@@ -68,13 +68,13 @@ Public Class Leg_Press
         ' Toggles between the two demonstration views; viewcounter 0 means the first gif is
         ' loaded, so this loads the second and plays it with fw2, then flips the flag.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\leg_press_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/leg_press_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
 
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\leg_press_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/leg_press_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

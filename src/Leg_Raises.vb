@@ -22,7 +22,7 @@ Public Class Leg_Raises
         InitializeComponent()
 
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir & "\leg_raises_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/leg_raises_on_sb.gif")
 
         Controls.Add(animCtl)
     End Sub
@@ -54,12 +54,12 @@ Public Class Leg_Raises
         ' Each click flips viewcounter between 0 and 1, swapping both the bitmap and its frame
         ' width together.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\leg_raises_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/leg_raises_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 500, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\leg_raises_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/leg_raises_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 500, 30)
             viewcounter = 0

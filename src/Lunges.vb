@@ -7,7 +7,7 @@ Public Class Lunges
     Public Sub New()
         InitializeComponent()
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\lunges_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/lunges_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -39,12 +39,12 @@ Public Class Lunges
     Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         ' Toggles between the two views, so each press flips viewcounter between 0 and 1.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\lunges_on2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/lunges_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 400, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\lunges_on_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/lunges_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 400, 30)
             viewcounter = 0

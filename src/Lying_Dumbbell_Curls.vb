@@ -8,7 +8,7 @@ Partial Public Class Lying_Dumbbell_Curls
         animCtl = New AnimateCtl()
         ' strAppDir is a field initializer, so it is already set here. The file must sit beside
         ' the program or this constructor throws.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\lying_dumbbell_curls_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/lying_dumbbell_curls_on_sb.gif")
         Me.Controls.Add(animCtl)
         'Add any initialization after the InitializeComponent() call
     End Sub
@@ -56,12 +56,12 @@ Partial Public Class Lying_Dumbbell_Curls
         If viewcounter = 0 Then
             ' The bitmap is swapped before StartAnimation so the restart runs on the new strip.
             ' Switching views therefore also resumes a paused animation.
-            animCtl.Bitmap = New Bitmap(strAppDir & "\lying_dumbbell_curls_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/lying_dumbbell_curls_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\lying_dumbbell_curls_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/lying_dumbbell_curls_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

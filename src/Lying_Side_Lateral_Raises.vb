@@ -9,7 +9,7 @@ Public Class Lying_Side_Lateral_Raises
         InitializeComponent()
         animCtl = New AnimateCtl()
 
-        animCtl.Bitmap = New Bitmap(strAppDir + "\lying_side_lateral_raise_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/lying_side_lateral_raise_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -63,12 +63,12 @@ Public Class Lying_Side_Lateral_Raises
         ' Swaps the bitmap, restarts with the matching value, then flips viewcounter so it stays
         ' in step with the loaded gif.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\lying_side_lateral_raise_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/lying_side_lateral_raise_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 400, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\lying_side_lateral_raise_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/lying_side_lateral_raise_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 400, 30)
             viewcounter = 0

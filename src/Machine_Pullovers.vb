@@ -10,7 +10,7 @@ Partial Public Class Machine_Pullovers
 
         animCtl = New AnimateCtl
         ' Field initializers run before this constructor body, so strAppDir is already set here.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\pullovers_on_new_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/pullovers_on_new_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -56,12 +56,12 @@ Partial Public Class Machine_Pullovers
         ' Toggles between the two views: loads the other GIF, plays it with its width, and flips
         ' viewcounter between 0 and 1.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\pullovers_on2_new2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/pullovers_on2_new2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\pullovers_on_new_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/pullovers_on_new_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -30,7 +30,7 @@ Public Class One_Arm_Dumbbell_Rows
 
         ' A missing GIF throws here, so the form cannot be constructed without it.
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir + "\bentover_dumbbell_rows_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/bentover_dumbbell_rows_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -60,12 +60,12 @@ Public Class One_Arm_Dumbbell_Rows
         ' Swap the bitmap, restart, then flip viewcounter, so each press alternates 0, 1, 0 and
         ' play keeps matching the GIF on screen.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\bentover_dumbbell_rows_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/bentover_dumbbell_rows_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 400, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\bentover_dumbbell_rows_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/bentover_dumbbell_rows_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 400, 30)
             viewcounter = 0

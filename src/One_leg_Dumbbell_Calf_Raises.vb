@@ -30,7 +30,7 @@ Public Class One_leg_Dumbbell_Calf_Raises
         '=============================
         ' Set the image.
         '=============================
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\" + "one_leg_d_calfraise_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/" + "one_leg_d_calfraise_on_sb.gif")
         '=============================
         ' Add the control to the form.
         '=============================
@@ -72,12 +72,12 @@ Public Class One_leg_Dumbbell_Calf_Raises
     ''' </summary>
     Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\" + "one_leg_d_calfraise_on2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/" + "one_leg_d_calfraise_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\" + "one_leg_d_calfraise_on_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/" + "one_leg_d_calfraise_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -24,7 +24,7 @@ Partial Public Class Preacher_Curls
 
         'Add any initialization after the InitializeComponent() call.
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir & "\preacher_curls_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/preacher_curls_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -57,12 +57,12 @@ Partial Public Class Preacher_Curls
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If (viewcounter = 0) Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\preacher_curls_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/preacher_curls_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\preacher_curls_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/preacher_curls_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -24,7 +24,7 @@ Public Class Rear_Leg_Scissors
         'Add any initialization after the InitializeComponent() call
 
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir + "\rear_leg_scissors_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/rear_leg_scissors_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -56,12 +56,12 @@ Public Class Rear_Leg_Scissors
 
         If viewcounter = 0 Then
             ' THE NEW BITMAP IS SET BEFORE THE RESTART, SO THE ANIMATION RUNS ON THE NEW VIEW.
-            Me.animCtl.Bitmap = New Bitmap(strAppDir + "\rear_leg_scissors_on2_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir + "/rear_leg_scissors_on2_sb.gif")
             Me.animCtl.Location = New System.Drawing.Point(5, 15)
             Me.animCtl.StartAnimation(fw2, 400, 30)
             viewcounter = viewcounter + 1
         Else
-            Me.animCtl.Bitmap = New Bitmap(strAppDir + "\rear_leg_scissors_on_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir + "/rear_leg_scissors_on_sb.gif")
             Me.animCtl.Location = New System.Drawing.Point(5, 15)
             Me.animCtl.StartAnimation(fw1, 400, 30)
             ' RESETTING TO 0 KEEPS THE COUNTER TO TWO STATES, SO EACH CLICK TOGGLES THE VIEW.

@@ -12,7 +12,7 @@ Public Class Reverse_Crunches
 
 		'Add any initialization after the InitializeComponent() call
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir + "\reverse_crunches_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/reverse_crunches_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -51,12 +51,12 @@ Public Class Reverse_Crunches
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\reverse_crunches_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/reverse_crunches_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 400, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\reverse_crunches_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/reverse_crunches_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 400, 30)
             viewcounter = 0

@@ -39,7 +39,7 @@ Public Class Reverse_Dumbbell_Lateral_Raises
         animCtl = New AnimateCtl
         ' The GIF is read from the application folder. If the file is missing, the Bitmap
         ' constructor throws and the form is never created.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\reverse_overhead_dumbbell_laterals_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/reverse_overhead_dumbbell_laterals_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -71,12 +71,12 @@ Public Class Reverse_Dumbbell_Lateral_Raises
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\reverse_overhead_dumbbell_laterals_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/reverse_overhead_dumbbell_laterals_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\reverse_overhead_dumbbell_laterals_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/reverse_overhead_dumbbell_laterals_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

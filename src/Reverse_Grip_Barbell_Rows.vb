@@ -13,7 +13,7 @@ Public Class Reverse_Grip_Barbell_Rows
         ' Created after InitializeComponent and added to Controls last.
         animCtl = New AnimateCtl
 
-        animCtl.Bitmap = New Bitmap(strAppDir & "\bent_over_rows_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/bent_over_rows_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -68,13 +68,13 @@ Public Class Reverse_Grip_Barbell_Rows
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\bent_over_rows_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/bent_over_rows_on2_sb.gif")
             animCtl.Location = New Point(58, 15)
 
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\bent_over_rows_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/bent_over_rows_on_sb.gif")
             animCtl.Location = New Point(5, 15)
 
             animCtl.StartAnimation(fw1, 300, 30)

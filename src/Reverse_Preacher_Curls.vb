@@ -28,7 +28,7 @@ Public Class Reverse_Preacher_Curls
         animCtl = New AnimateCtl()
         ' strAppDir is a field initializer, so it is already set when the constructor body runs.
         ' The GIF must sit beside the executable.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\reverse_preachercurls_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/reverse_preachercurls_on_sb.gif")
         Me.Controls.Add(animCtl)
         'Add any constructor code after InitializeComponent call 
     End Sub
@@ -55,12 +55,12 @@ Public Class Reverse_Preacher_Curls
         ' The bitmap, the width and viewcounter change together here; changing only one of them
         ' would mismatch the GIF and its width.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\reverse_preachercurls_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/reverse_preachercurls_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\reverse_preachercurls_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/reverse_preachercurls_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

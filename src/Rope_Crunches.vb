@@ -20,7 +20,7 @@ Partial Public Class Rope_Crunches
 
         '''animation initialization'
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir & "\ropecrunches_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/ropecrunches_on_sb.gif")
         ' The control is built in code rather than by the designer, so it has to be added here to
         ' be drawn.
         Me.Controls.Add(animCtl)
@@ -53,12 +53,12 @@ Partial Public Class Rope_Crunches
         ' view 1 shows ropecrunches_on2_sb.gif with fw2. Each branch swaps the bitmap, restarts
         ' the animation, then flips the counter.
         If (viewcounter = 0) Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\ropecrunches_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/ropecrunches_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\ropecrunches_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/ropecrunches_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -18,7 +18,7 @@ Public Class Rope_Pulldowns
         ' Now we will add our user control to our form.
         '
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir & "\rope_pulldowns_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/rope_pulldowns_sb.gif")
         Me.Controls.Add(animCtl)
 
         'Add any initialization after the InitializeComponent() call
@@ -52,12 +52,12 @@ Public Class Rope_Pulldowns
         If viewcounter = 0 Then
             ' The bitmap is swapped before StartAnimation so the new strip plays; viewcounter only
             ' ever toggles between 0 and 1.
-            animCtl.Bitmap = New Bitmap(strAppDir & "\rope_pulldowns2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/rope_pulldowns2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, delay2, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\rope_pulldowns_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/rope_pulldowns_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, delay2, 30)
             viewcounter = 0

@@ -31,7 +31,7 @@ Public Class Seated_Cable_Rows
         'Add any initialization after the InitializeComponent() call
         animCtl = New AnimateCtl
         ' New Bitmap throws if the file is missing, so the form cannot be constructed without it.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\seated_cablerows_on_new_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/seated_cablerows_on_new_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -64,14 +64,14 @@ Public Class Seated_Cable_Rows
 
             ' The bitmap is swapped before StartAnimation so the new view plays with its own
             ' position and fw value.
-            animCtl.Bitmap = New Bitmap(strAppDir & "\seated_cablerows_on2_new_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/seated_cablerows_on2_new_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             ' Updated last, so a later Play restarts the view just shown.
             viewcounter += 1
 
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\seated_cablerows_on_new_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/seated_cablerows_on_new_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

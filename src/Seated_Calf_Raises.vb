@@ -11,7 +11,7 @@ Public Class Seated_Calf_Raises
         animCtl = New AnimateCtl()
         ' The GIF must sit beside the executable. If it is missing, the Bitmap constructor throws
         ' and the form cannot be built.
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\seated_calfraises_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/seated_calfraises_on_sb.gif")
 
         Me.Controls.Add(animCtl)
         'Add any constructor code after InitializeComponent call
@@ -52,12 +52,12 @@ Public Class Seated_Calf_Raises
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         ' Toggles between the two views, swapping the GIF, the fw value and viewcounter together.
         If Me.viewcounter = 0 Then
-            Me.animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\seated_calfraises_on2_sb.gif")
+            Me.animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/seated_calfraises_on2_sb.gif")
             Me.animCtl.Location = New System.Drawing.Point(5, 15)
             Me.animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            Me.animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "\seated_calfraises_on_sb.gif")
+            Me.animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir + "/seated_calfraises_on_sb.gif")
             Me.animCtl.Location = New System.Drawing.Point(5, 15)
             Me.animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -10,7 +10,7 @@ Public Class Seated_Dumbbell_Curls
         ' Set AnimateCtlBitmap Property and add the control to 
         ' the form's Controls Collection.
         Me.animCtl = New AnimateCtl
-        Me.animCtl.Bitmap = New Bitmap(strAppDir & "\dumbell_curls_on_sb.gif")
+        Me.animCtl.Bitmap = New Bitmap(strAppDir & "/dumbell_curls_on_sb.gif")
         Me.Controls.Add(animCtl)
 
         'Add any initialization after the InitializeComponent() call
@@ -78,13 +78,13 @@ Public Class Seated_Dumbbell_Curls
 
         If viewcounter = 0 Then ' side view 
             ' loads a new gif
-            Me.animCtl.Bitmap = New Bitmap(strAppDir & "\dumbell_curls_on2_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir & "/dumbell_curls_on2_sb.gif")
             Me.animCtl.Location = New Point(5, 15)
             Me.animCtl.StartAnimation(fw2, 300, 30)
             ' increases the viewcounter to indicate that the current view is the side view 
             viewcounter = viewcounter + 1
         Else  ' front view
-            Me.animCtl.Bitmap = New Bitmap(strAppDir & "\dumbell_curls_on_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir & "/dumbell_curls_on_sb.gif")
             Me.animCtl.Location = New Point(58, 15)
             Me.animCtl.StartAnimation(fw1, 300, 30)
             ' sets the viewcounter to zero to indicate that the current view is the front view

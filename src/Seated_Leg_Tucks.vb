@@ -12,7 +12,7 @@ Partial Public Class Seated_Leg_Tucks
         animCtl = New AnimateCtl
         ' The first view's bitmap goes with viewcounter = 0 and fw1, which the Load handler relies
         ' on.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\seated_leg_tucks_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/seated_leg_tucks_on_sb.gif")
         Controls.Add(animCtl)
 
     End Sub
@@ -62,12 +62,12 @@ Partial Public Class Seated_Leg_Tucks
         If (viewcounter = 0) Then
             'Then we need to play and resume the animation at the 2nd view.
             'initialize a new bitmap object and pass it to animCtl.Bitmap property
-            animCtl.Bitmap = New Bitmap(strAppDir + "\seated_leg_tucks_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/seated_leg_tucks_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\seated_leg_tucks_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/seated_leg_tucks_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -28,7 +28,7 @@ Public Class Side_Leg_Raises
         animCtl = New AnimateCtl
 
         ' Starts on view 0, matching viewcounter's initial value and the fw1 used in Load.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\side_leg_raises_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/side_leg_raises_on_sb.gif")
         Controls.Add(animCtl)
 
     End Sub
@@ -58,12 +58,12 @@ Public Class Side_Leg_Raises
     ''' </summary>
     Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\side_leg_raises_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/side_leg_raises_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 400, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\side_leg_raises_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/side_leg_raises_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 400, 30)
             viewcounter = 0

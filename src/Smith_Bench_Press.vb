@@ -24,7 +24,7 @@ Public Class Smith_Bench_Press
 
 		animCtl = New AnimateCtl()
 		' The first view's gif is loaded here, so viewcounter starts at 0 to match it.
-		animCtl.Bitmap = New Bitmap(strAppDir & "\smith_bench_on_sb.gif")
+		animCtl.Bitmap = New Bitmap(strAppDir & "/smith_bench_on_sb.gif")
 		Me.Controls.Add(animCtl)
 	End Sub
 
@@ -51,12 +51,12 @@ Public Class Smith_Bench_Press
 		' views.
 		If viewcounter = 0 Then
 
-			animCtl.Bitmap = New Bitmap(strAppDir & "\smith_bench_on2_sb.gif")
+			animCtl.Bitmap = New Bitmap(strAppDir & "/smith_bench_on2_sb.gif")
 			animCtl.Location = New Point(5, 15)
 			animCtl.StartAnimation(fw2, 300, 30)
 			viewcounter += 1
 		Else
-			animCtl.Bitmap = New Bitmap(strAppDir & "\smith_bench_on_sb.gif")
+			animCtl.Bitmap = New Bitmap(strAppDir & "/smith_bench_on_sb.gif")
 			animCtl.Location = New Point(5, 15)
 			animCtl.StartAnimation(fw1, 300, 30)
 			viewcounter = 0

@@ -19,7 +19,7 @@ Public Class Smith_Shrugs
         animCtl = New AnimateCtl
         ' This must be the front-view image, because Form_demo_Load starts playback with fw1 at
         ' the front-view position.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\smith_shrugs_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/smith_shrugs_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -58,13 +58,13 @@ Public Class Smith_Shrugs
 
         'This code block runs on the original rep form (front view). default for initial load.
         If (viewcounter = 0) Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\smith_shrugs_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/smith_shrugs_on2_sb.gif")
             animCtl.Location = New Point(62, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
 
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\smith_shrugs_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/smith_shrugs_on_sb.gif")
             'this code block runs on the side veiw outsite (default). 
             animCtl.Location = New Point(8, 15)
             animCtl.StartAnimation(fw1, 300, 30)

@@ -12,7 +12,7 @@ Public Class Smith_Squats
         ' Created after InitializeComponent and added to Controls after the designer's controls.
         ' The demo GIF must sit in the application folder, or the Bitmap constructor throws.
         animCtl = New AnimateCtl
-        animCtl.Bitmap = New Bitmap(strAppDir + "\smith_squats_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/smith_squats_on_sb.gif")
         Me.Controls.Add(animCtl)
 
 
@@ -66,13 +66,13 @@ Public Class Smith_Squats
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If (viewcounter = 0) Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\smith_squats_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/smith_squats_on2_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
 
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\smith_squats_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/smith_squats_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

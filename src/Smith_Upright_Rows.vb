@@ -34,7 +34,7 @@ Public Class Smith_Upright_Rows
         ' Create an instance of our custom control.
         animCtl = New AnimateCtl()
         ' Must stay the view-0 bitmap, since viewcounter starts at 0 and Load plays it with fw1.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\smith_uprightrows_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/smith_uprightrows_on_sb.gif")
         Controls.Add(animCtl)
 
     End Sub
@@ -67,12 +67,12 @@ Public Class Smith_Upright_Rows
         ' view 1 uses the on2 gif with fw2. The bitmap is swapped before StartAnimation so the new
         ' view plays at once.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\smith_uprightrows_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/smith_uprightrows_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, delay2, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\smith_uprightrows_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/smith_uprightrows_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, delay2, 30)
             viewcounter = 0

@@ -20,7 +20,7 @@ Public Class Squats
         animCtl = New AnimateCtl()
         ' The GIF must sit in the executing assembly's directory. The Bitmap constructor throws if
         ' the file is missing, so the form then fails to construct.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\squats_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/squats_on_sb.gif")
         ' This is added after InitializeComponent, so it comes last in Controls and sits behind
         ' the designer controls in z-order.
         Me.Controls.Add(animCtl)
@@ -55,12 +55,12 @@ Public Class Squats
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\squats_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/squats_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\squats_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/squats_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

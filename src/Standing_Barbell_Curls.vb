@@ -23,7 +23,7 @@ Public Class Standing_Barbell_Curls
         animCtl = New AnimateCtl()
         ' strAppDir is set by its field initializer before this body runs. If this GIF is missing
         ' from the assembly's folder, the Bitmap constructor throws and the form is never created.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\barbell_curls_on_new_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/barbell_curls_on_new_sb.gif")
         Controls.Add(animCtl)
 
     End Sub
@@ -58,13 +58,13 @@ Public Class Standing_Barbell_Curls
         ' The bitmap, the frame width passed to StartAnimation and viewcounter must change
         ' together, or PLAY would restart with a width that doesn't match the loaded GIF.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\barbell_curls_on2_new_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/barbell_curls_on2_new_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
 
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\barbell_curls_on_new_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/barbell_curls_on_new_sb.gif")
             animCtl.Location = New Point(5, 15)
 
             animCtl.StartAnimation(fw1, 300, 30)

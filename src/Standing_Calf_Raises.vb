@@ -8,7 +8,7 @@ Public Class Standing_Calf_Raises
         animCtl = New AnimateCtl
         ' strAppDir is already set here, because field initializers run right after MyBase.New and
         ' before this body.
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\standing_calfraises_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/standing_calfraises_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -55,13 +55,13 @@ Public Class Standing_Calf_Raises
 
             ' Each view keeps its GIF, x position and first StartAnimation argument together: the
             ' second GIF at x 5 with fw2, the first at x 82 with fw1.
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\standing_calfraises_on2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/standing_calfraises_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             ' viewcounter only ever holds 0 or 1, so this toggles between the two views.
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\standing_calfraises_on_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/standing_calfraises_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(82, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -10,7 +10,7 @@ Public Class Standing_Leg_Curls
         animCtl = New AnimateCtl
         ' strAppDir is already set here, because Visual Basic runs field initializers right after
         ' MyBase.New() and before the rest of this constructor.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\standing_legcurls_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/standing_legcurls_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -58,12 +58,12 @@ Public Class Standing_Leg_Curls
         ' viewcounter.
         If viewcounter = 0 Then
 
-            animCtl.Bitmap = New Bitmap(strAppDir + "\standing_legcurls_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/standing_legcurls_on2_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\standing_legcurls_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/standing_legcurls_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

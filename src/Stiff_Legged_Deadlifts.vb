@@ -21,7 +21,7 @@ Public Class Stiff_Legged_Deadlifts
 		animCtl = New AnimateCtl()
 		' The GIF is read from the folder of the running module, so it must be deployed beside
 		' the executable.
-		animCtl.Bitmap = New Bitmap(strAppDir + "\deadlifts_on_sb.gif")
+		animCtl.Bitmap = New Bitmap(strAppDir + "/deadlifts_on_sb.gif")
 		Me.Controls.Add(animCtl)
 	End Sub
 
@@ -52,12 +52,12 @@ Public Class Stiff_Legged_Deadlifts
 	''' </summary>
 	Public Sub menuItem5_Click(sender As Object, e As System.EventArgs) Handles menuItem5a.Click
 		If viewcounter = 0 Then
-			animCtl.Bitmap = New Bitmap(strAppDir + "\deadlifts_on2_sb.gif")
+			animCtl.Bitmap = New Bitmap(strAppDir + "/deadlifts_on2_sb.gif")
 			animCtl.Location = New Point(5, 15)
 			animCtl.StartAnimation((fw2), 400, 30)
 			viewcounter = viewcounter + 1
 		Else
-			animCtl.Bitmap = New Bitmap(strAppDir + "\deadlifts_on_sb.gif")
+			animCtl.Bitmap = New Bitmap(strAppDir + "/deadlifts_on_sb.gif")
 			animCtl.Location = New Point(5, 15)
 			animCtl.StartAnimation((fw1), 300, 30)
 			viewcounter = 0

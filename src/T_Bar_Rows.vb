@@ -31,7 +31,7 @@ Public Class  T_Bar_Rows
         animCtl = New AnimateCtl()
 
         ' The bitmap must be set here, before the Load handler starts the animation.
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\t_bar_rows_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/t_bar_rows_on_sb.gif")
 
 
         Me.Controls.Add(animCtl)
@@ -66,12 +66,12 @@ Public Class  T_Bar_Rows
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If (viewcounter = 0) Then
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\t_bar_rows_on2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/t_bar_rows_on2_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\t_bar_rows_on_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/t_bar_rows_on_sb.gif")
             animCtl.Location = New System.Drawing.Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -29,7 +29,7 @@ Public Class Tricep_bench_dips
         ' This runs after InitializeComponent so the designer controls already exist when the
         ' animation control is added.
         animCtl = New AnimateCtl()
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\tricep_dips_on_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/tricep_dips_on_sb.gif")
         Controls.Add(animCtl)
 
     End Sub
@@ -59,12 +59,12 @@ Public Class Tricep_bench_dips
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\tricep_dips_on2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/tricep_dips_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\tricep_dips_on_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/tricep_dips_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

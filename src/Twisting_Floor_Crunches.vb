@@ -26,7 +26,7 @@ Public Class Twisting_Floor_Crunches
         InitializeComponent()
 
         animCtl = New AnimateCtl()
-        animCtl.Bitmap = New Bitmap(strAppDir & "\twisting_crunches_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/twisting_crunches_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -55,12 +55,12 @@ Public Class Twisting_Floor_Crunches
         ' The new bitmap is set before StartAnimation so that the restart plays the frames of the
         ' other view; viewcounter is flipped only afterwards.
         If (viewcounter = 0) Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\twisting_crunches_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/twisting_crunches_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 400, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\twisting_crunches_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/twisting_crunches_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 400, 30)
             viewcounter = 0

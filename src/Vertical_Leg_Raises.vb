@@ -28,7 +28,7 @@ Partial Public Class Vertical_Leg_Raises
         animCtl = New AnimateCtl()
 
         ' The GIF must sit beside the executable. Otherwise the form's constructor throws.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\leg_raisesb_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/leg_raisesb_on_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -71,7 +71,7 @@ Partial Public Class Vertical_Leg_Raises
 
         If (viewcounter = 0) Then
 
-            animCtl.Bitmap = New Bitmap(strAppDir + "\leg_raisesb_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/leg_raisesb_on2_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw2, 300, 30)
 
@@ -80,7 +80,7 @@ Partial Public Class Vertical_Leg_Raises
 
         Else
 
-            animCtl.Bitmap = New Bitmap(strAppDir + "\leg_raisesb_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/leg_raisesb_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)
 

@@ -21,7 +21,7 @@ Public Class Wide_Grip_Chins
         'Add any initialization after the InitializeComponent() call
         animCtl = New AnimateCtl()
         ' Throws if the file is missing, since the bitmap is loaded before the form is shown.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\wide_grip_chins_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/wide_grip_chins_on_sb.gif")
 
         Me.Controls.Add(animCtl)
     End Sub
@@ -52,12 +52,12 @@ Public Class Wide_Grip_Chins
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\wide_grip_chins_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/wide_grip_chins_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\wide_grip_chins_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/wide_grip_chins_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -29,7 +29,7 @@ Partial Public Class Wrist_Curls
         'Add any initialization after the InitializeComponent() call
 
         animCtl = New AnimateCtl()
-        animCtl.Bitmap = New Bitmap(strAppDir + "\wrist_curls_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/wrist_curls_on_sb.gif")
 
         Me.Controls.Add(animCtl)
     End Sub
@@ -60,14 +60,14 @@ Partial Public Class Wrist_Curls
         If (viewcounter = 0) Then
             ' The bitmap is swapped before StartAnimation so the restart runs on the new view's
             ' image.
-            animCtl.Bitmap = New Bitmap(strAppDir + "\wrist_curls_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/wrist_curls_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             ' Only ever moves from 0 to 1, so the flag alternates between two values.
             viewcounter = viewcounter + 1
 
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\wrist_curls_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/wrist_curls_on_sb.gif")
             animCtl.Location = New Point(58, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -21,7 +21,7 @@ Public Class barbellPress
         InitializeComponent()
         animCtl = New AnimateCtl()
         ' The first view is loaded here, matching viewcounter's starting value of 0.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\barbell_press_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/barbell_press_on_sb.gif")
         Controls.Add(animCtl)
         'Add any initialization after the InitializeComponent() call
     End Sub
@@ -51,12 +51,12 @@ Public Class barbellPress
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\barbell_press_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/barbell_press_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\barbell_press_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/barbell_press_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -14,7 +14,7 @@ Public Class benchPress
         animCtl = New AnimateCtl()
         ' strAppDir is already set here because field initializers run right after MyBase.New, so
         ' the GIF must sit in the same folder as the running assembly.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\" & "benchon_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/" & "benchon_sb.gif")
         ' The control is created in code rather than by the designer, so it only appears once
         ' added to Controls.
         Controls.Add(animCtl)
@@ -60,12 +60,12 @@ Public Class benchPress
         ' Each click swaps in the other view's GIF, restarts the animation and flips viewcounter
         ' between 0 and 1.
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\" & "benchon2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/" & "benchon2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\" & "benchon_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/" & "benchon_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -33,7 +33,7 @@ Partial Public Class declineBenchPress
         animCtl = New AnimateCtl()
         ' Loaded here so the Load handler can start the animation with fw1, which goes with view
         ' 0.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\decline_bench_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/decline_bench_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -63,12 +63,12 @@ Partial Public Class declineBenchPress
         ' The bitmap is swapped before StartAnimation, and viewcounter is updated so Play stays
         ' paired with it.
         If viewcounter = 0 Then
-            Me.animCtl.Bitmap = New Bitmap(strAppDir + "\decline_bench_on2_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir + "/decline_bench_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            Me.animCtl.Bitmap = New Bitmap(strAppDir + "\decline_bench_on_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir + "/decline_bench_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -30,7 +30,7 @@ Public Class flyes
 
         animCtl = New AnimateCtl
         ' Starts on view 0, matching the initial viewcounter.
-        animCtl.Bitmap = New Bitmap(strAppDir & "\flyes_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/flyes_on_sb.gif")
         Me.Controls.Add(Me.animCtl)
     End Sub
 
@@ -65,12 +65,12 @@ Public Class flyes
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            Me.animCtl.Bitmap = New Bitmap(strAppDir & "\flyes_on2_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir & "/flyes_on2_sb.gif")
             Me.animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 400, 30)
             viewcounter = viewcounter + 1
         Else
-            Me.animCtl.Bitmap = New Bitmap(strAppDir & "\flyes_on_sb.gif")
+            Me.animCtl.Bitmap = New Bitmap(strAppDir & "/flyes_on_sb.gif")
             Me.animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 400, 30)
             viewcounter = 0

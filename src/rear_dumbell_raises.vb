@@ -22,7 +22,7 @@ Partial Public Class rear_dumbell_raises
         'Add any initialization after the InitializeComponent()
         animCtl = New AnimateCtl()
         ' The bitmap loads in the constructor, so a missing GIF makes form creation fail.
-        animCtl.Bitmap = New Bitmap(strAppDir + "\rear_dumbell_raises_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir + "/rear_dumbell_raises_on_sb.gif")
         Me.Controls.Add(animCtl)
     End Sub
 
@@ -52,12 +52,12 @@ Partial Public Class rear_dumbell_raises
     ''' </summary>
     Public Sub menuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles menuItem5a.Click
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir + "\rear_dumbell_raises_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/rear_dumbell_raises_on2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter = viewcounter + 1
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir + "\rear_dumbell_raises_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir + "/rear_dumbell_raises_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

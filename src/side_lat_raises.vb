@@ -29,7 +29,7 @@ Public Class side_lat_raises
 
         animCtl = New AnimateCtl
         ' The first view is loaded before the form shows, so Load can start playing at once.
-        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\side_lat_raises_new_sb.gif")
+        animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/side_lat_raises_new_sb.gif")
         Me.Controls.Add(animCtl)
 
     End Sub
@@ -60,12 +60,12 @@ Public Class side_lat_raises
         If viewcounter = 0 Then
             ' Swaps the GIF, restarts it and flips viewcounter; each press alternates between the
             ' two views.
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\side_lat_raises_new2_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/side_lat_raises_new2_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
             viewcounter += 1
         Else
-            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "\side_lat_raises_new_sb.gif")
+            animCtl.Bitmap = New System.Drawing.Bitmap(strAppDir & "/side_lat_raises_new_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0

@@ -9,7 +9,7 @@ Partial Public Class Smith_Incline_Bench_Press
         'create animation control
         animCtl = New AnimateCtl
         'initialize its bitmap
-        animCtl.Bitmap = New Bitmap(strAppDir & "\smith_ibench_on_sb.gif")
+        animCtl.Bitmap = New Bitmap(strAppDir & "/smith_ibench_on_sb.gif")
 
         Me.Controls.Add(animCtl)
 
@@ -74,7 +74,7 @@ Partial Public Class Smith_Incline_Bench_Press
         'check to see which frames need to be showed
         'if the view count is set to 0 then the one line view
         If viewcounter = 0 Then
-            animCtl.Bitmap = New Bitmap(strAppDir & "\smith_ibench_on2_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/smith_ibench_on2_sb.gif")
             'starts animation and show two-line view
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw2, 300, 30)
@@ -82,7 +82,7 @@ Partial Public Class Smith_Incline_Bench_Press
             viewcounter += 1
             'else if the counter is set to 1 then show one-line view
         Else
-            animCtl.Bitmap = New Bitmap(strAppDir & "\smith_ibench_on_sb.gif")
+            animCtl.Bitmap = New Bitmap(strAppDir & "/smith_ibench_on_sb.gif")
             animCtl.Location = New Point(5, 15)
             animCtl.StartAnimation(fw1, 300, 30)
             viewcounter = 0
