@@ -231,8 +231,8 @@ Public Class journal_erase_entry
         ' create a command object
         Dim objCmd As New SqlServerCe.SqlCeCommand( _
                                              strSQL, objCeConnection)
-        ' The combo text is bound as a parameter instead of being joined into the SQL string.
-        objCmd.Parameters.AddWithValue("@date", cmbDate.Text)
+        ' The combo text's date is bound as a parameter instead of being joined into the SQL string.
+        objCmd.Parameters.AddWithValue("@date", CDate(cmbDate.Text))
 
         Dim dr As SqlServerCe.SqlCeDataReader
 
@@ -322,9 +322,9 @@ Public Class journal_erase_entry
                 '-----Delete the date and all related entries
                 objCmd = New SqlServerCe.SqlCeCommand( _
                      strSQL, objCeConnection)
-                ' The parameter is the combo text that LoadDate built from a stored date value, so
+                ' The parameter is the date CDate reads from the combo text LoadDate built, so
                 ' rows match only when that text converts back to the same datetime.
-                objCmd.Parameters.AddWithValue("@date", cmbDate.Text)
+                objCmd.Parameters.AddWithValue("@date", CDate(cmbDate.Text))
                 dr = objCmd.ExecuteReader
 
                 ' Notes for the same date are removed next, on the same connection; no transaction
@@ -337,7 +337,7 @@ Public Class journal_erase_entry
                 '-----Delete the date and all related entries
                 objCmd = New SqlServerCe.SqlCeCommand( _
                      strSQL, objCeConnection)
-                objCmd.Parameters.AddWithValue("@date", cmbDate.Text)
+                objCmd.Parameters.AddWithValue("@date", CDate(cmbDate.Text))
                 dr = objCmd.ExecuteReader
 
                 ' close the reader
