@@ -1,30 +1,37 @@
 Partial Class Glute_Exercises_All
     Inherits System.Windows.Forms.Form
 
+#Region " Windows Form Designer generated code "
+
     'Form overrides dispose to clean up the component list.
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         MyBase.Dispose(disposing)
     End Sub
 
-    'Required by the Windows Form Designer
     Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
     Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents chest_exercises As System.Windows.Forms.Panel
+    Friend WithEvents Button138 As System.Windows.Forms.Button
+    Friend WithEvents Button140 As System.Windows.Forms.Button
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+
     'NOTE: The following procedure is required by the Windows Form Designer
-    'It can be modified using the Windows Form Designer.  
+    'It can be modified using the Windows Form Designer.
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Me.Label1 = New System.Windows.Forms.Label
+        Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(Glute_Exercises_All))
         Me.MainMenu1 = New System.Windows.Forms.MainMenu
         Me.MenuItem1 = New System.Windows.Forms.MenuItem
-        '
-        'Label1
-        '
-        Me.Label1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
-        Me.Label1.ForeColor = System.Drawing.Color.Blue
-        Me.Label1.Location = New System.Drawing.Point(8, 8)
-        Me.Label1.Size = New System.Drawing.Size(216, 24)
-        Me.Label1.Text = "Glute_Exercises_All"
+        Me.chest_exercises = New System.Windows.Forms.Panel
+        Me.Button138 = New System.Windows.Forms.Button
+        Me.Button140 = New System.Windows.Forms.Button
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox
+        Me.Label87 = New System.Windows.Forms.Label
+        Me.Label86 = New System.Windows.Forms.Label
         '
         'MainMenu1
         '
@@ -34,14 +41,70 @@ Partial Class Glute_Exercises_All
         '
         Me.MenuItem1.Text = "Home"
         '
+        'chest_exercises
+        '
+        Me.chest_exercises.Controls.Add(Me.PictureBox2)
+        Me.chest_exercises.Controls.Add(Me.PictureBox1)
+        Me.chest_exercises.Controls.Add(Me.Button140)
+        Me.chest_exercises.Controls.Add(Me.Button138)
+        Me.chest_exercises.Controls.Add(Me.Label87)
+        Me.chest_exercises.Controls.Add(Me.Label86)
+        Me.chest_exercises.Location = New System.Drawing.Point(0, 16)
+        Me.chest_exercises.Size = New System.Drawing.Size(232, 256)
+        '
+        'Button138
+        '
+        Me.Button138.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Button138.Location = New System.Drawing.Point(8, 80)
+        Me.Button138.Size = New System.Drawing.Size(168, 20)
+        Me.Button138.Text = "Bench Kickbacks"
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.Location = New System.Drawing.Point(184, 80)
+        Me.PictureBox1.Size = New System.Drawing.Size(25, 22)
+        '
+        'Button140
+        '
+        Me.Button140.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Button140.Location = New System.Drawing.Point(8, 112)
+        Me.Button140.Size = New System.Drawing.Size(168, 20)
+        Me.Button140.Text = "Rear Leg Scissors"
+        '
+        'PictureBox2
+        '
+        Me.PictureBox2.Image = CType(resources.GetObject("PictureBox2.Image"), System.Drawing.Image)
+        Me.PictureBox2.Location = New System.Drawing.Point(184, 112)
+        Me.PictureBox2.Size = New System.Drawing.Size(25, 22)
+        '
+        'Label87
+        '
+        Me.Label87.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Label87.Location = New System.Drawing.Point(11, 25)
+        Me.Label87.Size = New System.Drawing.Size(203, 47)
+        Me.Label87.Text = "Tap on any exercise to view a demonstration. Tap a worksheet to make a journal en" & _
+            "try."
+        '
+        'Label86
+        '
+        Me.Label86.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
+        Me.Label86.ForeColor = System.Drawing.Color.Blue
+        Me.Label86.Location = New System.Drawing.Point(11, 0)
+        Me.Label86.Size = New System.Drawing.Size(192, 16)
+        Me.Label86.Text = "Glute Exercises"
+        Me.Label86.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
         'Glute_Exercises_All
         '
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(240, 294)
-        Me.Controls.Add(Me.Label1)
+        Me.ClientSize = New System.Drawing.Size(298, 398)
+        Me.Controls.Add(Me.chest_exercises)
         Me.Menu = Me.MainMenu1
         Me.Text = "Workout Wizard"
 
     End Sub
+
+#End Region
 
 End Class

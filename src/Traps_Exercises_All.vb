@@ -146,10 +146,10 @@ Partial Public Class Traps_Exercises_All
     End Sub
 
     Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
-        If frmBarbell_Upright_Rows_Sheet Is Nothing Then
-            frmBarbell_Upright_Rows_Sheet = New Barbell_Upright_Rows_Sheet
+        If frmBarbell_Shrugs_Sheet Is Nothing Then
+            frmBarbell_Shrugs_Sheet = New Barbell_Shrugs_Sheet
         End If
-        frmBarbell_Upright_Rows_Sheet.Show()
+        frmBarbell_Shrugs_Sheet.Show()
     End Sub
 
     Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
