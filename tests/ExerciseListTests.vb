@@ -28,9 +28,6 @@ Public Class ExerciseListTests
         Assert.IsType(Of Barbell_Shrugs_Sheet)(Shows(list.PictureBox5))
     End Sub
 
-    ''' <summary>Worksheets that cannot be built yet: each one's .resx is not embedded under its class name.</summary>
-    Private Shared ReadOnly Unbuildable As String() = {"Chest_Dips_Sheet", "Smith_Squats_Sheet", "Hammer_Curls_Sheet"}
-
     ''' <summary>
     ''' On every full list each button opens its own demonstration and the worksheet icon on its row
     ''' opens the worksheet its caption names, whose name ends with the demonstration's; a page arrow
@@ -54,7 +51,6 @@ Public Class ExerciseListTests
                 Dim icon = rows.OfType(Of PictureBox)().Single(Function(p) Math.Abs(p.Top - button.Top) <= 2)
                 Dim exercise = button.Text.Replace(" ", "_").Replace("-", "_")
                 Assert.EndsWith(Shows(button).GetType().Name, exercise, StringComparison.OrdinalIgnoreCase)
-                If Unbuildable.Contains(exercise & "_Sheet") Then Continue For
                 Assert.Contains(Shows(icon).GetType().Name, {exercise & "_Sheet", exercise & "_Sheets"}, StringComparer.OrdinalIgnoreCase)
             Next
             Application.OpenForms.Cast(Of Form)().ToList().ForEach(Sub(f) f.Hide())
