@@ -13,9 +13,6 @@ Namespace System.Data.SqlServerCe
         Public Connection As SqlCeConnection
         Public ReadOnly Parameters As New SqlCeParameterCollection
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(ByVal text As String, ByVal connection As SqlCeConnection)
             CommandText = text
             Me.Connection = connection
