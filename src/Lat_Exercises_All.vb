@@ -73,6 +73,7 @@ Partial Public Class Lat_Exercises_All
             formTracker.frmLat_Exercises_Allp2 = New Lat_Exercises_Allp2
         End If
         formTracker.frmLat_Exercises_Allp2.Show()
+        formTracker.frmLat_Exercises_Allp2.BringToFront()
     End Sub
 
     ''' <summary>

@@ -52,6 +52,7 @@ Public Class Lat_Exercises_Allp2
             formTracker.frmLat_Exercises_All = New Lat_Exercises_All
         End If
         formTracker.frmLat_Exercises_All.Show()
+        formTracker.frmLat_Exercises_All.BringToFront()
     End Sub
 
     ''' <summary>

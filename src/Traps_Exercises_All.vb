@@ -117,6 +117,7 @@ Partial Public Class Traps_Exercises_All
             frmTraps_Exercises_Allp2 = New Traps_Exercises_Allp2
         End If
         frmTraps_Exercises_Allp2.Show()
+        frmTraps_Exercises_Allp2.BringToFront()
     End Sub
 
     ''' <summary>

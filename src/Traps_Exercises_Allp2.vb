@@ -85,6 +85,7 @@ Public Class Traps_Exercises_Allp2
             frmTraps_Exercises_All = New Traps_Exercises_All()
         End If
         frmTraps_Exercises_All.Show()
+        frmTraps_Exercises_All.BringToFront()
     End Sub
 
     Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click

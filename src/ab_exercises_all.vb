@@ -73,6 +73,7 @@ Partial Public Class ab_exercises_all
             formTracker.frmab_exercises_allp2 = New ab_exercises_allp2
         End If
         formTracker.frmab_exercises_allp2.Show()
+        formTracker.frmab_exercises_allp2.BringToFront()
     End Sub
 
     ''' <summary>

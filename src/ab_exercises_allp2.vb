@@ -79,6 +79,7 @@ End Sub
             frmab_exercises_all = New ab_exercises_all()
         End If
         frmab_exercises_all.Show()
+        frmab_exercises_all.BringToFront()
 End Sub
 
 ''' <summary>

@@ -73,6 +73,7 @@ Partial Public Class bicep_exercises_all
             formTracker.frmbicep_exercises_all_p2 = New bicep_exercises_all_p2
         End If
         formTracker.frmbicep_exercises_all_p2.Show()
+        formTracker.frmbicep_exercises_all_p2.BringToFront()
     End Sub
 
     ''' <summary>

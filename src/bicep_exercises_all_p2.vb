@@ -94,6 +94,7 @@ Public Class bicep_exercises_all_p2
         Else
             frmbicep_exercises_all.Show()
         End If
+        frmbicep_exercises_all.BringToFront()
     End Sub
     Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         '   functionality: displays the journal worksheet (Dumbbell_Preacher_Curls_Sheet)

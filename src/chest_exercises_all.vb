@@ -115,6 +115,7 @@ Partial Public Class chest_exercises_all
             formTracker.frmchest_exercises_all_p2 = New chest_exercises_all_p2()
         End If
         formTracker.frmchest_exercises_all_p2.Show()
+        formTracker.frmchest_exercises_all_p2.BringToFront()
 
     End Sub
     ''' <summary>

@@ -73,6 +73,7 @@ Public Class chest_exercises_all_p2
             formTracker.frmchest_exercises_all = New chest_exercises_all
         End If
         formTracker.frmchest_exercises_all.Show()
+        formTracker.frmchest_exercises_all.BringToFront()
     End Sub
 
     ''' <summary>

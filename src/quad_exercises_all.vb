@@ -73,6 +73,7 @@ Partial Public Class quad_exercises_all
             formTracker.frmquad_exercises_allp2 = New quad_exercises_allp2
         End If
         formTracker.frmquad_exercises_allp2.Show()
+        formTracker.frmquad_exercises_allp2.BringToFront()
     End Sub
 
     ''' <summary>

@@ -59,6 +59,7 @@ Public Class quad_exercises_allp2
             formTracker.frmquad_exercises_all = New quad_exercises_all
         End If
         formTracker.frmquad_exercises_all.Show()
+        formTracker.frmquad_exercises_all.BringToFront()
     End Sub
 
     ''' <summary>

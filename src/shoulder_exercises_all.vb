@@ -117,6 +117,7 @@ Partial Public Class shoulder_exercises_all
             formTracker.frmshoulder_exercises_allp2 = New shoulder_exercises_allp2()
         End If
         formTracker.frmshoulder_exercises_allp2.Show()
+        formTracker.frmshoulder_exercises_allp2.BringToFront()
     End Sub
     ''' <summary>
     ''' Each worksheet icon sits at the same y as its exercise button: 96 barbell press, 128 rear

@@ -128,6 +128,7 @@ Public Class shoulder_exercises_allp2
             formTracker.frmshoulder_exercises_all.Show()
 
         End If
+        formTracker.frmshoulder_exercises_all.BringToFront()
     End Sub
 
     ''' <summary>
