@@ -56,14 +56,14 @@ Public Class Chins_Sheet
     End Sub
 
     ''' <summary>
-    ''' When a wizard form is already tracked, it is closed and replaced with a new instance before
+    ''' Any tracked wizard form is closed, and a new instance is always created before
     ''' being shown, so Home opens it in its initial state.
     ''' </summary>
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
         If Not formTracker.frmWorkoutWizard Is Nothing Then
             formTracker.frmWorkoutWizard.Close()
-            formTracker.frmWorkoutWizard = New WorkoutWizard
         End If
+        formTracker.frmWorkoutWizard = New WorkoutWizard
 
         formTracker.frmWorkoutWizard.Show()
 

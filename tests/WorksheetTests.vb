@@ -45,4 +45,15 @@ Public Class WorksheetTests
         Assert.Equal("", sheet.TextBox1.Text)
     End Sub
 
+    <Fact>
+    Public Sub ChinsSheetHomeShowsANewStartScreen()
+        Dim start = Opened(New WorkoutWizard)
+        Tap(start.anatomy)
+        Tap(formTracker.frmanatomy.Button8)
+        Tap(formTracker.frmLat_Exercises_All.PictureBox1)
+        Tap(formTracker.frmChins_Sheet.MenuItem1)
+        Assert.NotSame(start, formTracker.frmWorkoutWizard)
+        Assert.True(formTracker.frmWorkoutWizard.Visible)
+    End Sub
+
 End Class
