@@ -180,7 +180,7 @@ Public Class Barbell_Extensions_Sheet
             conn.Close()
         End If
     End Sub
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         ' Any digit tap ends a pending clear, so a later clear tap starts over with a single box.
         clrcounter = 0
@@ -263,7 +263,7 @@ Public Class Barbell_Extensions_Sheet
 
     End Sub
     
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         clrcounter = 0
 
@@ -336,7 +336,7 @@ Public Class Barbell_Extensions_Sheet
     End Sub
 
     
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         clrcounter = 0
 
@@ -409,7 +409,7 @@ Public Class Barbell_Extensions_Sheet
 
 
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
 
         clrcounter = 0
 
@@ -483,7 +483,7 @@ Public Class Barbell_Extensions_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         clrcounter = 0
 
@@ -558,7 +558,7 @@ Public Class Barbell_Extensions_Sheet
 
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         clrcounter = 0
 
@@ -632,7 +632,7 @@ Public Class Barbell_Extensions_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -703,7 +703,7 @@ Public Class Barbell_Extensions_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         clrcounter = 0
 
@@ -776,7 +776,7 @@ Public Class Barbell_Extensions_Sheet
 
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
         clrcounter = 0
 
@@ -853,7 +853,7 @@ Public Class Barbell_Extensions_Sheet
     ''' <summary>
     ''' This is the 0 key. Restarting an entry above 10000 leaves "0" in the box and 0 in its copy.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
 
         clrcounter = 0
 
@@ -931,7 +931,7 @@ Public Class Barbell_Extensions_Sheet
     ''' The clear key empties only the focused box on a first tap and every box on a second tap in a
     ''' row.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
 
         ' Two clear taps in a row empty every box. The first tap clears only the focused box and
@@ -1046,7 +1046,7 @@ Public Class Barbell_Extensions_Sheet
     ''' back to TextBox1. right_hand stops after the first move. Without it, focusing TextBox2 would
     ''' make the next test true, and focus would run to the end of the list in one tap.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim right_hand As Integer = 0
         If TextBox1.Focused And right_hand = 0 Then
             TextBox2.Focus()

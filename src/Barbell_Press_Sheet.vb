@@ -175,7 +175,7 @@ Public Class Barbell_Press_Sheet
     ''' picture is tapped. If no box is focused, the tap changes nothing except resetting
     ''' clrcounter.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' A digit tap ends any pending clear-all, so the next clear again affects only one box.
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -264,7 +264,7 @@ Public Class Barbell_Press_Sheet
     ''' Same rules as PictureBox1_Clicked, for digit 2. A box whose text would exceed 10000 restarts
     ''' at "2".
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -342,7 +342,7 @@ Public Class Barbell_Press_Sheet
     ''' <summary>
     ''' Same rules as PictureBox1_Clicked, for digit 3.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -420,7 +420,7 @@ Public Class Barbell_Press_Sheet
     ''' <summary>
     ''' Same rules as PictureBox1_Clicked, for digit 4.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -496,7 +496,7 @@ Public Class Barbell_Press_Sheet
     ''' <summary>
     ''' Same rules as PictureBox1_Clicked, for digit 5.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -574,7 +574,7 @@ Public Class Barbell_Press_Sheet
     ''' <summary>
     ''' Same rules as PictureBox1_Clicked, for digit 6.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -650,7 +650,7 @@ Public Class Barbell_Press_Sheet
     ''' <summary>
     ''' Same rules as PictureBox1_Clicked, for digit 7.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -726,7 +726,7 @@ Public Class Barbell_Press_Sheet
     ''' <summary>
     ''' Same rules as PictureBox1_Clicked, for digit 8.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -802,7 +802,7 @@ Public Class Barbell_Press_Sheet
     ''' <summary>
     ''' Same rules as PictureBox1_Clicked, for digit 9.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -880,7 +880,7 @@ Public Class Barbell_Press_Sheet
     ''' One more 0 gives 100000, which restarts the box at "0". Repeated zeros such as "00" stay in
     ''' the box and convert to 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -959,7 +959,7 @@ Public Class Barbell_Press_Sheet
     ''' stay before the per-box blocks: if it came after them, the first tap would already set
     ''' clrcounter and wipe everything.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         If clrcounter = 1 Then
             TextBox1.Text = ""
             textbox1Value = 0
@@ -1083,7 +1083,7 @@ Public Class Barbell_Press_Sheet
     ''' Next-field key. Focus moves in reading order along each row and then down to the next row:
     ''' 1, 2, 3, 4b, 5, 6, 7b, 8, 9, and back to 1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Focus() takes effect before the following checks run. Without this flag, the box that
         ' just received focus would match the next If, and one tap would run the whole chain.
         Dim moved As Integer = 0

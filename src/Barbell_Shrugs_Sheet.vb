@@ -159,7 +159,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' Digit 1 key. It appends the digit to whichever box has focus, caps the number at 10000 and
     ''' updates the matching value field.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit entry cancels a pending double-press of the clear key.
         clrcounter = 0
         ' This relies on the tapped key image not taking focus, so the box the user was in still
@@ -238,7 +238,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' Digit 2 key, with the same rules as PictureBox1_Clicked. For example, "5000" + "2" gives
     ''' 50002, which is over 10000, so the box restarts as "2".
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text += "2"
@@ -308,7 +308,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' <summary>
     ''' Digit 3 key, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text += "3"
@@ -378,7 +378,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' <summary>
     ''' Digit 4 key, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text += "4"
@@ -448,7 +448,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' <summary>
     ''' Digit 5 key, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text += "5"
@@ -518,7 +518,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' <summary>
     ''' Digit 6 key, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text += "6"
@@ -588,7 +588,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' <summary>
     ''' Digit 7 key, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text += "7"
@@ -658,7 +658,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' <summary>
     ''' Digit 8 key, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text += "8"
@@ -729,7 +729,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' Digit 9 key, with the same rules as PictureBox1_Clicked. For example, "999" + "9" gives
     ''' 9999, which is kept, but "9999" + "9" gives 99999, so the box restarts as "9".
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text += "9"
@@ -801,7 +801,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' "1000" + "0" gives 10000 and stays, while "10000" + "0" gives 100000 and restarts as "0".
     ''' Leading zeros stay in the text, so "0" then "7" shows "07" but stores 7.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text += "0"
@@ -872,7 +872,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' Clear key. The first press empties only the focused box. A second press with no digit or
     ''' focus change in between empties all nine boxes.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This block must run before the single-box checks below. After it moves focus to
         ' TextBox1, the TextBox1 check also matches and sets clrcounter back to 1, so a further
         ' press clears all again.
@@ -991,7 +991,7 @@ Public Class Barbell_Shrugs_Sheet
     ''' Next key. It moves focus along the row order 1, 2, 3, 4b, 5, 6, 7b, 8, 9 and back to 1. If
     ''' no box has focus, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Each Focus call makes the next box Focused before the following If is tested. Without
         ' done, one tap would cascade down the whole chain instead of advancing one box.
         Dim done As Integer

@@ -177,7 +177,7 @@ Public Class Barbell_Upright_Rows_Sheet
     ''' only to the box that has focus. A picture box cannot take focus, so the box the user was in
     ''' keeps it during the tap. Only one box can be focused, so at most one block acts.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit cancels a pending clear-all, so the next clear press empties only the focused
         ' box again.
         clrcounter = 0
@@ -253,7 +253,7 @@ Public Class Barbell_Upright_Rows_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -320,7 +320,7 @@ Public Class Barbell_Upright_Rows_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -387,7 +387,7 @@ Public Class Barbell_Upright_Rows_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -453,7 +453,7 @@ Public Class Barbell_Upright_Rows_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -520,7 +520,7 @@ Public Class Barbell_Upright_Rows_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -588,7 +588,7 @@ Public Class Barbell_Upright_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -656,7 +656,7 @@ Public Class Barbell_Upright_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -724,7 +724,7 @@ Public Class Barbell_Upright_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -796,7 +796,7 @@ Public Class Barbell_Upright_Rows_Sheet
     ''' On an empty box the zero key gives "0". 10000 is still accepted, because only values above
     ''' it restart.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -863,7 +863,7 @@ Public Class Barbell_Upright_Rows_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' This check must come before the per-box blocks below. A clear press that follows another
         ' clear press, with no digit or focus change in between, empties all nine boxes.
@@ -973,7 +973,7 @@ Public Class Barbell_Upright_Rows_Sheet
         clrcounter = 0
     End Sub
 
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' t allows only one move per press. Without it, focusing TextBox2 would make the next
         ' check true, and focus would run on through every box in one press.
         Dim t As Integer = 0

@@ -165,7 +165,7 @@ Public Class Barbell_Wrist_Curls_Sheet
     ''' nine boxes has focus. Only one box can be focused, so at most one block runs. Tapping a
     ''' picture box does not take focus away from that box.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         ' A digit tap ends any pending double-Clear, so Clear, digit, Clear empties only one box.
         clrcounter = 0
@@ -230,7 +230,7 @@ Public Class Barbell_Wrist_Curls_Sheet
 
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -293,7 +293,7 @@ Public Class Barbell_Wrist_Curls_Sheet
 
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -358,7 +358,7 @@ Public Class Barbell_Wrist_Curls_Sheet
 
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -421,7 +421,7 @@ Public Class Barbell_Wrist_Curls_Sheet
 
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -485,7 +485,7 @@ Public Class Barbell_Wrist_Curls_Sheet
 
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -551,7 +551,7 @@ Public Class Barbell_Wrist_Curls_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -615,7 +615,7 @@ Public Class Barbell_Wrist_Curls_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
 
@@ -679,7 +679,7 @@ Public Class Barbell_Wrist_Curls_Sheet
 
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -749,7 +749,7 @@ Public Class Barbell_Wrist_Curls_Sheet
     ''' Zero key. Leading zeros stay in the text but not in the value: "05" is stored as 5. "10000"
     ''' plus 0 exceeds the cap and restarts at "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -814,7 +814,7 @@ Public Class Barbell_Wrist_Curls_Sheet
 
     End Sub
 
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' A second Clear tap in a row clears all nine boxes. This block runs before the single-box
         ' checks below. Because it moves focus to TextBox1, the TextBox1 check then also runs and
         ' leaves clrcounter at 1, so one more Clear tap clears everything again.
@@ -956,7 +956,7 @@ Public Class Barbell_Wrist_Curls_Sheet
     ''' Next key. It moves focus across each set's set, weight and reps boxes, then on to the next
     ''' set. When no box has focus, nothing happens.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' already_flag limits each tap to one step. Without it, moving focus from TextBox1 to
         ' TextBox2 would make the next check true, and one tap would run through every box and end
         ' back on TextBox1.

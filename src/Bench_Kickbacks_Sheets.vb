@@ -163,7 +163,7 @@ Partial Public Class Bench_Kickbacks_Sheets
     ''' press changes nothing. Clicking a picture box does not take focus from the text box. Each
     ''' digit press resets clrcounter, so a clear press after it empties only one field.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text() & "1"
@@ -229,7 +229,7 @@ Partial Public Class Bench_Kickbacks_Sheets
         End If
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text() & "2"
@@ -287,7 +287,7 @@ Partial Public Class Bench_Kickbacks_Sheets
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text() & "3"
@@ -345,7 +345,7 @@ Partial Public Class Bench_Kickbacks_Sheets
         End If
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
 
@@ -404,7 +404,7 @@ Partial Public Class Bench_Kickbacks_Sheets
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text() & "5"
@@ -462,7 +462,7 @@ Partial Public Class Bench_Kickbacks_Sheets
         End If
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text() & "6"
@@ -520,7 +520,7 @@ Partial Public Class Bench_Kickbacks_Sheets
         End If
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text() & "7"
@@ -578,7 +578,7 @@ Partial Public Class Bench_Kickbacks_Sheets
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text() & "8"
@@ -636,7 +636,7 @@ Partial Public Class Bench_Kickbacks_Sheets
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text() & "9"
@@ -697,7 +697,7 @@ Partial Public Class Bench_Kickbacks_Sheets
     ''' <summary>
     ''' The zero key follows the same limit, so a field reading "0" after an overflow is a real 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text() & "0"
@@ -758,7 +758,7 @@ Partial Public Class Bench_Kickbacks_Sheets
     ''' <summary>
     ''' Clear key.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' Two clear presses in a row clear the whole sheet. The first press (below) empties only
         ' the focused field and sets clrcounter to 1. Any digit key or a field gaining focus
@@ -881,7 +881,7 @@ Partial Public Class Bench_Kickbacks_Sheets
     ''' row (4b, 5, 6), then the third (7b, 8, 9), and it wraps from TextBox9 back to TextBox1. If
     ''' no field has focus, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         'Allows the user to tab between textboxes - follows the data input sequence determined by the checklist
 
         Dim textfocus As Integer = 0

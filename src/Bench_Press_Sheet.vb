@@ -158,7 +158,7 @@ Partial Public Class Bench_Press_Sheet
     ''' result into that box's integer field. Only the focused box changes. Any digit tap also
     ''' cancels a pending clear-all.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -237,7 +237,7 @@ Partial Public Class Bench_Press_Sheet
     ''' <summary>
     ''' Digit 2 key, same rules as the digit 1 key.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -306,7 +306,7 @@ Partial Public Class Bench_Press_Sheet
     ''' <summary>
     ''' Digit 3 key, same rules as the digit 1 key.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -376,7 +376,7 @@ Partial Public Class Bench_Press_Sheet
     ''' <summary>
     ''' Digit 4 key, same rules as the digit 1 key.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -446,7 +446,7 @@ Partial Public Class Bench_Press_Sheet
     ''' <summary>
     ''' Digit 5 key, same rules as the digit 1 key.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -515,7 +515,7 @@ Partial Public Class Bench_Press_Sheet
     ''' <summary>
     ''' Digit 6 key, same rules as the digit 1 key.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -585,7 +585,7 @@ Partial Public Class Bench_Press_Sheet
     ''' <summary>
     ''' Digit 7 key, same rules as the digit 1 key.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -655,7 +655,7 @@ Partial Public Class Bench_Press_Sheet
     ''' <summary>
     ''' Digit 8 key, same rules as the digit 1 key.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -725,7 +725,7 @@ Partial Public Class Bench_Press_Sheet
     ''' <summary>
     ''' Digit 9 key, same rules as the digit 1 key.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -796,7 +796,7 @@ Partial Public Class Bench_Press_Sheet
     ''' Digit 0 key, same rules as the digit 1 key. An empty box becomes "0", and "10000" followed
     ''' by 0 resets to "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -863,7 +863,7 @@ Partial Public Class Bench_Press_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' Clear key, second stage. A second clear tap with no digit tap and no focus change in
         ' between empties all nine boxes. clrcounter is 1 only right after a single-box clear.
         ' Every digit key and every GotFocus handler sets it back to 0.
@@ -979,7 +979,7 @@ Partial Public Class Bench_Press_Sheet
     End Sub
 
 
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' brkTst limits each tap to one move. Without it, the box just given focus would match the
         ' following If in the same pass, and one tap would cascade through the remaining checks.
         Dim brkTst As Integer = 0

@@ -180,7 +180,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' This relies on a tap on a PictureBox leaving focus on the text box. If the pad took focus,
     ''' no branch would match.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit cancels a pending clear-all.
         clrcounter = 0
         If TextBox1.Focused Then
@@ -256,7 +256,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, appending 2.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -325,7 +325,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, appending 3.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -394,7 +394,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, appending 4.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -464,7 +464,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, appending 5.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -533,7 +533,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, appending 6.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -602,7 +602,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, appending 7.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -671,7 +671,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, appending 8.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -740,7 +740,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, appending 9.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -810,7 +810,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' Same as the digit 1 handler, appending 0. A leading 0 stays in the text: "0" then 7 shows
     ''' "07" and mirrors 7.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -883,7 +883,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' Clear. A first press empties only the focused box and arms clrcounter. A second press, with
     ''' no digit or focus change in between, empties all nine boxes.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' Second press in a row: every box and its mirror go back to empty and 0, and entry
         ' restarts at the first set.
         If clrcounter = 1 Then
@@ -993,7 +993,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
     ''' Next field, in row order: set, weight and reps of row one, then rows two and three, and back
     ''' to TextBox1 after TextBox9.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Focus() makes the next box focused at once, so without this flag the later checks would
         ' also match. One tap would then run through every box.
         Dim done As Integer = 0

@@ -188,7 +188,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' A digit tap cancels any pending clear-all. The next clear tap then empties only the
         ' focused box.
         clrcounter = 0
@@ -262,7 +262,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -328,7 +328,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -394,7 +394,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -460,7 +460,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -526,7 +526,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -592,7 +592,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -658,7 +658,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -724,7 +724,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -794,7 +794,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
     ''' This follows the same rules as the other digit handlers. "1000" then 0 gives "10000", which
     ''' is kept, but "10000" then 0 gives "100000", which resets the box to "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -860,7 +860,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This check runs before the focused-box checks below. A second clear tap, with no digit
         ' tap or focus change in between, empties all nine boxes. After that full clear, the
         ' focused box sets the counter back to 1, so a third tap clears everything again. If no
@@ -969,7 +969,7 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
     ''' Moves focus one box forward. Focus changes also reset the clear counter through the GotFocus
     ''' handlers.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' The flag lets each tap move focus exactly one step. Without it, a box that has just
         ' received focus could pass its own check below, and focus would keep moving down the
         ' chain.

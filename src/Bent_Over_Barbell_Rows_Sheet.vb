@@ -172,7 +172,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
     ''' box's textboxNValue. If no box has focus, the press does nothing. Any digit press also
     ''' cancels the second stage of the clear key.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "1"
@@ -245,7 +245,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -312,7 +312,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -379,7 +379,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -446,7 +446,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -513,7 +513,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -581,7 +581,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
 
 
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -649,7 +649,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
 
 
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -717,7 +717,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
 
 
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -785,7 +785,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
 
 
     End Sub
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             ' Leading zeros stay in the text, so "0" followed by 5 shows "05", while CInt gives 5.
@@ -863,7 +863,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
     ''' focus on TextBox1. A digit key or a focus change sets clrcounter back to 0, so the two
     ''' presses must come one after the other on the same box.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' clear key...
         If clrcounter = 1 Then
             ' Each box's Text and its textboxNValue are cleared together. Saving reads only the
@@ -976,7 +976,7 @@ Public Class Bent_Over_Barbell_Rows_Sheet
     ''' set 2, then set 3. That is TextBox1, 2, 3, 4b, 5, 6, 7b, 8, 9. From TextBox9 it wraps to
     ''' TextBox1, and with no box focused it does nothing.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim returncounter As Integer
         returncounter = 0
         ' Each branch sets returncounter once it has moved focus, and every later branch needs it

@@ -178,7 +178,7 @@ Public Class Cable_Abductors_Sheet
     ''' Digit key. Each digit handler appends its digit to whichever box has focus and copies the
     ''' result into that box's Integer field. If no box has focus, the tap only resets clrcounter.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit ends a pending all-clear, so a later clear press empties one box, not all
         ' nine.
         clrcounter = 0
@@ -257,7 +257,7 @@ Public Class Cable_Abductors_Sheet
     ''' <summary>
     ''' Same rule as the 1 key: "2001" then 2 gives 20012, so the box restarts at "2".
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         'Causes the number '2' to be entered into the textbox that has the focus
         'capping out at four digits per text box.
@@ -328,7 +328,7 @@ Public Class Cable_Abductors_Sheet
     ''' <summary>
     ''' Same rule as the 1 key, with 3 as the restart digit.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         'Causes the number '3' to be entered into the textbox that has the focus
         'capping out at four digits per text box.
@@ -399,7 +399,7 @@ Public Class Cable_Abductors_Sheet
     ''' <summary>
     ''' Same rule as the 1 key, with 4 as the restart digit.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         'Causes the number '4' to be entered into the textbox that has the focus
         'capping out at four digits per text box.
@@ -470,7 +470,7 @@ Public Class Cable_Abductors_Sheet
     ''' <summary>
     ''' Same rule as the 1 key: "2001" then 5 gives 20015, so the box restarts at "5".
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         'Causes the number '5' to be entered into the textbox that has the focus
         'capping out at four digits per text box.
@@ -541,7 +541,7 @@ Public Class Cable_Abductors_Sheet
     ''' <summary>
     ''' Same rule as the 1 key, with 6 as the restart digit.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         'Causes the number '6' to be entered into the textbox that has the focus
         'capping out at four digits per text box.
@@ -612,7 +612,7 @@ Public Class Cable_Abductors_Sheet
     ''' <summary>
     ''' Same rule as the 1 key, with 7 as the restart digit.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         'Causes the number '7' to be entered into the textbox that has the focus
         'capping out at four digits per text box.
@@ -683,7 +683,7 @@ Public Class Cable_Abductors_Sheet
     ''' <summary>
     ''' Same rule as the 1 key, with 8 as the restart digit.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         'Causes the number '8' to be entered into the textbox that has the focus
         'capping out at four digits per text box.
@@ -754,7 +754,7 @@ Public Class Cable_Abductors_Sheet
     ''' <summary>
     ''' Same rule as the 1 key: "9999" then 9 gives 99999, so the box restarts at "9".
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         'Causes the number '9' to be entered into the textbox that has the focus
         'capping out at four digits per text box.
@@ -827,7 +827,7 @@ Public Class Cable_Abductors_Sheet
     ''' above the limit, so it stays; a further 0 gives 100000 and the box restarts at "0". From an
     ''' empty box, repeated presses give "0", then "00", both stored as 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         'Causes the number '0' to be entered into the textbox that has the focus
         'capping out at four digits per text box.
@@ -899,7 +899,7 @@ Public Class Cable_Abductors_Sheet
     ''' Clear key. One press empties the focused box. A second press in a row, with no digit or
     ''' focus change in between, empties all nine boxes and returns focus to TextBox1.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         'Clears the text from the text box that has focus
         If clrcounter = 1 Then
             ' Reached only when the previous action was a single-box clear.
@@ -1009,7 +1009,7 @@ Public Class Cable_Abductors_Sheet
     ''' Next key. Moves focus along the fields row by row, through set, weight and reps, and wraps
     ''' from TextBox9 back to TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' trigger stops the move from cascading. Once TextBox2 takes focus, the next check would
         ' see it focused and move again. Without trigger, one tap starting on TextBox5 would run
         ' through 6, 7b, 8 and 9 and end on TextBox1.

@@ -205,7 +205,7 @@ Partial Public Class Cable_Adductors_Sheet
     '  numeric buttons click event code sections.  These start the subroutines that determine
     '  how many digits are allowed in the text boxes, which of the text boxes has the focus,
     ' and finally inserts clicked text in to string which is displayed in the text box.
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' This is the digit key handler. Each block appends the digit only if its own box has
         ' focus, so this relies on the tapped picture box not taking focus from the text box. With
         ' no box focused, the tap changes nothing. A digit tap also disarms the double-tap
@@ -285,7 +285,7 @@ Partial Public Class Cable_Adductors_Sheet
     ''' This follows the same pattern as the 1 key, using the digit 2. All ten digit keys share this
     ''' shape, so a change to the limit or the reset rule has to be made in every one of them.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -352,7 +352,7 @@ Partial Public Class Cable_Adductors_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -419,7 +419,7 @@ Partial Public Class Cable_Adductors_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -486,7 +486,7 @@ Partial Public Class Cable_Adductors_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -553,7 +553,7 @@ Partial Public Class Cable_Adductors_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -620,7 +620,7 @@ Partial Public Class Cable_Adductors_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -687,7 +687,7 @@ Partial Public Class Cable_Adductors_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -754,7 +754,7 @@ Partial Public Class Cable_Adductors_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -825,7 +825,7 @@ Partial Public Class Cable_Adductors_Sheet
     ''' On the 0 key, "1000" followed by 0 gives "10000", which is not above the limit and is kept.
     ''' Leading zeros such as "00" stay in the text while the value is 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -892,7 +892,7 @@ Partial Public Class Cable_Adductors_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This is the second clear tap in a row. clrcounter is 1 only when the previous keypad
         ' action was a clear on one box, with no digit tap and no focus change since. This block
         ' empties all nine boxes and puts focus back on TextBox1. It must stay above the per-box
@@ -1010,7 +1010,7 @@ Partial Public Class Cable_Adductors_Sheet
         clrcounter = 0
     End Sub
 
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim focuscounter As Integer = 0
 
         ' focuscounter stops the chain after one move. Once TextBox1.Focus() hands focus to

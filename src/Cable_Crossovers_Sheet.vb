@@ -169,7 +169,7 @@ Public Class Cable_Crossovers_Sheet
             cnn.Close()
         End If
     End Sub
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit tap cancels a pending clear, so the next clear tap only empties the focused
         ' box.
         clrcounter = 0
@@ -247,7 +247,7 @@ Public Class Cable_Crossovers_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If Me.TextBox1.Focused = True Then
             Me.TextBox1.Text = Me.TextBox1.Text + "2"
@@ -314,7 +314,7 @@ Public Class Cable_Crossovers_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If Me.TextBox1.Focused = True Then
             Me.TextBox1.Text = Me.TextBox1.Text + "3"
@@ -381,7 +381,7 @@ Public Class Cable_Crossovers_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If Me.TextBox1.Focused = True Then
             Me.TextBox1.Text = Me.TextBox1.Text + "4"
@@ -448,7 +448,7 @@ Public Class Cable_Crossovers_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If Me.TextBox1.Focused = True Then
             Me.TextBox1.Text = Me.TextBox1.Text + "5"
@@ -515,7 +515,7 @@ Public Class Cable_Crossovers_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If Me.TextBox1.Focused = True Then
             Me.TextBox1.Text = Me.TextBox1.Text + "6"
@@ -582,7 +582,7 @@ Public Class Cable_Crossovers_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If Me.TextBox1.Focused = True Then
             Me.TextBox1.Text = Me.TextBox1.Text + "7"
@@ -649,7 +649,7 @@ Public Class Cable_Crossovers_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If Me.TextBox1.Focused = True Then
             Me.TextBox1.Text = Me.TextBox1.Text + "8"
@@ -716,7 +716,7 @@ Public Class Cable_Crossovers_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If Me.TextBox1.Focused = True Then
             Me.TextBox1.Text = Me.TextBox1.Text + "9"
@@ -788,7 +788,7 @@ Public Class Cable_Crossovers_Sheet
     ''' "10000" + "0" gives 100000, which resets to "0". Repeated zeros from an empty box show "000"
     ''' but store 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If Me.TextBox1.Focused = True Then
             Me.TextBox1.Text = Me.TextBox1.Text + "0"
@@ -860,7 +860,7 @@ Public Class Cable_Crossovers_Sheet
     ''' Clear is a two-step action. The first tap empties the focused box and sets clrcounter to 1.
     ''' A second tap, with no digit tap or focus change in between, empties all nine boxes.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This check must run before the single-box blocks below. Those blocks set clrcounter back
         ' to 1, so if they ran first, one tap would go straight to clearing everything.
         If clrcounter = 1 Then
@@ -975,7 +975,7 @@ Public Class Cable_Crossovers_Sheet
     ''' Next button: moves focus one box forward in reading order (set, weight, reps, row by row).
     ''' It wraps from TextBox9 back to TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' flag limits each tap to one move. After Focus(), the next box reports Focused = True, so
         ' without the flag the following If blocks would fire in turn and focus would cascade
         ' through every box.

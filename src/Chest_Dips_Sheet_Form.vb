@@ -187,7 +187,7 @@ Partial Public Class Chest_Dips_Sheet
 
     '// Populates numeric textboxes''
 
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Each keypad picture box appends its digit to whichever textbox has focus. If none has
         ' focus, the click changes no text. These handlers only ever put digits in the text, so
         ' after the append it is a non-empty digit string for CDbl. A result above 10000 is
@@ -275,7 +275,7 @@ Partial Public Class Chest_Dips_Sheet
     ''' This is the same pattern as the 1 key with "2". For example, "5000" then 2 gives "50002",
     ''' which is over 10000 and becomes "2".
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -348,7 +348,7 @@ Partial Public Class Chest_Dips_Sheet
 
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -422,7 +422,7 @@ Partial Public Class Chest_Dips_Sheet
 
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -495,7 +495,7 @@ Partial Public Class Chest_Dips_Sheet
 
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -568,7 +568,7 @@ Partial Public Class Chest_Dips_Sheet
 
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -641,7 +641,7 @@ Partial Public Class Chest_Dips_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -714,7 +714,7 @@ Partial Public Class Chest_Dips_Sheet
 
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -788,7 +788,7 @@ Partial Public Class Chest_Dips_Sheet
 
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -866,7 +866,7 @@ Partial Public Class Chest_Dips_Sheet
     ''' With the 0 key, "1000" then 0 gives "10000", which is not above the limit and stays. "10000"
     ''' then 0 gives "100000", which becomes "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -947,7 +947,7 @@ Partial Public Class Chest_Dips_Sheet
     ''' block must stay above the single-box checks: if they came first, they would set clrcounter
     ''' to 1 and the clear-all would run on the very first press.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         '// clicking the clr button once clears the focused textbox.
         '// clicking the clr button twice clears all textboxes and resets all values to zero.
@@ -1070,7 +1070,7 @@ Partial Public Class Chest_Dips_Sheet
     End Sub
 
     '// Clicking the next(->) button focuses the textbox to the right each time.
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' The uniqueint flag stops after one move. Without it, moving focus from TextBox1 to
         ' TextBox2 would let the next check see TextBox2 focused and move again, so one click
         ' could walk focus through every box. The order is set, weight and reps along each row,

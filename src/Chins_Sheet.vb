@@ -188,7 +188,7 @@ Public Class Chins_Sheet
     ''' cached value. The handler depends on the tap leaving focus on that box, since it reads
     ''' Focused at the moment of the tap.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         ' Any digit cancels a pending clear-all from the clear key.
         clrcounter = 0
@@ -273,7 +273,7 @@ Public Class Chins_Sheet
 
 
     End Sub
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         clrcounter = 0
 
@@ -353,7 +353,7 @@ Public Class Chins_Sheet
     End Sub
 
 
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         clrcounter = 0
 
@@ -432,7 +432,7 @@ Public Class Chins_Sheet
 
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
 
         clrcounter = 0
 
@@ -511,7 +511,7 @@ Public Class Chins_Sheet
 
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         clrcounter = 0
 
@@ -590,7 +590,7 @@ Public Class Chins_Sheet
 
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         clrcounter = 0
 
@@ -669,7 +669,7 @@ Public Class Chins_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
 
         clrcounter = 0
 
@@ -748,7 +748,7 @@ Public Class Chins_Sheet
 
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         clrcounter = 0
 
@@ -827,7 +827,7 @@ Public Class Chins_Sheet
 
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
         clrcounter = 0
 
@@ -910,7 +910,7 @@ Public Class Chins_Sheet
     ''' Digit key 0. It follows the same rules as keys 1 to 9. Pressing it on an empty box shows "0"
     ''' and stores 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
 
         clrcounter = 0
 
@@ -995,7 +995,7 @@ Public Class Chins_Sheet
     ''' clrcounter. A second press, with no digit and no change of field in between, clears all nine
     ''' boxes and their values.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' This block runs before the per-box checks below. If TextBox1 is focused once it
         ' finishes, the TextBox1 check below also runs and sets clrcounter back to 1, so a further
@@ -1134,7 +1134,7 @@ Public Class Chins_Sheet
     ''' The Next key moves focus row by row: set, weight, then reps, and from TextBox9 back to
     ''' TextBox1. When no grid box is focused, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim i As Integer = 0
         ' The i flag limits each tap to one move. Without it, moving focus from TextBox1 to
         ' TextBox2 would let the next If see TextBox2 focused and advance again, cascading through

@@ -196,7 +196,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' being edited is still Focused here and only that box gets the digit. If no entry box has
     ''' focus, the click does nothing.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Typing a digit disarms the two-step clear, the same as a change of focus does.
         clrcounter = 0
         If TextBox1.Focused Then
@@ -281,7 +281,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' <summary>
     ''' Digit 2 key, with the same cap and mirror rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -359,7 +359,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' <summary>
     ''' Digit 3 key, with the same cap and mirror rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -437,7 +437,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' <summary>
     ''' Digit 4 key, with the same cap and mirror rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -515,7 +515,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' <summary>
     ''' Digit 5 key, with the same cap and mirror rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -593,7 +593,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' <summary>
     ''' Digit 6 key, with the same cap and mirror rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -671,7 +671,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' <summary>
     ''' Digit 7 key, with the same cap and mirror rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -749,7 +749,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' <summary>
     ''' Digit 8 key, with the same cap and mirror rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -827,7 +827,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' <summary>
     ''' Digit 9 key, with the same cap and mirror rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -906,7 +906,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' Digit 0 key, with the same cap and mirror rules. "10000" then 0 gives "100000", so the box
     ''' becomes "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -986,7 +986,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' A second press, with no digit typed and no change of focus in between, empties all nine
     ''' boxes and their mirrors.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This check has to come before the single-box checks below. Otherwise the first press
         ' would arm the counter and set off the full clear in the same click. After the full clear
         ' TextBox1 has focus, so the TextBox1 check below also runs and sets clrcounter back to 1.
@@ -1119,7 +1119,7 @@ Public Class Close_Grip_Chins_Sheet
     ''' Next-field key. Moves focus row by row: set, weight and reps of the first set, then the
     ''' second and third sets. TextBox9 wraps to TextBox1. If no entry box has focus, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim iterateByRowOrCol As Integer
         iterateByRowOrCol = 0
 

@@ -172,7 +172,7 @@ Partial Public Class Deadlifts_Sheet
 
 #Region " PictureBoxes 1-10 = Numbers 1-9,0 Clicked "
 #Region " Picture Box 1 Clicked "
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' A digit press cancels a pending clear-all, so the next clear press empties only one
         ' field.
         clrcounter = 0
@@ -255,7 +255,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " Picture Box 2 Clicked "
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -329,7 +329,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " Picture Box 3 Clicked "
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -403,7 +403,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " Picture Box 4 Clicked "
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -477,7 +477,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " Picture Box 5 Clicked "
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -551,7 +551,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " Picture Box 6 Clicked "
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -625,7 +625,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " Picture Box 7 Clicked "
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -699,7 +699,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " Picture Box 8 Clicked "
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -773,7 +773,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " Picture Box 9 Clicked "
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -847,7 +847,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " Picture Box 10 Clicked "
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -922,7 +922,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " Picture Box 12 Clicked "
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' Clear takes two presses. The first press empties only the focused box and sets
         ' clrcounter to 1. A second press, with no digit or field change in between, reaches this
         ' block and empties all nine.
@@ -1039,7 +1039,7 @@ Partial Public Class Deadlifts_Sheet
 #End Region
 
 #Region " PictureBox11_Clicked Changes Focus to next textbox so user doesn't have to manually hit target "
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Focus() moves focus at once, so without this flag the next check would see the box just
         ' focused and move on again, running around the whole ring in one press. The flag makes
         ' each press advance exactly one field.

@@ -165,7 +165,7 @@ Public Class Decline_Bench_Press_Sheet
     ''' tests a different box and at most one box holds focus, so at most one branch acts. The other
     ''' digit handlers below follow the same pattern with their own digit.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "1"
@@ -238,7 +238,7 @@ Public Class Decline_Bench_Press_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -304,7 +304,7 @@ Public Class Decline_Bench_Press_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -370,7 +370,7 @@ Public Class Decline_Bench_Press_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -436,7 +436,7 @@ Public Class Decline_Bench_Press_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -502,7 +502,7 @@ Public Class Decline_Bench_Press_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -568,7 +568,7 @@ Public Class Decline_Bench_Press_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -634,7 +634,7 @@ Public Class Decline_Bench_Press_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -700,7 +700,7 @@ Public Class Decline_Bench_Press_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -766,7 +766,7 @@ Public Class Decline_Bench_Press_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -840,7 +840,7 @@ Public Class Decline_Bench_Press_Sheet
     ''' with no digit or box change in between, empties all nine boxes and returns focus to the
     ''' set-1 number.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This must run before the single-box checks below. Those checks set clrcounter to 1, so
         ' with the order swapped every first tap would also do the full clear.
         If clrcounter = 1 Then
@@ -952,7 +952,7 @@ Public Class Decline_Bench_Press_Sheet
     ''' Next-field key. Focus cycles 1, 2, 3, 4b, 5, 6, 7b, 8, 9 and back to 1, that is, across each
     ''' row and then down.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' After focus moves, the newly focused box would match a later If and focus would move
         ' again. This flag limits each tap to one step.
         Dim textfocused As Integer = 0

@@ -198,7 +198,7 @@ Public Class Dumbbell_Bench_Press_Sheet
     ''' clicked. With no field focused, the only effect is resetting clrcounter. The handlers for
     ''' digits 2 to 0 follow the same pattern.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         clrcounter = 0
 
@@ -275,7 +275,7 @@ Public Class Dumbbell_Bench_Press_Sheet
 
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         clrcounter = 0
 
@@ -346,7 +346,7 @@ Public Class Dumbbell_Bench_Press_Sheet
 
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         clrcounter = 0
 
@@ -417,7 +417,7 @@ Public Class Dumbbell_Bench_Press_Sheet
 
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
 
         clrcounter = 0
 
@@ -488,7 +488,7 @@ Public Class Dumbbell_Bench_Press_Sheet
 
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         clrcounter = 0
 
@@ -559,7 +559,7 @@ Public Class Dumbbell_Bench_Press_Sheet
 
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         clrcounter = 0
 
@@ -630,7 +630,7 @@ Public Class Dumbbell_Bench_Press_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
 
         clrcounter = 0
 
@@ -701,7 +701,7 @@ Public Class Dumbbell_Bench_Press_Sheet
 
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         clrcounter = 0
 
@@ -772,7 +772,7 @@ Public Class Dumbbell_Bench_Press_Sheet
 
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
 
         clrcounter = 0
@@ -844,7 +844,7 @@ Public Class Dumbbell_Bench_Press_Sheet
 
     End Sub
 
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
 
         clrcounter = 0
 
@@ -919,7 +919,7 @@ Public Class Dumbbell_Bench_Press_Sheet
 
     '''''''''ERASER ICON (Single Click Textbox Clear)'''''''''''''
 
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' The eraser works on two presses. The first press clears only the focused field and sets
         ' clrcounter to 1. A second press, with no digit or focus change in between, clears all
@@ -1035,7 +1035,7 @@ Public Class Dumbbell_Bench_Press_Sheet
     End Sub
 
 
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
 
         ' The counter stops a chain reaction. After TextBox1.Focus() runs, TextBox2 reports
         ' Focused, so without this flag each following check would also fire and move focus on

@@ -148,7 +148,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
     ''' Digit key "1". The handlers for PictureBox2 to PictureBox10 repeat this pattern with their
     ''' own digit.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit press disarms the two-step clear on PictureBox12, so the next clear only
         ' empties the focused box.
         clrcounter = 0
@@ -224,7 +224,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -292,7 +292,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -358,7 +358,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -425,7 +425,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -491,7 +491,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -558,7 +558,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -625,7 +625,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -691,7 +691,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -763,7 +763,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
     ''' "05" and stores 5. On overflow the box restarts as "0", for example "9999" plus "0" gives
     ''' 99990, which becomes "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -840,7 +840,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
     ''' Two-step clear. The first tap empties the focused box; a second tap in a row empties all
     ''' nine boxes and their fields.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This branch must stay ahead of the per-box checks. Otherwise the first tap would arm the
         ' counter and wipe the grid in the same call.
         If clrcounter = 1 Then
@@ -949,7 +949,7 @@ Public Class Dumbbell_Concentration_Curls_Sheet
     ''' Next-box key. Order is TextBox1, 2, 3, 4b, 5, 6, 7b, 8, 9, then back to TextBox1: row by
     ''' row, set then weight then reps.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Without this flag, focusing TextBox2 would make the next check true and the tap would
         ' run through every box in one call. The flag limits each tap to one step.
         Dim clickedFlag As Integer

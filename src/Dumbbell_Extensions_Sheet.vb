@@ -199,7 +199,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
 
 
     'Update the value of the textbox by 1 when the 1 button is clicked
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit press ends a clr sequence, so clearing all needs two clr presses with no digit
         ' between them.
         clrcounter = 0
@@ -271,7 +271,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
     ''' <summary>
     ''' Same rules as the 1 button, with "2" as both the appended digit and the restart value.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0 'if clr button not clicked this will stay at 0
 
         If TextBox1.Focused Then
@@ -352,7 +352,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
     End Sub
 
     'Update the value of the textbox by 3 when the 3 button is clicked
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -438,7 +438,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
     'Update the value of the textbox by 4 when the 4 button is clicked
 
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -493,7 +493,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
 
     'Update the value of the textbox by 5 when the 5 button is clicked
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -544,7 +544,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
 
     'Update the value of the textbox by 6 when the 6 button is clicked
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -595,7 +595,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
 
     'Update the value of the textbox by 7 when the 7 button is clicked
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -646,7 +646,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
 
     'Update the value of the textbox by 8 when the 8 button is clicked
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -698,7 +698,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
 
     'Update the value of the textbox by 9 when the 9 button is clicked
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -750,7 +750,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
 
 
     'Update the value of the textbox by 0 when the 0 button is clicked
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -802,7 +802,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
     End Sub
 
     'Clear textboxes when clr button was clicked
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
 
         ' clrcounter is 1 only when the previous action was a clr press. A digit press or a box
@@ -949,7 +949,7 @@ Partial Public Class Dumbbell_Extensions_Sheet
 
     'When next button is hit set focus to next textbox.
 
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim check As Integer = 0 ' this variable rechecks if textbox has focus. 
         ' check lets only the first matching block run. Focus moves at once, so without it the box
         ' just focused would pass its own test below and focus would keep moving. One press would

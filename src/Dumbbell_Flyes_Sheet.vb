@@ -154,7 +154,7 @@ Public Class Dumbbell_Flyes_Sheet
     ''' box's textboxNValue field. Save reads those fields, not the box text, so any code that
     ''' changes a box's text must update the matching field as well.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
 
         If (TextBox1.Focused = True) Then
@@ -232,7 +232,7 @@ Public Class Dumbbell_Flyes_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
 
         If (TextBox1.Focused = True) Then
@@ -302,7 +302,7 @@ Public Class Dumbbell_Flyes_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -371,7 +371,7 @@ Public Class Dumbbell_Flyes_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -440,7 +440,7 @@ Public Class Dumbbell_Flyes_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
 
         If (TextBox1.Focused = True) Then
@@ -510,7 +510,7 @@ Public Class Dumbbell_Flyes_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
 
         If (TextBox1.Focused = True) Then
@@ -581,7 +581,7 @@ Public Class Dumbbell_Flyes_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
 
         If (TextBox1.Focused = True) Then
@@ -651,7 +651,7 @@ Public Class Dumbbell_Flyes_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
 
         If (TextBox1.Focused = True) Then
@@ -721,7 +721,7 @@ Public Class Dumbbell_Flyes_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
 
         If (TextBox1.Focused = True) Then
@@ -791,7 +791,7 @@ Public Class Dumbbell_Flyes_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
 
         If (TextBox1.Focused = True) Then
@@ -868,7 +868,7 @@ Public Class Dumbbell_Flyes_Sheet
     ''' 1. A second tap, with no digit or focus change in between, empties all nine boxes and fields
     ''' and moves the focus to the first box.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' This block runs before the per-box checks. If TextBox1 takes the focus here, the
         ' TextBox1 check below also runs in the same tap and sets clrcounter back to 1. A further
@@ -985,7 +985,7 @@ Public Class Dumbbell_Flyes_Sheet
     ''' then the third, and from the last box back to the first. If no box has the focus, nothing
     ''' moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Without this flag the checks would cascade. After TextBox1.Focus(), TextBox2.Focused is
         ' already true, so the next check would move on again, and one tap would run through every
         ' box.

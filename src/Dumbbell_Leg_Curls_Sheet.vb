@@ -154,7 +154,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' focus the press does nothing. Every digit press sets clrcounter to 0, so the next clear
     ''' press empties one box only.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click 'takes number entered into nmbrbuttonpad and adds it to focused textbox
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick 'takes number entered into nmbrbuttonpad and adds it to focused textbox
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "1" 'count up in textbox1
@@ -238,7 +238,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 2, with the same focus and 10000 rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click 'takes number entered into nmbrbuttonpad and adds it to focused textbox
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick 'takes number entered into nmbrbuttonpad and adds it to focused textbox
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "2" 'count up in textbox1
@@ -315,7 +315,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 3, with the same focus and 10000 rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click 'takes number entered into nmbrbuttonpad and adds it to focused textbox
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick 'takes number entered into nmbrbuttonpad and adds it to focused textbox
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "3" 'count up in textbox1
@@ -393,7 +393,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 4, with the same focus and 10000 rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click 'takes number entered into nmbrbuttonpad and adds it to focused textbox
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick 'takes number entered into nmbrbuttonpad and adds it to focused textbox
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4" 'count up in textbox1
@@ -471,7 +471,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 5, with the same focus and 10000 rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click 'takes number entered into nmbrbuttonpad and adds it to focused textbox
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick 'takes number entered into nmbrbuttonpad and adds it to focused textbox
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5" 'count up in textbox1
@@ -549,7 +549,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 6, with the same focus and 10000 rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click 'takes number entered into nmbrbuttonpad and adds it to focused textbox
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick 'takes number entered into nmbrbuttonpad and adds it to focused textbox
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6" 'count up in textbox1
@@ -627,7 +627,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 7, with the same focus and 10000 rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click 'takes number entered into nmbrbuttonpad and adds it to focused textbox
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick 'takes number entered into nmbrbuttonpad and adds it to focused textbox
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7" 'count up in textbox1
@@ -705,7 +705,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 8, with the same focus and 10000 rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click 'takes number entered into nmbrbuttonpad and adds it to focused textbox
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick 'takes number entered into nmbrbuttonpad and adds it to focused textbox
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8" 'count up in textbox1
@@ -783,7 +783,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 9, with the same focus and 10000 rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click 'takes number entered into nmbrbuttonpad and adds it to focused textbox
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick 'takes number entered into nmbrbuttonpad and adds it to focused textbox
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -862,7 +862,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 0. A box that goes over 10000 restarts at "0", so its value becomes 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click 'takes number entered into nmbrbuttonpad and adds it to focused textbox
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick 'takes number entered into nmbrbuttonpad and adds it to focused textbox
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -943,7 +943,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' second press in a row, with no digit and no focus change in between, empties all nine boxes
     ''' and puts focus back on TextBox1.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click 'when clear button is clicked clears field
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick 'when clear button is clicked clears field
         ' The all-clear check runs before the single-box clear that sets clrcounter to 1, so one
         ' press alone can never empty every box.
         If clrcounter = 1 Then
@@ -1053,7 +1053,7 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
     ''' This moves focus to the next box. It depends on a PictureBox click not taking focus away
     ''' from the text box that has it.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click 'allows user to move from text box to text box
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick 'allows user to move from text box to text box
         Dim datafilledflag As Integer = 0
         ' Each move sets datafilledflag so the later checks in this click are skipped. Without it,
         ' focusing TextBox2 would make the next check true, and focus would run through every box

@@ -199,7 +199,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' example, "1000" then 1 gives "10001", so the box becomes "1", while "1000" then 0 gives
     ''' "10000", which is kept. A box filled this way therefore never holds more than 10000.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' A digit tap breaks a clear-clear sequence, so the next clear tap empties only one box
         ' again.
         clrcounter = 0
@@ -283,7 +283,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 2, with the same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -362,7 +362,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 3, with the same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -441,7 +441,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 4, with the same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -520,7 +520,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 5, with the same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -599,7 +599,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 6, with the same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -678,7 +678,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 7, with the same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -757,7 +757,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 8, with the same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -836,7 +836,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' <summary>
     ''' Keypad digit 9, with the same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -916,7 +916,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' Keypad digit 0, with the same rules as digit 1. After a reset the box shows "0": for
     ''' example, "1001" then 0 gives "10010", which becomes "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -996,7 +996,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' Clear key. The first tap empties the focused box and sets clrcounter. A second tap in a row
     ''' empties all nine boxes and moves focus back to TextBox1.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' The full clear has to run before the single-box block below, because that block sets
         ' clrcounter to 1.
         If clrcounter = 1 Then
@@ -1117,7 +1117,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' Next key. It moves focus one box along, row by row, and wraps from TextBox9 back to
     ''' TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Once a box has been moved to, the later checks can see it as focused. This flag limits
         ' each tap to one move instead of running down the whole chain.
         Dim focusset As Integer = 0

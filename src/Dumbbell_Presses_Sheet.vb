@@ -162,7 +162,7 @@ Public Class Dumbbell_Presses_Sheet
     Dim textbox8Value As Integer
     Dim textbox9Value As Integer
 
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         ' Each digit handler tests all nine boxes but acts only on the focused one. This relies on
         ' the text box keeping focus while a PictureBox is clicked. Resetting clrcounter above
@@ -238,7 +238,7 @@ Public Class Dumbbell_Presses_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -305,7 +305,7 @@ Public Class Dumbbell_Presses_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -372,7 +372,7 @@ Public Class Dumbbell_Presses_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -439,7 +439,7 @@ Public Class Dumbbell_Presses_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -506,7 +506,7 @@ Public Class Dumbbell_Presses_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -574,7 +574,7 @@ Public Class Dumbbell_Presses_Sheet
     End Sub
 
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -641,7 +641,7 @@ Public Class Dumbbell_Presses_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -708,7 +708,7 @@ Public Class Dumbbell_Presses_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -779,7 +779,7 @@ Public Class Dumbbell_Presses_Sheet
     ''' Enters 0 under the same 10000 limit. Leading zeros pass into the Integer harmlessly: "0"
     ''' then "5" gives "05", stored as 5.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -849,7 +849,7 @@ Public Class Dumbbell_Presses_Sheet
     ''' <summary>
     ''' Clear key. It empties the focused box and resets its stored value to 0.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' Clear works in two stages. The first press, below, empties only the focused box and sets
         ' clrcounter to 1. A second press with no digit press or focus change in between finds
         ' clrcounter still 1, empties all nine boxes and sends focus back to the set box of row
@@ -972,7 +972,7 @@ Public Class Dumbbell_Presses_Sheet
     ''' <summary>
     ''' Next-field key. It moves focus one box forward in the grid.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
 
         ' doit lets only one move happen per click. Without it, a box that has just received focus
         ' could match a later check in this handler, and focus would run on past it.

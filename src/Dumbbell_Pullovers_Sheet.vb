@@ -194,7 +194,7 @@ Public Class Dumbbell_Pullovers_Sheet
     ''' Only one box can hold focus, so at most one branch runs. Resetting clrcounter means a digit
     ''' between two clear presses stops the second press from clearing the whole form.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "1"
@@ -267,7 +267,7 @@ Public Class Dumbbell_Pullovers_Sheet
     ''' <summary>
     ''' Same handling as the 1 key, appending 2; the 3 to 9 keys below follow the same pattern.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -333,7 +333,7 @@ Public Class Dumbbell_Pullovers_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -399,7 +399,7 @@ Public Class Dumbbell_Pullovers_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -465,7 +465,7 @@ Public Class Dumbbell_Pullovers_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -531,7 +531,7 @@ Public Class Dumbbell_Pullovers_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -597,7 +597,7 @@ Public Class Dumbbell_Pullovers_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -663,7 +663,7 @@ Public Class Dumbbell_Pullovers_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -729,7 +729,7 @@ Public Class Dumbbell_Pullovers_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -799,7 +799,7 @@ Public Class Dumbbell_Pullovers_Sheet
     ''' The zero key keeps the same limit. "1000" then 0 gives "10000", which is kept because the
     ''' test is strictly greater than 10000. "10000" then 0 becomes "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -865,7 +865,7 @@ Public Class Dumbbell_Pullovers_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' The clear key needs two presses in a row to wipe the whole form. The first press clears
         ' only the focused box and sets clrcounter to 1. A second press with no digit key or focus
         ' change in between clears all nine. This test runs before the single-box tests so that a
@@ -976,7 +976,7 @@ Public Class Dumbbell_Pullovers_Sheet
         clrcounter = 0
     End Sub
 #End Region
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Without this flag the checks would cascade. Once TextBox2 takes focus, the TextBox2 test
         ' below is also true and moves focus on again. A press on TextBox1 would then run through
         ' all nine boxes and end back on TextBox1. The flag allows exactly one move per press.

@@ -181,7 +181,7 @@ Public Class Dumbbell_Shrugs_Sheet
     End Sub
 
     'picture handlers 
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Digit key "1". A digit press cancels a pending clear-all.
         clrcounter = 0
         ' Each check below writes into one box, and at most one box has focus. If no box has
@@ -261,7 +261,7 @@ Public Class Dumbbell_Shrugs_Sheet
     ''' Digit keys 2 to 9 and 0 repeat the digit-1 handler with their own digit. The cap and reset
     ''' rules are the same.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -328,7 +328,7 @@ Public Class Dumbbell_Shrugs_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -394,7 +394,7 @@ Public Class Dumbbell_Shrugs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -460,7 +460,7 @@ Public Class Dumbbell_Shrugs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -526,7 +526,7 @@ Public Class Dumbbell_Shrugs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -592,7 +592,7 @@ Public Class Dumbbell_Shrugs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -658,7 +658,7 @@ Public Class Dumbbell_Shrugs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -724,7 +724,7 @@ Public Class Dumbbell_Shrugs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -794,7 +794,7 @@ Public Class Dumbbell_Shrugs_Sheet
     ''' Zero key. "1000" then 0 gives "10000", which is not above the cap, so 10000 is the largest
     ''' value a box can hold. Pressing 0 again gives "100000", which resets the box to "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -862,7 +862,7 @@ Public Class Dumbbell_Shrugs_Sheet
     End Sub
 
     'clear command
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' The clear-all check must come before the single-box checks below. Those checks set
         ' clrcounter to 1, so putting this check after them would wipe every box on the first
         ' press.
@@ -971,7 +971,7 @@ Public Class Dumbbell_Shrugs_Sheet
     End Sub
 
     'cursor event
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Next-field key. Order follows the grid row by row: set, weight and reps for set 1, then
         ' set 2, then set 3.
         Dim first As Integer

@@ -185,7 +185,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Digit 1 key.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit press cancels a pending full clear. Only Clear followed directly by Clear
         ' wipes every field.
         clrcounter = 0
@@ -265,7 +265,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' Digit 2 key. Same rules as digit 1: append, restart with "2" when over 10000, and cancel a
     ''' pending full clear.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -335,7 +335,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Digit 3 key. Same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -406,7 +406,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Digit 4 key. Same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -476,7 +476,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Digit 5 key. Same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -546,7 +546,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Digit 6 key. Same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -616,7 +616,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Digit 7 key. Same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -687,7 +687,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Digit 8 key. Same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -757,7 +757,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Digit 9 key. Same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -827,7 +827,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Digit 0 key. Same rules as digit 1.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -899,7 +899,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Clear key.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' A first Clear press empties only the focused field and sets clrcounter to 1. A second
         ' Clear press, with no digit key or focus change in between, empties all nine fields. This
         ' block must stay above the per-field blocks, because those blocks set clrcounter to 1
@@ -1021,7 +1021,7 @@ Partial Public Class Dumbbell_Squats_Sheet
     ''' <summary>
     ''' Moves focus to the next field in the order 1, 2, 3, 4b, 5, 6, 7b, 8, 9 and then back to 1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
 
         Dim tracker As Integer = 0
 

@@ -199,7 +199,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' Digit key 1. Only the focused box changes; at most one of these checks matches because only
     ''' one control holds focus at a time.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' A digit press cancels a pending second-stage clear, so the next clear only empties the
         ' focused box.
         clrcounter = 0
@@ -276,7 +276,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' <summary>
     ''' Digit key 2, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -346,7 +346,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' <summary>
     ''' Digit key 3, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -416,7 +416,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' <summary>
     ''' Digit key 4, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -486,7 +486,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' <summary>
     ''' Digit key 5, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -556,7 +556,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' <summary>
     ''' Digit key 6, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -626,7 +626,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' <summary>
     ''' Digit key 7, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -696,7 +696,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' <summary>
     ''' Digit key 8, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -766,7 +766,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' <summary>
     ''' Digit key 9, with the same rules as PictureBox1_Clicked.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -837,7 +837,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' Zero key, with the same cap and reset rules as the other digits. A zero typed first shows in
     ''' the box but adds nothing to the stored value.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -907,7 +907,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' <summary>
     ''' Clear key handler; see the two-stage rule below.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' The clear key works in two stages. The first press empties only the focused box and sets
         ' clrcounter to 1. A second press, with no digit or focus change in between, finds
         ' clrcounter = 1 and empties all nine boxes. Any digit key or GotFocus puts clrcounter
@@ -1029,7 +1029,7 @@ Public Class Dumbbell_Wrist_Curls_Sheet
     ''' <summary>
     ''' Next-field key handler. Moves focus one box forward through the grid.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' donewithflag limits each press to one move. Without it, once TextBox1 hands focus to
         ' TextBox2, the next check would see TextBox2 focused and move on again, cascading down
         ' several fields in one press.

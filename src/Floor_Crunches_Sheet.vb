@@ -180,7 +180,7 @@ Partial Public Class Floor_Crunches_Sheet
     ''' can have focus, so at most one branch runs. If no box has focus, the press does nothing.
     ''' Pressing any digit also disarms the clear-all state.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "1"
@@ -253,7 +253,7 @@ Partial Public Class Floor_Crunches_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -320,7 +320,7 @@ Partial Public Class Floor_Crunches_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -387,7 +387,7 @@ Partial Public Class Floor_Crunches_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -454,7 +454,7 @@ Partial Public Class Floor_Crunches_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -521,7 +521,7 @@ Partial Public Class Floor_Crunches_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -588,7 +588,7 @@ Partial Public Class Floor_Crunches_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -655,7 +655,7 @@ Partial Public Class Floor_Crunches_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -722,7 +722,7 @@ Partial Public Class Floor_Crunches_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -794,7 +794,7 @@ Partial Public Class Floor_Crunches_Sheet
     ''' restarts at "0". Leading zeros stay in the text. For example, "0" then 5 shows "05", while
     ''' the cached value is 5.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -866,7 +866,7 @@ Partial Public Class Floor_Crunches_Sheet
     ''' in a row, with no digit and no focus change in between, empties all nine boxes and sends
     ''' focus to TextBox1. The cached values go to 0, so a cleared box saves as 0.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         If clrcounter = 1 Then
             TextBox1.Text = ""
             textbox1Value = 0
@@ -984,7 +984,7 @@ Partial Public Class Floor_Crunches_Sheet
     ''' the box just focused would pass the next If and move again. focusflag stops that, so one
     ''' press moves exactly one box.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim focusflag As Integer = 0
         If TextBox1.Focused = True And focusflag = 0 Then
             TextBox2.Focus()

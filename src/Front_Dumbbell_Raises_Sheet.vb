@@ -230,7 +230,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' stored value, which is what Save reads. It also resets clrcounter, so a following clear tap
     ''' empties only the focused box.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         'set clrcounter to zero
         clrcounter = 0
         ' Only the focused box takes the digit. The handler relies on the tapped picture leaving
@@ -345,7 +345,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' Digit 2 key. Same append, 10000 rollover and store as the digit 1 key, with "2" as the
     ''' restart value. For example, "9999" then 2 gives "99992", so the box restarts at "2".
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         'set clrcounter to zero
         clrcounter = 0
@@ -449,7 +449,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit 3 key. Same rules as the digit 1 key, with "3" as the restart value.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         'set clrcounter to zero
         clrcounter = 0
@@ -550,7 +550,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit 4 key. Same rules as the digit 1 key, with "4" as the restart value.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         'set clrcounter to zero
         clrcounter = 0
         If (TextBox1.Focused) Then
@@ -649,7 +649,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit 5 key. Same rules as the digit 1 key, with "5" as the restart value.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         'set clrcounter to zero
         clrcounter = 0
@@ -750,7 +750,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' Digit 6 key. Same append, rollover and store as the digit 1 key, with "6" as the restart
     ''' value.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -834,7 +834,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit 7 key. Same rules as the digit 1 key, with "7" as the restart value.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -927,7 +927,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit 8 key. Same rules as the digit 1 key, with "8" as the restart value.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -1031,7 +1031,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' Digit 9 key. Same rules as the digit 1 key, with "9" as the restart value. For example,
     ''' "1000" then 9 gives "10009", so the box restarts at "9".
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused) Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -1128,7 +1128,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' Digit 0 key. Same append, 10000 rollover and store as the other digit keys, with "0" as the
     ''' restart value.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
 
         If (TextBox1.Focused) Then
@@ -1237,7 +1237,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' 0, so the next clear again affects one box only. With no box focused and clrcounter at 0, a
     ''' tap does nothing.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         'to clear the entry in a textbox my user must click on the clear button twice and have the last text field they clicked on having focus()
 
         If (clrcounter = 1) Then
@@ -1455,7 +1455,7 @@ Public Class Front_Dumbbell_Raises_Sheet
     ''' then the next row. The order is 1, 2, 3, 4b, 5, 6, 7b, 8, 9, and 9 wraps back to 1. If no
     ''' text box has focus, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
 
         ' Each Focus() call below changes which box reports Focused. The checks that follow would
         ' then see the box just focused and move forward again. Without this flag, one tap from

@@ -151,7 +151,7 @@ Public Class Good_Mornings_Sheet
     ''' the Focused checks find the field the user was in. Only one box can be focused, so one field
     ''' changes per press. Any digit press cancels a pending clear-all.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "1"
@@ -226,7 +226,7 @@ Public Class Good_Mornings_Sheet
     ''' Same steps as the 1 key with digit 2. The digit keys through PictureBox9 differ only in the
     ''' digit they append.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -292,7 +292,7 @@ Public Class Good_Mornings_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -358,7 +358,7 @@ Public Class Good_Mornings_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -424,7 +424,7 @@ Public Class Good_Mornings_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -490,7 +490,7 @@ Public Class Good_Mornings_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -557,7 +557,7 @@ Public Class Good_Mornings_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -623,7 +623,7 @@ Public Class Good_Mornings_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -689,7 +689,7 @@ Public Class Good_Mornings_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -758,7 +758,7 @@ Public Class Good_Mornings_Sheet
     ''' <summary>
     ''' Zero key. Leading zeros stay in the text, so "0" then "0" gives "00", but they convert to 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -831,7 +831,7 @@ Public Class Good_Mornings_Sheet
     ''' to TextBox1. The all-fields block must stay above the per-field checks, or a single press
     ''' would set the flag and then act on it at once.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         If clrcounter = 1 Then
             TextBox1.Text = ""
             textbox1Value = 0
@@ -938,7 +938,7 @@ Public Class Good_Mornings_Sheet
     ''' Next-field key. It steps row by row through the nine fields and wraps from TextBox9 to
     ''' TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Focus() moves focus at once, so without x each later check would see the newly focused
         ' box and move again. One press would then walk on through TextBox9 and always end back at
         ' TextBox1.

@@ -166,7 +166,7 @@ Partial Public Class Hammer_Curls_Sheet
     ''' but at most one box holds focus, so at most one box receives the digit. With no box focused
     ''' the press does nothing.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "1"
@@ -239,7 +239,7 @@ Partial Public Class Hammer_Curls_Sheet
             Me.textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -305,7 +305,7 @@ Partial Public Class Hammer_Curls_Sheet
             Me.textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -371,7 +371,7 @@ Partial Public Class Hammer_Curls_Sheet
             Me.textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -437,7 +437,7 @@ Partial Public Class Hammer_Curls_Sheet
             Me.textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -503,7 +503,7 @@ Partial Public Class Hammer_Curls_Sheet
             Me.textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -569,7 +569,7 @@ Partial Public Class Hammer_Curls_Sheet
             Me.textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -635,7 +635,7 @@ Partial Public Class Hammer_Curls_Sheet
             Me.textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -701,7 +701,7 @@ Partial Public Class Hammer_Curls_Sheet
             Me.textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -771,7 +771,7 @@ Partial Public Class Hammer_Curls_Sheet
     ''' <summary>
     ''' Digit 0. A box restarted here holds "0" with value 0, which saves the same as an empty box.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -841,7 +841,7 @@ Partial Public Class Hammer_Curls_Sheet
     ''' <summary>
     ''' Clear key. One press clears the focused box; a second press in a row clears the whole sheet.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' This clear-all test must come before the per-box tests below, because those set
         ' clrcounter to 1. In the other order a single press would empty the focused box and then
@@ -952,7 +952,7 @@ Partial Public Class Hammer_Curls_Sheet
     ''' Next key. It moves focus one box along the grid, row by row, and TextBox9 wraps back to
     ''' TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' flag stops a cascade. Once a box takes focus, the later If tests would see that box as
         ' focused and move on again, so without flag one press would walk focus through every box.
         ' The flag also lets TextBox9 wrap to TextBox1 only when TextBox9 held focus at the start.

@@ -195,7 +195,7 @@ Partial Public Class Hyperextensions_Sheet
     ''' picture box must leave focus in the text box, or the press changes nothing. Any digit press
     ''' also disarms the clear-all step of the clear key.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "1"
@@ -269,7 +269,7 @@ Partial Public Class Hyperextensions_Sheet
     ''' <summary>
     ''' Keys 2 to 9 and 0 follow the same rules as key 1, each appending its own digit.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -335,7 +335,7 @@ Partial Public Class Hyperextensions_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -401,7 +401,7 @@ Partial Public Class Hyperextensions_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -467,7 +467,7 @@ Partial Public Class Hyperextensions_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -533,7 +533,7 @@ Partial Public Class Hyperextensions_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -599,7 +599,7 @@ Partial Public Class Hyperextensions_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -665,7 +665,7 @@ Partial Public Class Hyperextensions_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -731,7 +731,7 @@ Partial Public Class Hyperextensions_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -797,7 +797,7 @@ Partial Public Class Hyperextensions_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             ' Leading zeros stay in the text: "0" followed by 5 shows "05" while the stored value
@@ -871,7 +871,7 @@ Partial Public Class Hyperextensions_Sheet
     ''' Clear key. The first press clears only the focused box and sets clrcounter to 1. A second
     ''' press clears all nine boxes, as long as no digit key or focus change came in between.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         If clrcounter = 1 Then
             TextBox1.Text = ""
             textbox1Value = 0
@@ -982,7 +982,7 @@ Partial Public Class Hyperextensions_Sheet
     ''' Next key. Focus runs across each row (Set, Weight, Reps), then down to the next row. If no
     ''' box is focused, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim i As Integer = 0
         ' Only one step per press. Once TextBox2 takes focus, the next check would see it focused
         ' and move on again. The i flag stops the chain after the first move.

@@ -179,7 +179,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' <summary>
     ''' Digit 1 key. Appends to the focused field, under the 10000 limit.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         ' A PictureBox cannot take focus, so the text box the user last selected keeps it when a
         ' key image is tapped. If no text box has focus, the tap changes nothing.
@@ -256,7 +256,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' <summary>
     ''' Digit 2 key, same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -326,7 +326,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' <summary>
     ''' Digit 3 key, same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -396,7 +396,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' <summary>
     ''' Digit 4 key, same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -466,7 +466,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' <summary>
     ''' Digit 5 key, same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -536,7 +536,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' <summary>
     ''' Digit 6 key, same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -606,7 +606,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' <summary>
     ''' Digit 7 key, same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -676,7 +676,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' <summary>
     ''' Digit 8 key, same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -746,7 +746,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' <summary>
     ''' Digit 9 key, same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -817,7 +817,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' Digit 0 key. On an empty field it gives "0", and further zeros still store 0 until another
     ''' digit follows.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -887,7 +887,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' <summary>
     ''' Clear key. One tap clears the focused field, and two taps in a row clear the sheet.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' A second Clear tap in a row clears all nine fields. Any digit tap or focus change in
         ' between resets clrcounter to 0, so the next Clear only clears the focused field.
         If clrcounter = 1 Then
@@ -1008,7 +1008,7 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
     ''' Next key. Steps through the fields row by row (set, weight, reps) and wraps from the last
     ''' reps field back to the first set field.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Each Focus call below moves focus at once, so a later check would see the newly focused
         ' box and move on again. The done flag stops after one step, so one tap advances exactly
         ' one field.

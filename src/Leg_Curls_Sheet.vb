@@ -185,7 +185,7 @@ Public Class Leg_Curls_Sheet
             cn.Close()
         End If
     End Sub
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit tap cancels a pending clear-all, so the two Clear taps must come back to back.
         clrcounter = 0
         ' A digit key changes only the box that has the focus when the key image is tapped. If no
@@ -261,7 +261,7 @@ Public Class Leg_Curls_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & 2
@@ -327,7 +327,7 @@ Public Class Leg_Curls_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & 3
@@ -393,7 +393,7 @@ Public Class Leg_Curls_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & 4
@@ -459,7 +459,7 @@ Public Class Leg_Curls_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & 5
@@ -525,7 +525,7 @@ Public Class Leg_Curls_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & 6
@@ -591,7 +591,7 @@ Public Class Leg_Curls_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & 7
@@ -657,7 +657,7 @@ Public Class Leg_Curls_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & 8
@@ -723,7 +723,7 @@ Public Class Leg_Curls_Sheet
             textbox9Value = CType(TextBox9.Text, Integer)
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & 9
@@ -792,7 +792,7 @@ Public Class Leg_Curls_Sheet
     ''' <summary>
     ''' The 0 key works like the others. A box showing "0" followed by 5 reads "05" and stores 5.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & 0
@@ -859,7 +859,7 @@ Public Class Leg_Curls_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' A second Clear tap with no digit tap and no focus change in between empties all nine
         ' boxes. Digit taps and GotFocus reset clrcounter to 0, so a single Clear tap only empties
         ' the focused box.
@@ -967,7 +967,7 @@ Public Class Leg_Curls_Sheet
     Private Sub TextBox9_focused(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox9.GotFocus
         clrcounter = 0
     End Sub
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' c stops the chain after the first move. Without it, focusing TextBox2 would make the
         ' next check true in the same tap, and focus would walk on through every box.
         Dim c As Integer = 0

@@ -172,7 +172,7 @@ Partial Public Class Leg_Press_Sheet
     ''' can be focused at a time, so at most one branch below runs. With no box focused, the click
     ''' only resets clrcounter.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' A digit press cancels a pending clear of all boxes.
         clrcounter = 0
 
@@ -250,7 +250,7 @@ Partial Public Class Leg_Press_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, but appends 2, and past the cap the box restarts at "2".
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -322,7 +322,7 @@ Partial Public Class Leg_Press_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, but appends 3, and past the cap the box restarts at "3".
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -395,7 +395,7 @@ Partial Public Class Leg_Press_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, but appends 4, and past the cap the box restarts at "4".
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -467,7 +467,7 @@ Partial Public Class Leg_Press_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, but appends 5, and past the cap the box restarts at "5".
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -541,7 +541,7 @@ Partial Public Class Leg_Press_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, but appends 6, and past the cap the box restarts at "6".
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -613,7 +613,7 @@ Partial Public Class Leg_Press_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, but appends 7, and past the cap the box restarts at "7".
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -685,7 +685,7 @@ Partial Public Class Leg_Press_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, but appends 8, and past the cap the box restarts at "8".
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -757,7 +757,7 @@ Partial Public Class Leg_Press_Sheet
     ''' <summary>
     ''' Same as the digit 1 handler, but appends 9, and past the cap the box restarts at "9".
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -829,7 +829,7 @@ Partial Public Class Leg_Press_Sheet
     ''' <summary>
     ''' Digit 0. Pressed on an empty box it gives "0" and a value of 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -907,7 +907,7 @@ Partial Public Class Leg_Press_Sheet
     ''' second press, with no digit press or focus change in between, empties all nine boxes and
     ''' zeroes their values.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This all-clear block must run before the single-box checks below. Those checks set
         ' clrcounter to 1, so running them first would make a single press clear everything.
         If clrcounter = 1 Then
@@ -1026,7 +1026,7 @@ Partial Public Class Leg_Press_Sheet
     ''' The next button moves focus one box along the order 1, 2, 3, 4b, 5, 6, 7b, 8, 9, which is
     ''' set, weight, reps row by row. From TextBox9 it wraps back to TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Tracker stops a cascade. After TextBox2.Focus(), the TextBox2 check below would see
         ' TextBox2 focused and move on again, and so on down the chain. Once Tracker is 1, each
         ' click moves focus exactly one box.

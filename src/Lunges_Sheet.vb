@@ -160,7 +160,7 @@ Public Class Lunges_Sheet
     ''' Key 1. Appends the digit to whichever box has focus, which relies on a tap on the picture
     ''' leaving focus in the text box. Only one box can be focused, so at most one block runs.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' A digit press cancels a pending clear-all.
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -235,7 +235,7 @@ Public Class Lunges_Sheet
     ''' <summary>
     ''' Same as key 1 but appends 2. On overflow the box restarts at "2".
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -305,7 +305,7 @@ Public Class Lunges_Sheet
     ''' <summary>
     ''' Same as key 1 but appends 3. On overflow the box restarts at "3".
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -375,7 +375,7 @@ Public Class Lunges_Sheet
     ''' <summary>
     ''' Same as key 1 but appends 4. On overflow the box restarts at "4".
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -445,7 +445,7 @@ Public Class Lunges_Sheet
     ''' <summary>
     ''' Same as key 1 but appends 5. On overflow the box restarts at "5".
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -515,7 +515,7 @@ Public Class Lunges_Sheet
     ''' <summary>
     ''' Same as key 1 but appends 6. On overflow the box restarts at "6".
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -585,7 +585,7 @@ Public Class Lunges_Sheet
     ''' <summary>
     ''' Same as key 1 but appends 7. On overflow the box restarts at "7".
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -655,7 +655,7 @@ Public Class Lunges_Sheet
     ''' <summary>
     ''' Same as key 1 but appends 8. On overflow the box restarts at "8".
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -725,7 +725,7 @@ Public Class Lunges_Sheet
     ''' <summary>
     ''' Same as key 1 but appends 9. "9999" then 9 gives "99999", so the box restarts at "9".
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -795,7 +795,7 @@ Public Class Lunges_Sheet
     ''' <summary>
     ''' Key 0. An overflow leaves the box at "0": "5000" then 0 gives "50000", which becomes "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -866,7 +866,7 @@ Public Class Lunges_Sheet
     ''' Clear key. A first press empties the focused box. A second press in a row, with no digit or
     ''' focus change between, empties all nine and returns to set 1's Set box.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This check must run before the per-box blocks below. Those blocks set clrcounter to 1,
         ' so with the order swapped a single press would clear everything.
         If clrcounter = 1 Then
@@ -984,7 +984,7 @@ Public Class Lunges_Sheet
     ''' Next key. Moves focus row by row through Set, Weight and Reps, and wraps from the last Reps
     ''' box back to TextBox1. Does nothing when no box has focus.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Without this flag, the next If would see the box that just took focus and move on again,
         ' running through every box in one press.
         Dim focuscounter As Integer = 0

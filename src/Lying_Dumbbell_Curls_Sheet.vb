@@ -161,7 +161,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' Digit 1 key. It appends to whichever box has focus; at most one box can be focused, so at
     ''' most one branch runs. If no box has focus, the tap only resets clrcounter.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         ' Any digit entry cancels a pending second clear tap.
         clrcounter = 0
@@ -256,7 +256,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' <summary>
     ''' Digit 2 key, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text &= "2"
@@ -344,7 +344,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' <summary>
     ''' Digit 3 key, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text &= "3"
@@ -432,7 +432,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' <summary>
     ''' Digit 4 key, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text &= "4"
@@ -520,7 +520,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' <summary>
     ''' Digit 5 key, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text &= "5"
@@ -608,7 +608,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' <summary>
     ''' Digit 6 key, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text &= "6"
@@ -696,7 +696,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' <summary>
     ''' Digit 7 key, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text &= "7"
@@ -784,7 +784,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' <summary>
     ''' Digit 8 key, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text &= "8"
@@ -872,7 +872,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' <summary>
     ''' Digit 9 key, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text &= "9"
@@ -960,7 +960,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' <summary>
     ''' Digit 0 key. It follows the 1 key's rules, but its reset value is "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text &= "0"
@@ -1049,7 +1049,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
 
 
     'Procedure to clear the input block when TextBox is selected by user
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' A second clear tap in a row wipes the whole sheet. clrcounter is 1 only if the last pad
         ' action was a clear that found a focused box. Any digit tap or focus change in between
         ' sets it back to 0, so the next tap clears just one box again.
@@ -1170,7 +1170,7 @@ Public Class Lying_Dumbbell_Curls_Sheet
     ''' <summary>
     ''' Next-field key. It moves focus to the following box in entry order.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' tabstop stops the checks from cascading. Once TextBox1.Focus() moves focus to TextBox2,
         ' the next check would see TextBox2 focused and move on again. With the guard, one tap
         ' moves exactly one box.

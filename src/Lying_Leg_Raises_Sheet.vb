@@ -168,7 +168,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' Digit key 1. Appends the digit to whichever box has focus. Picture boxes do not take focus,
     ''' so the text box keeps it while the key is tapped. At most one block below matches.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         clrcounter = 0
 
@@ -229,7 +229,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit key 2, same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         clrcounter = 0
 
@@ -284,7 +284,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit key 3, same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -338,7 +338,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit key 4, same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -392,7 +392,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit key 5, same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -447,7 +447,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit key 6, same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -502,7 +502,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit key 7, same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -556,7 +556,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit key 8, same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -610,7 +610,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit key 9, same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -665,7 +665,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' Digit key 0, same rules as key 1. On an empty box it gives "0". When the cap is passed the
     ''' box restarts as "0", for example "10000" then 0 gives "100000", which becomes "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -722,7 +722,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' Clear key. A first tap empties only the focused box and arms clrcounter. A second tap in a
     ''' row, with no digit or focus change between, empties all nine.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' This check must come before the per-box blocks below. Those blocks set clrcounter to 1,
         ' so if they ran first a single tap would clear every box.
@@ -856,7 +856,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' Next key. Moves focus along set, weight and reps of row one, then rows two and three, and
     ''' wraps from the last reps box back to the first set box. Nothing happens if no box has focus.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
 
         ' Allows only one move per tap. Each Focus call changes which box the later checks see.
         ' Without the flag, a tap in TextBox1 would step through every box and end on TextBox1

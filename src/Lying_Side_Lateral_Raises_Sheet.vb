@@ -203,7 +203,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
 #Region " Help and Button Picture Boxes -frmLying_Side_Lateral_Raises_Sheet "
     '#######Button Picturess#######
 
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Key 1. It adds its digit to whichever box has focus. If a box's text goes over 10000, it
         ' is replaced by the single digit just pressed. Example: "1000" then 1 gives "10001",
         ' which is over 10000, so the box becomes "1". "1000" then 0 gives "10000", which is kept,
@@ -292,7 +292,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
     ''' <summary>
     ''' Same as the 1 key, but it appends 2, and 2 is the reset value when a box goes over the cap.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -368,7 +368,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -444,7 +444,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -520,7 +520,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -596,7 +596,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -672,7 +672,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -748,7 +748,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -824,7 +824,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -904,7 +904,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
     ''' Same pattern for 0. Going over the cap leaves the box at "0". Example: "10000" then 0 gives
     ''' "100000", so the box becomes "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -987,7 +987,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
     ''' Clear key. The first tap empties the focused box. A second tap with no digit or focus change
     ''' in between empties all nine boxes.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         'Clear Picture Box 
         If clrcounter = 1 Then
             ' This clear-all check has to come before the per-box block below. That block sets
@@ -1113,7 +1113,7 @@ Public Class Lying_Side_Lateral_Raises_Sheet
     ''' Next-box key. Focus moves through Set, Weight, Reps of set 1, then set 2, then set 3, and
     ''' wraps from TextBox9 back to TextBox1. If no box has focus, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' hopCounter lets only one hop happen per tap. After TextBox2.Focus(), TextBox2 is
         ' focused, so without the flag the next test would move again and one tap would run down
         ' the whole chain.

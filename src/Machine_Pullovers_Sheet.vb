@@ -190,7 +190,7 @@ Public Class Machine_Pullovers_Sheet
     ''' Digit 1 key. It appends to the focused box and resets the two-press clear. Only one box can
     ''' hold focus, so at most one branch below runs.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         'reset the clear counter
         clrcounter = 0
 
@@ -278,7 +278,7 @@ Public Class Machine_Pullovers_Sheet
     ''' <summary>
     ''' Digit 2 key, handled the same way as the 1 key.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         'reset the clear counter
         clrcounter = 0
 
@@ -359,7 +359,7 @@ Public Class Machine_Pullovers_Sheet
     ''' <summary>
     ''' Digit 3 key, handled the same way as the 1 key.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         'reset the clear counter
         clrcounter = 0
 
@@ -440,7 +440,7 @@ Public Class Machine_Pullovers_Sheet
     ''' <summary>
     ''' Digit 4 key, handled the same way as the 1 key.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         'reset the clear counter
         clrcounter = 0
 
@@ -521,7 +521,7 @@ Public Class Machine_Pullovers_Sheet
     ''' <summary>
     ''' Digit 5 key, handled the same way as the 1 key.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         'reset the clear counter
         clrcounter = 0
 
@@ -602,7 +602,7 @@ Public Class Machine_Pullovers_Sheet
     ''' <summary>
     ''' Digit 6 key, handled the same way as the 1 key.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         'reset the clear counter
         clrcounter = 0
 
@@ -683,7 +683,7 @@ Public Class Machine_Pullovers_Sheet
     ''' <summary>
     ''' Digit 7 key, handled the same way as the 1 key.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         'reset the clear counter
         clrcounter = 0
 
@@ -764,7 +764,7 @@ Public Class Machine_Pullovers_Sheet
     ''' <summary>
     ''' Digit 8 key, handled the same way as the 1 key.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         'reset the clear counter
         clrcounter = 0
 
@@ -845,7 +845,7 @@ Public Class Machine_Pullovers_Sheet
     ''' <summary>
     ''' Digit 9 key, handled the same way as the 1 key.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         'reset the clear counter
         clrcounter = 0
 
@@ -927,7 +927,7 @@ Public Class Machine_Pullovers_Sheet
     ''' Digit 0 key. Leading zeros stay in the text but drop out of the stored value: 0 then 5 shows
     ''' "05" and stores 5. When the cap is passed the box starts over at "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         'reset the clear counter
         clrcounter = 0
 
@@ -1009,7 +1009,7 @@ Public Class Machine_Pullovers_Sheet
     ''' Clear key. The first press empties the focused box, and a second press in a row empties all
     ''' nine.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' clrcounter is 1 only when the last press cleared one box and no digit press or focus
         ' change came in between. Two clear presses in a row therefore empty the whole sheet.
         If clrcounter = 1 Then
@@ -1137,7 +1137,7 @@ Public Class Machine_Pullovers_Sheet
     ''' The next key walks the boxes row by row: set, weight and reps for set 1, then set 2, then
     ''' set 3. It wraps from TextBox9 back to TextBox1, and with no box focused it does nothing.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim notdone As Integer
         notdone = 0
 

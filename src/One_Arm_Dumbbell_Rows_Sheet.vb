@@ -220,7 +220,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
     ''' Appends digit 1 to whichever field has focus. The handler depends on that field keeping
     ''' focus while the button is tapped. With no field focused, the tap does nothing.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit ends a pending clear-all, so the next clear press only empties the focused
         ' field.
         Me.clrcounter = 0
@@ -319,7 +319,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
     ''' Same pattern as digit 1, for digit 2. All ten digit handlers repeat this pattern and must be
     ''' changed together.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         Me.clrcounter = 0
         If Me.TextBox1.Focused Then
@@ -407,7 +407,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         Me.clrcounter = 0
         If Me.TextBox1.Focused Then
@@ -493,7 +493,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
 
         Me.clrcounter = 0
         If Me.TextBox1.Focused Then
@@ -579,7 +579,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         Me.clrcounter = 0
         If Me.TextBox1.Focused Then
@@ -665,7 +665,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         Me.clrcounter = 0
         If Me.TextBox1.Focused Then
@@ -751,7 +751,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
 
         Me.clrcounter = 0
         If Me.TextBox1.Focused Then
@@ -837,7 +837,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         Me.clrcounter = 0
         If Me.TextBox1.Focused Then
@@ -923,7 +923,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
         Me.clrcounter = 0
         If Me.TextBox1.Focused Then
@@ -1013,7 +1013,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
     ''' Digit 0. On overflow the field restarts as "0": "1001" then 0 gives "10010", which becomes
     ''' "0" and stores 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         Me.clrcounter = 0
         If Me.TextBox1.Focused Then
             Me.TextBox1.Text = Me.TextBox1.Text + "0"
@@ -1102,7 +1102,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
     ''' Clear button. A first press empties only the focused field and sets clrcounter to 1. A
     ''' second press straight after it empties all nine fields.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' clrcounter is reset by every digit press and whenever any field gains focus, so
         ' clear-all only happens on two presses in a row in the same field.
@@ -1248,7 +1248,7 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
     ''' row, and wraps from the last reps field back to the first set field. With no field focused,
     ''' nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
 
         ' flag limits each tap to one move. Without it, focusing TextBox2 in the first block would
         ' make the TextBox2 test true as well, and one tap would cascade through every later test

@@ -173,7 +173,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
     ''' focused, nothing changes. The other digit handlers below follow the same pattern for their
     ''' own digit.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         ' A digit press disarms the clear-all, so the next clear press empties only the focused
         ' box.
@@ -230,7 +230,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -281,7 +281,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -332,7 +332,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -382,7 +382,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -433,7 +433,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -484,7 +484,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -534,7 +534,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -584,7 +584,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -637,7 +637,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
     ''' <summary>
     ''' Pressing 0 in an empty box shows "0" and stores 0, the same value an empty box saves.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused Then
@@ -690,7 +690,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
     ''' Clear key. One press empties the focused box. A second press in a row, with no digit or
     ''' focus change between, empties every box and returns focus to TextBox1.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
 
         ' The all-clear check runs before the single-box checks below. So the first press only
@@ -812,7 +812,7 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
     ''' Next key. Moves focus one box forward, left to right and row by row, wrapping from TextBox9
     ''' back to TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim fctr As Integer = 0
         ' Once a box is given focus, it reports Focused to the next If as well. fctr stops the
         ' chain after the first move. Without it, a press in TextBox1 would step through every box

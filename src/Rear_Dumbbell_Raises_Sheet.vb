@@ -171,7 +171,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
     ''' Digit 1 key. The handlers for 2 to 9 and 0 repeat this pattern, so a change to one must be
     ''' made to all ten.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         ' A digit tap cancels a pending clear-all.
         clrcounter = 0
@@ -249,7 +249,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         clrcounter = 0
 
@@ -320,7 +320,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
     End Sub
 
 
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         clrcounter = 0
 
@@ -390,7 +390,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
 
         clrcounter = 0
 
@@ -460,7 +460,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         clrcounter = 0
 
@@ -530,7 +530,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         clrcounter = 0
 
@@ -600,7 +600,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
 
         clrcounter = 0
 
@@ -670,7 +670,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         clrcounter = 0
 
@@ -740,7 +740,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
         clrcounter = 0
 
@@ -813,7 +813,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit 0 key.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
 
         clrcounter = 0
 
@@ -888,7 +888,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Clear key. One tap clears the focused box; a second tap in a row clears the whole sheet.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' A second tap of the clear key, with no digit tap or focus change in between, clears all
         ' nine boxes. clrcounter is 1 only right after a single-box clear. Every digit handler and
@@ -1015,7 +1015,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Next-field key. If none of the nine boxes has focus, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
 
         'This subroutine is used to scroll thru the textboxes
 

@@ -156,7 +156,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' plus "0" gives 10000 and is kept. A leading zero stays in the text ("05"), but the stored
     ''' value is 5.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' A digit tap disarms the two-step clear, so clear, digit, clear empties only one box.
         clrcounter = 0
         If TextBox1.Focused Then
@@ -215,7 +215,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' <summary>
     ''' Same as PictureBox1_Clicked, with the digit 2.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -271,7 +271,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' <summary>
     ''' Same as PictureBox1_Clicked, with the digit 3.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -327,7 +327,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' <summary>
     ''' Same as PictureBox1_Clicked, with the digit 4.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -383,7 +383,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' <summary>
     ''' Same as PictureBox1_Clicked, with the digit 5.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -439,7 +439,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' <summary>
     ''' Same as PictureBox1_Clicked, with the digit 6.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -495,7 +495,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' <summary>
     ''' Same as PictureBox1_Clicked, with the digit 7.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -551,7 +551,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' <summary>
     ''' Same as PictureBox1_Clicked, with the digit 8.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -607,7 +607,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' <summary>
     ''' Same as PictureBox1_Clicked, with the digit 9.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -664,7 +664,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' Same as PictureBox1_Clicked, with the digit 0. "0" plus "0" shows as "00" and is stored as
     ''' 0, and "1000" plus "0" gives the largest kept value, 10000.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -718,7 +718,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     End Sub
 
 
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' Clearing takes two steps. The first tap empties only the focused box and sets clrcounter
         ' to 1. A second tap in a row, with no digit tap or focus change in between, empties all
         ' nine boxes, zeroes their values and returns focus to TextBox1.
@@ -829,7 +829,7 @@ Partial Public Class Rear_Leg_Scissors_Sheet
         clrcounter = 0
     End Sub
 
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim donecount As Integer = 0
 
         ' donecount lets focus advance by only one box per tap. Without it, focusing TextBox2 here

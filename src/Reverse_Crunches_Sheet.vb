@@ -196,7 +196,7 @@ Public Class Reverse_Crunches_Sheet
     ''' Pad key 1. Only a box that is focused when the key is tapped takes the digit. Any digit
     ''' press cancels a pending clear-all by setting clrcounter to 0.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         ' assign user input from touchscreen numerical pad to textbox1
         clrcounter = 0
@@ -290,7 +290,7 @@ Public Class Reverse_Crunches_Sheet
     ''' <summary>
     ''' Pad key 2. It follows the same per-box append, cap and store steps as key 1.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         ' assign user input from touchscreen numerical pad to textbox1
         clrcounter = 0
@@ -379,7 +379,7 @@ Public Class Reverse_Crunches_Sheet
     ''' <summary>
     ''' Pad key 3. It follows the same steps as key 1, with the cap resetting the box to 3.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         ' assign user input from touchscreen numerical pad to textbox1
         clrcounter = 0
@@ -467,7 +467,7 @@ Public Class Reverse_Crunches_Sheet
     ''' <summary>
     ''' Pad key 4. It follows the same steps as key 1, with the cap resetting the box to 4.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
 
         ' assign user input from touchscreen numerical pad to textbox1
         clrcounter = 0
@@ -554,7 +554,7 @@ Public Class Reverse_Crunches_Sheet
     ''' <summary>
     ''' Pad key 5. It follows the same steps as key 1, with the cap resetting the box to 5.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         ' assign user input from touchscreen numerical pad to textbox1
         clrcounter = 0
@@ -642,7 +642,7 @@ Public Class Reverse_Crunches_Sheet
     ''' <summary>
     ''' Pad key 6. It follows the same steps as key 1, with the cap resetting the box to 6.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         ' assign user input from touchscreen numerical pad to textbox1
         clrcounter = 0
@@ -730,7 +730,7 @@ Public Class Reverse_Crunches_Sheet
     ''' <summary>
     ''' Pad key 7. It follows the same steps as key 1, with the cap resetting the box to 7.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
 
         ' assign user input from touchscreen numerical pad to textbox1
         clrcounter = 0
@@ -818,7 +818,7 @@ Public Class Reverse_Crunches_Sheet
     ''' <summary>
     ''' Pad key 8. It follows the same steps as key 1, with the cap resetting the box to 8.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         ' assign user input from touchscreen numerical pad to textbox1
         clrcounter = 0
@@ -906,7 +906,7 @@ Public Class Reverse_Crunches_Sheet
     ''' <summary>
     ''' Pad key 9. It follows the same steps as key 1, with the cap resetting the box to 9.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
         ' assign user input from touchscreen numerical pad to textbox1
         clrcounter = 0
@@ -994,7 +994,7 @@ Public Class Reverse_Crunches_Sheet
     ''' Pad key 0. With the cap, 1000 then 0 gives 10000 and is kept, while one more 0 gives 100000,
     ''' which resets the box to 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
 
         ' assign user input from touchscreen numerical pad to textbox1
         clrcounter = 0
@@ -1083,7 +1083,7 @@ Public Class Reverse_Crunches_Sheet
     ''' Clear key. The first press empties the focused box. A second press in a row, with no digit
     ''' press or focus change between them, empties all nine.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This is the second press in a row: it empties every box and value, then returns focus to
         ' set 1.
         If clrcounter = 1 Then
@@ -1209,7 +1209,7 @@ Public Class Reverse_Crunches_Sheet
     ''' Next key. It moves focus row by row through set, weight and reps, and from the set 3 reps
     ''' box back to set 1. With no box focused, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim hit As Integer
 
         hit = 0

@@ -179,7 +179,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
     ''' changes. The digit is always appended to the end of the text, wherever the caret is. Setting
     ''' clrcounter to 0 means the next clear tap clears only the focused box.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         'Set the click counter to zero
         clrcounter = 0
 
@@ -264,7 +264,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -339,7 +339,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -413,7 +413,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -488,7 +488,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -565,7 +565,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -640,7 +640,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -716,7 +716,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -792,7 +792,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
 
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -871,7 +871,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
     ''' 0 key. An empty box becomes 0. 1000 then 0 gives 10000, which is kept. One more 0 gives
     ''' 100000, and the box restarts at 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -954,7 +954,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
     ''' keys and each box's GotFocus handler set clrcounter back to 0, which starts the two stages
     ''' over.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         'clrcounter set to 1 after clear button is clicked 
         If clrcounter = 1 Then
             TextBox1.Text = ""
@@ -1142,7 +1142,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
     ''' it, a tap on TextBox1 would move focus to TextBox2, then TextBox3, and on through all nine
     ''' boxes, ending back on TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         'set focus flag to false so focus change can only occur once.
         Dim focusflag As Integer = 0
         If TextBox1.Focused = True And focusflag = 0 Then

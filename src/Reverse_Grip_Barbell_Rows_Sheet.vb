@@ -184,7 +184,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' nothing changes. This relies on the text box keeping focus while the picture is tapped. Any
     ''' digit press also breaks a pending clear-all sequence.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         'If first textbox is focused, then insert 1 into textbox and set value
         If TextBox1.Focused Then
@@ -244,7 +244,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' Digit key 2, with the same append and 10000 limit as key 1. For example, "999" followed by 2
     ''' gives "9992", which is kept.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         'If first textbox is focused, then insert 2 into textbox and set value
         If TextBox1.Focused Then
@@ -297,7 +297,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' Digit key 3, with the same rule. "1000" followed by 3 gives "10003", so the box restarts at
     ''' "3".
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         'If first textbox is focused, then insert 3 into textbox and set value
         If TextBox1.Focused Then
@@ -349,7 +349,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' <summary>
     ''' Digit key 4, with the same append and limit rule as key 1.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         'If first textbox is focused, then insert 4 into textbox and set value
         If TextBox1.Focused Then
@@ -402,7 +402,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' Digit key 5, with the same rule. A box holding "0" followed by 5 shows "05", but its stored
     ''' value is 5.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         'If first textbox is focused, then insert 5 into textbox and set value
         If TextBox1.Focused Then
@@ -454,7 +454,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' <summary>
     ''' Digit key 6, with the same append and limit rule as key 1.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         'If first textbox is focused, then insert 6 into textbox and set value
         If TextBox1.Focused Then
@@ -506,7 +506,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' <summary>
     ''' Digit key 7, with the same append and limit rule as key 1.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         'If first textbox is focused, then insert 7 into textbox and set value
         If TextBox1.Focused Then
@@ -558,7 +558,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' <summary>
     ''' Digit key 8, with the same append and limit rule as key 1.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         'If first textbox is focused, then insert 8 into textbox and set value
         If TextBox1.Focused Then
@@ -610,7 +610,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' <summary>
     ''' Digit key 9, with the same append and limit rule as key 1.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         'If first textbox is focused, then insert 9 into textbox and set value
         If TextBox1.Focused Then
@@ -664,7 +664,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' 0 gives "10000", which is exactly the limit and is kept, while "10000" followed by 0 gives
     ''' "100000", so the box restarts at "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         'If first textbox is focused, then insert 0 into textbox and set value
         If TextBox1.Focused Then
@@ -719,7 +719,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' Clear key. The first press empties only the focused box, and a second press in a row empties
     ''' all nine boxes.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This branch must come before the single-box checks. Those checks set clrcounter to 1,
         ' and running them first would turn every single press into a clear-all.
         If clrcounter = 1 Then
@@ -837,7 +837,7 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
     ''' Next key. It moves focus across each row, in the order set, weight, reps, and then down to
     ''' the next set: 1, 2, 3, 4b, 5, 6, 7b, 8, 9 and back to 1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Each Focus call below makes the next box Focused before its own check runs. Without this
         ' flag, one press would run down the whole chain and land back on TextBox1.
         Dim focusflag As Integer = 0

@@ -178,7 +178,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
     ''' is focused, the tap changes nothing. Resetting clrcounter means a clear tap after typing
     ''' again empties only the focused box first.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         'entering number 1 into Textboxes 1-9
         If TextBox1.Focused Then
@@ -256,7 +256,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
     ''' This follows the same pattern as the 1 key. Each of the ten digit handlers holds its own
     ''' copy of the limit and the reset, so a change to either must be made in all ten.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         'entering number 2
         If TextBox1.Focused Then
@@ -324,7 +324,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         'entering number 3
         If TextBox1.Focused Then
@@ -392,7 +392,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         'entering number 4
         If TextBox1.Focused Then
@@ -460,7 +460,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         'entering number 5
         If TextBox1.Focused Then
@@ -528,7 +528,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         'entering number 6
         If TextBox1.Focused Then
@@ -596,7 +596,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         'entering number 7
         If TextBox1.Focused Then
@@ -664,7 +664,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         'entering number 8
         If TextBox1.Focused Then
@@ -732,7 +732,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
             textbox9Value = TextBox9.Text
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         'entering number 9
         If TextBox1.Focused Then
@@ -804,7 +804,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
     ''' For the 0 key the reset leaves "0". For example, "10000" then 0 gives "100000", which resets
     ''' to "0" and caches 0.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         'entering number 0
         If TextBox1.Focused Then
@@ -878,7 +878,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
     ''' The clear key works in two steps. The first tap empties only the focused box. The next tap
     ''' empties the whole sheet, provided nothing was typed and focus did not move.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This is the second clear tap in a row, with no digit tap and no focus change since the
         ' first. All nine boxes and their cached values are zeroed, and focus returns to the first
         ' set box.
@@ -995,7 +995,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
     ''' This is the next-box key. It moves focus row by row through set, weight and reps, and wraps
     ''' from TextBox9 back to TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim fTextBoxIsFocused As Integer = 0
         ' Focus() moves focus at once. Without the flag, the next If would see the newly focused
         ' box and advance again, and one tap would run round the whole sheet. The flag limits each

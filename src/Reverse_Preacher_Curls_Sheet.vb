@@ -209,7 +209,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' converted, since a digit was just appended, and after the check the value always fits an
     ''' Integer.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit tap cancels a pending clear-all, so the clear image has to be tapped twice in
         ' a row to empty every field.
         clrcounter = 0
@@ -301,7 +301,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' Same pattern as the digit 1 handler, appending 2. For example, "5000" then 2 gives "50002",
     ''' which is over 10000, so the box shows "2".
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         'If the picture box is clicked and if TextBox1 is in focus
         If TextBox1.Focused Then
@@ -391,7 +391,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' Same pattern, appending 3. For example, "999" then 3 gives "9993", which is kept, while
     ''' "9999" then 3 gives "99993", which is replaced by "3".
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         'If the picture box is clicked and if TextBox1 is in focus
         If TextBox1.Focused Then
@@ -481,7 +481,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' Same pattern, appending 4. For example, "250" then 4 gives "2504", which is kept and stored
     ''' as 2504.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         'If the picture box is clicked and if TextBox1 is in focus
         If TextBox1.Focused Then
@@ -571,7 +571,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' Same pattern, appending 5. For example, "12" then 5 gives "125"; "10000" then 5 gives
     ''' "100005", which is replaced by "5".
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         'If the picture box is clicked and if TextBox1 is in focus
         If TextBox1.Focused Then
@@ -661,7 +661,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' Same pattern, appending 6. For example, "2000" then 6 gives "20006", which is over 10000, so
     ''' the box shows "6".
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         'If the picture box is clicked and if TextBox1 is in focus
         If TextBox1.Focused Then
@@ -751,7 +751,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' Same pattern, appending 7. For example, "0" then 7 gives "07": the box keeps the leading
     ''' zero while the stored value is 7.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         'If the picture box is clicked and if TextBox1 is in focus
         If TextBox1.Focused Then
@@ -841,7 +841,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' Same pattern, appending 8. For example, "1000" then 8 gives "10008", which is replaced by
     ''' "8".
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         'If the picture box is clicked and if TextBox1 is in focus
         If TextBox1.Focused Then
@@ -931,7 +931,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' Same pattern, appending 9. For example, "9999" then 9 gives "99999", which is replaced by
     ''' "9".
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         'If the picture box is clicked and if TextBox1 is in focus
         If TextBox1.Focused Then
@@ -1023,7 +1023,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' lengthening the text ("0", "00", "000") because the value stays 0 and never passes the
     ''' limit.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         'If the picture box is clicked and if TextBox1 is in focus
         If TextBox1.Focused Then
@@ -1115,7 +1115,7 @@ Public Class Reverse_Preacher_Curls_Sheet
     ''' and no focus change came between. Digit taps and every GotFocus handler put clrcounter back
     ''' to 0, which cancels the pending clear-all.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         'Use an if statement to assure clear text counter is 1, that means the user has clicked clear once previously on this screen
 
@@ -1256,7 +1256,7 @@ Public Class Reverse_Preacher_Curls_Sheet
 
 #Region " Picture Box Cast Arrow - used to move to the next field "
 
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' A Focus call below can make the next box Focused before the following If is tested.
         ' Without focusSet, one tap could then walk down the whole chain. With the flag, one tap
         ' moves exactly one field, in the order 1, 2, 3, 4b, 5, 6, 7b, 8, 9.

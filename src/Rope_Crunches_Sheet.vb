@@ -162,7 +162,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox1_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox1.Click
+    Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Typing a digit disarms the two-step Clear, so a Clear after typing empties only one box.
         clrcounter = 0
 
@@ -224,7 +224,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox2_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox2.Click
+    Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text += "2"
@@ -279,7 +279,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox3_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox3.Click
+    Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text += "3"
@@ -334,7 +334,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox4_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox4.Click
+    Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text += "4"
@@ -389,7 +389,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox5_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox5.Click
+    Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text += "5"
@@ -444,7 +444,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox6_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox6.Click
+    Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text += "6"
@@ -499,7 +499,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox7_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox7.Click
+    Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text += "7"
@@ -554,7 +554,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox8_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox8.Click
+    Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text += "8"
@@ -609,7 +609,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox9_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox9.Click
+    Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text += "9"
@@ -664,7 +664,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox10_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox10.Click
+    Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text += "0"
@@ -718,7 +718,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox12_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox12.Click
+    Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' Clear works in two steps. A first press clears only the focused box and arms clrcounter.
         ' A second press in a row, with no digit and no focus change between them, empties all
         ' nine boxes. Any digit key or GotFocus sets the counter back to 0.
@@ -831,7 +831,7 @@ Public Class Rope_Crunches_Sheet
     Private Sub PictureBox11_Clicked( _
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) _
-    Handles PictureBox11.Click
+    Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim tab_flg As Integer = 0
         ' Focus() moves focus at once, so each later check would see the newly focused box.
         ' tab_flg stops the chain after one move; without it, a single press from TextBox1 would

@@ -149,7 +149,7 @@ Public Class Rope_Pulldowns_Sheet
     ''' key is tapped. Only one box can have focus, so at most one of these blocks runs. Pressing a
     ''' digit sets clrcounter to 0, so a clear press after typing clears only the current box.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         ' numpad
         clrcounter = 0
@@ -223,7 +223,7 @@ Public Class Rope_Pulldowns_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         ' numpad
         clrcounter = 0
@@ -292,7 +292,7 @@ Public Class Rope_Pulldowns_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         ' numpad
         clrcounter = 0
@@ -360,7 +360,7 @@ Public Class Rope_Pulldowns_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
 
         ' numpad
         clrcounter = 0
@@ -428,7 +428,7 @@ Public Class Rope_Pulldowns_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         'numpad
         clrcounter = 0
@@ -496,7 +496,7 @@ Public Class Rope_Pulldowns_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         ' numpad
         clrcounter = 0
@@ -565,7 +565,7 @@ Public Class Rope_Pulldowns_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
 
         ' numpad
         clrcounter = 0
@@ -634,7 +634,7 @@ Public Class Rope_Pulldowns_Sheet
         End If
 
     End Sub
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         ' numpad
         clrcounter = 0
@@ -702,7 +702,7 @@ Public Class Rope_Pulldowns_Sheet
             textbox9Value = CInt(TextBox9.Text)
         End If
     End Sub
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
         ' numpad
         clrcounter = 0
@@ -774,7 +774,7 @@ Public Class Rope_Pulldowns_Sheet
     ''' With the zero key, text can start with zeros, such as "05"; CInt still stores 5. On overflow
     ''' the box is reset to "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
 
         ' numpad
         clrcounter = 0
@@ -847,7 +847,7 @@ Public Class Rope_Pulldowns_Sheet
     ''' to 1. A second press with no digit or focus change in between clears all nine boxes and
     ''' returns to TextBox1.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' numpad
         If clrcounter = 1 Then
@@ -959,7 +959,7 @@ Public Class Rope_Pulldowns_Sheet
     ''' back to TextBox1. That is row by row: set, weight, reps for set one, then set two, then set
     ''' three.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' enter or next
         Dim tbstatus As Integer = 0
         ' tbstatus lets each tap move focus only one step. Without it, moving focus to TextBox2

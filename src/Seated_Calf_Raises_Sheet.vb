@@ -162,7 +162,7 @@ Public Class Seated_Calf_Raises_Sheet
             conn.Close()
         End If
     End Sub
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit press disarms the pending clear-all, so two clear presses only clear
         ' everything when no digit is typed between them.
         clrCounter = 0
@@ -250,7 +250,7 @@ Public Class Seated_Calf_Raises_Sheet
     ''' The same handler as for digit 1, appending 2 instead. The same 10000 limit and cache update
     ''' apply to all nine boxes.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrCounter = 0
         'If it has focused
         If TextBox1.Focused Then
@@ -325,7 +325,7 @@ Public Class Seated_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrCounter = 0
         'If it has focused
         If TextBox1.Focused Then
@@ -400,7 +400,7 @@ Public Class Seated_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrCounter = 0
         'If it has focused
         If TextBox1.Focused Then
@@ -475,7 +475,7 @@ Public Class Seated_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrCounter = 0
         'If it has focused
         If TextBox1.Focused Then
@@ -550,7 +550,7 @@ Public Class Seated_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrCounter = 0
         'If it has focused
         If TextBox1.Focused Then
@@ -625,7 +625,7 @@ Public Class Seated_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrCounter = 0
         'If it has focused
         If TextBox1.Focused Then
@@ -701,7 +701,7 @@ Public Class Seated_Calf_Raises_Sheet
     End Sub
 
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrCounter = 0
         'If it has focused
         If TextBox1.Focused Then
@@ -776,7 +776,7 @@ Public Class Seated_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrCounter = 0
         'If it has focused
         If TextBox1.Focused Then
@@ -855,7 +855,7 @@ Public Class Seated_Calf_Raises_Sheet
     ''' The zero key. "1000" then 0 gives "10000", which is kept. "10000" then 0 goes past the limit
     ''' and restarts the field as "0". A leading zero such as "05" is cached as 5.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrCounter = 0
         'If it has focused
         If TextBox1.Focused Then
@@ -934,7 +934,7 @@ Public Class Seated_Calf_Raises_Sheet
     ''' The clear key. Its effect depends on clrCounter, which the digit keys and the GotFocus
     ''' handlers set back to 0.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This block must stay ahead of the per-field checks below. They set clrCounter to 1, so
         ' if they ran first, a single press on a focused field would clear all nine boxes at once.
         If (clrCounter = 1) Then
@@ -1053,7 +1053,7 @@ Public Class Seated_Calf_Raises_Sheet
     ''' later fields in the same click. The order is row by row, and TextBox9 wraps to TextBox1. If
     ''' no box has focus, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim nextTextbox As Integer = 0
         If TextBox1.Focused And nextTextbox = 0 Then
             TextBox2.Focus()

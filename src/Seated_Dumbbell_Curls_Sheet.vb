@@ -174,7 +174,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
     ''' </summary>
     Private Sub PictureBox1_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox1.Click
+                                   Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' A digit press disarms the clear-all that a previous single-field clear left pending.
         clrcounter = 0
         If TextBox1.Focused Then
@@ -250,7 +250,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
 
     Private Sub PictureBox2_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox2.Click
+                                   Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -319,7 +319,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
 
     Private Sub PictureBox3_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox3.Click
+                                   Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -388,7 +388,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
 
     Private Sub PictureBox4_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox4.Click
+                                   Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -457,7 +457,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
 
     Private Sub PictureBox5_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox5.Click
+                                   Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -526,7 +526,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
 
     Private Sub PictureBox6_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox6.Click
+                                   Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -595,7 +595,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
 
     Private Sub PictureBox7_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox7.Click
+                                   Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -664,7 +664,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
 
     Private Sub PictureBox8_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox8.Click
+                                   Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -733,7 +733,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
 
     Private Sub PictureBox9_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox9.Click
+                                   Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -806,7 +806,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
     ''' </summary>
     Private Sub PictureBox10_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox10.Click
+                                   Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -879,7 +879,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
     ''' </summary>
     Private Sub PictureBox12_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox12.Click
+                                   Handles PictureBox12.Click, PictureBox12.DoubleClick
         If clrcounter = 1 Then
             TextBox1.Text = ""
             textbox1Value = 0
@@ -987,7 +987,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
     End Sub
     Private Sub PictureBox11_Clicked(ByVal sender As System.Object, _
                                    ByVal e As System.EventArgs) _
-                                   Handles PictureBox11.Click
+                                   Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Focus() moves focus at once, so without i the next test would see the newly focused box
         ' and advance again, running on to the end of the chain. i limits each press to one step.
         Dim i As Integer = 0

@@ -239,7 +239,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' is updated. If no box has focus, the press is dropped. Any digit press cancels a pending
     ''' clear-all.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -324,7 +324,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit key 2, with the same append, limit and reset rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -404,7 +404,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit key 3, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -484,7 +484,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit key 4, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -564,7 +564,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit key 5, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -644,7 +644,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit key 6, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -724,7 +724,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit key 7, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -804,7 +804,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit key 8, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -884,7 +884,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' <summary>
     ''' Digit key 9, with the same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -966,7 +966,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' Digit key 0. "1000" then 0 gives "10000", which equals the limit and is kept. One more 0
     ''' gives "100000", which resets the box to "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -1049,7 +1049,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' clrcounter to 1. A second press with no digit and no focus change in between empties all
     ''' nine boxes.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' This block must run before the per-box checks. If it ran after them, the clrcounter = 1
         ' they set would make a single press clear everything.
@@ -1188,7 +1188,7 @@ Public Class Side_Dumbbell_Raises_Sheet
     ''' Tab key. Moves focus one box forward in the order set, weight, reps for set 1, then set 2,
     ''' then set 3.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
 
         ' Each check below looks at Focused after the previous check may already have moved focus.
         ' Without this flag, one press would cascade through every box, from TextBox1 all the way

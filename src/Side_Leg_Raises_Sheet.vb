@@ -187,7 +187,7 @@ Public Class Side_Leg_Raises_Sheet
         End If
     End Sub
     'Digit 1
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Each digit press appends to the focused box. Only one box can hold focus, so at most one
         ' branch below runs. Resetting clrcounter first means clear-then-digit-then-clear empties
         ' just one box, not all.
@@ -265,7 +265,7 @@ Public Class Side_Leg_Raises_Sheet
 
     End Sub
     'Digit 2
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         ' Same append, cap and mirror steps as digit 1, with "2". On overflow the box restarts at
         ' "2".
         clrcounter = 0
@@ -335,7 +335,7 @@ Public Class Side_Leg_Raises_Sheet
 
     End Sub
     'Digit 3
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         ' Same steps as digit 1, with "3".
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -403,7 +403,7 @@ Public Class Side_Leg_Raises_Sheet
         End If
     End Sub
     'Digit 4
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         ' Same steps as digit 1, with "4".
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -471,7 +471,7 @@ Public Class Side_Leg_Raises_Sheet
         End If
     End Sub
     'Digit 5
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         ' Same steps as digit 1, with "5".
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -539,7 +539,7 @@ Public Class Side_Leg_Raises_Sheet
         End If
     End Sub
     'Digit 6
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         ' Same steps as digit 1, with "6".
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -607,7 +607,7 @@ Public Class Side_Leg_Raises_Sheet
         End If
     End Sub
     'Digit 7
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         ' Same steps as digit 1, with "7".
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -675,7 +675,7 @@ Public Class Side_Leg_Raises_Sheet
         End If
     End Sub
     'Digit 8
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         ' Same steps as digit 1, with "8".
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -743,7 +743,7 @@ Public Class Side_Leg_Raises_Sheet
         End If
     End Sub
     'Digit 9
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         ' Same steps as digit 1, with "9".
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -811,7 +811,7 @@ Public Class Side_Leg_Raises_Sheet
         End If
     End Sub
     'Digit 0
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         ' Same steps as digit 1, with "0". On overflow the box restarts at "0", which stores 0.
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -879,7 +879,7 @@ Public Class Side_Leg_Raises_Sheet
         End If
     End Sub
     'code for clr button
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' A second clear press in a row empties all nine boxes and zeroes their values. It then
         ' returns focus to TextBox1.
         If clrcounter = 1 Then
@@ -995,7 +995,7 @@ Public Class Side_Leg_Raises_Sheet
         clrcounter = 0
     End Sub
     'code for down button
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Moving focus makes the next box Focused at once. Without this flag, one press would fall
         ' through every later check and carry focus all the way down the chain. The flag limits
         ' each press to one step.

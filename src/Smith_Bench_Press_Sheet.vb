@@ -200,7 +200,7 @@ Public Class Smith_Bench_Press_Sheet
 
 
     ' The PictureBoxes serve as the numerals in a virtual calculator to keypad
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' 1 key. A digit tap ends a clear sequence, so the next clear tap again empties only one
         ' box.
         clrcounter = 0
@@ -278,7 +278,7 @@ Public Class Smith_Bench_Press_Sheet
     ''' <summary>
     ''' 2 key, same rules as the 1 key. "5000" then 2 gives "50002", which restarts at "2".
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -347,7 +347,7 @@ Public Class Smith_Bench_Press_Sheet
     ''' <summary>
     ''' 3 key, same rules as the 1 key. "2000" then 3 gives "20003", which restarts at "3".
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -416,7 +416,7 @@ Public Class Smith_Bench_Press_Sheet
     ''' <summary>
     ''' 4 key, same rules as the 1 key. "999" then 4 gives "9994", which is kept.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -485,7 +485,7 @@ Public Class Smith_Bench_Press_Sheet
     ''' <summary>
     ''' 5 key, same rules as the 1 key. "1234" then 5 gives "12345", which restarts at "5".
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -554,7 +554,7 @@ Public Class Smith_Bench_Press_Sheet
     ''' <summary>
     ''' 6 key, same rules as the 1 key. "60" then 6 gives "606", which is kept.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -623,7 +623,7 @@ Public Class Smith_Bench_Press_Sheet
     ''' <summary>
     ''' 7 key, same rules as the 1 key. "7777" then 7 gives "77777", which restarts at "7".
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -692,7 +692,7 @@ Public Class Smith_Bench_Press_Sheet
     ''' <summary>
     ''' 8 key, same rules as the 1 key. "8000" then 8 gives "80008", which restarts at "8".
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -761,7 +761,7 @@ Public Class Smith_Bench_Press_Sheet
     ''' <summary>
     ''' 9 key, same rules as the 1 key. "9999" then 9 gives "99999", which restarts at "9".
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -830,7 +830,7 @@ Public Class Smith_Bench_Press_Sheet
     ''' <summary>
     ''' 0 key, same rules as the 1 key, with the boundary case noted below.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -904,7 +904,7 @@ Public Class Smith_Bench_Press_Sheet
     ''' focus change between, empties all nine boxes and returns to the first set box. With no box
     ''' focused, the tap changes nothing and clrcounter keeps its value.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' The clear-all test must run before the single-box checks below. Those checks set
         ' clrcounter to 1, so testing afterward would clear the whole sheet on the first tap.
         If clrcounter = 1 Then
@@ -1011,7 +1011,7 @@ Public Class Smith_Bench_Press_Sheet
     End Sub
 
     ' NAVIGATION---------------------------------------------------
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Next key. It moves focus one box along the sheet, left to right and then down through
         ' the sets. From the last reps box it wraps back to the first set box. If no worksheet box
         ' has focus, nothing moves.

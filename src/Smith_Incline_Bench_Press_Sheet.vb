@@ -210,7 +210,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     ''' Digit key 1. Only the focused box receives the digit, which relies on the text box keeping
     ''' focus while the picture is tapped. Every digit handler follows this same pattern.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Typing a digit cancels a pending clear-all, so the next clear press only empties the
         ' focused box.
         clrcounter = 0
@@ -289,7 +289,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     ''' <summary>
     ''' Digit key 2, same rule as key 1. "1000" plus 2 gives 10002, so the box restarts as "2".
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
 
@@ -376,7 +376,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     End Sub
 
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -462,7 +462,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     End Sub
 
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -548,7 +548,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     End Sub
 
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -634,7 +634,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     End Sub
 
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -720,7 +720,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     End Sub
 
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -806,7 +806,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     End Sub
 
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -891,7 +891,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     End Sub
 
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -980,7 +980,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     ''' Zero key. On an empty box it enters "0". Repeated zeros keep the value at 0, because leading
     ''' zeros do not push the number past 10000.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -1072,7 +1072,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     ''' Clear key. The first press empties the focused box and arms clrcounter. A second press with
     ''' no digit or focus change in between empties all nine boxes and returns focus to TextBox1.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This check must come before the per-box checks below, which set clrcounter to 1. In the
         ' other order a single press would clear everything.
         If clrcounter = 1 Then
@@ -1187,7 +1187,7 @@ Public Class Smith_Incline_Bench_Press_Sheet
     ''' Next key. Moves focus along the grid row by row: 1, 2, 3, 4b, 5, 6, 7b, 8, 9, then back to
     ''' 1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Each Focus call makes the next box Focused at once. Without this flag the checks below
         ' would cascade in one tap, moving from TextBox1 through every box and round to TextBox1
         ' again.

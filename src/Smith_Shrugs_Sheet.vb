@@ -177,7 +177,7 @@ Public Class Smith_Shrugs_Sheet
     ''' Keypad 1. It appends to whichever field has focus and any digit tap resets the clear-all
     ''' count.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         ' A PictureBox cannot take focus, so the text box that had focus keeps it during a keypad
         ' tap. Only one box is focused at a time, so at most one block runs. With no box focused,
@@ -254,7 +254,7 @@ Public Class Smith_Shrugs_Sheet
     ''' <summary>
     ''' Keypad 2; same append, 10000 limit and restart rules as key 1.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -323,7 +323,7 @@ Public Class Smith_Shrugs_Sheet
     ''' <summary>
     ''' Keypad 3; same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -392,7 +392,7 @@ Public Class Smith_Shrugs_Sheet
     ''' <summary>
     ''' Keypad 4; same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -461,7 +461,7 @@ Public Class Smith_Shrugs_Sheet
     ''' <summary>
     ''' Keypad 5; same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -530,7 +530,7 @@ Public Class Smith_Shrugs_Sheet
     ''' <summary>
     ''' Keypad 6; same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -599,7 +599,7 @@ Public Class Smith_Shrugs_Sheet
     ''' <summary>
     ''' Keypad 7; same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -668,7 +668,7 @@ Public Class Smith_Shrugs_Sheet
     ''' <summary>
     ''' Keypad 8; same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -737,7 +737,7 @@ Public Class Smith_Shrugs_Sheet
     ''' <summary>
     ''' Keypad 9; same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -807,7 +807,7 @@ Public Class Smith_Shrugs_Sheet
     ''' Keypad 0. Leading zeros stay in the text but not in the value: "0" then 5 shows "05" and
     ''' stores 5.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If (TextBox1.Focused = True) Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -877,7 +877,7 @@ Public Class Smith_Shrugs_Sheet
     ''' <summary>
     ''' Clear key.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' A second clear press in a row, with no digit key or focus change in between, empties all
         ' nine fields and their values and moves focus back to the first set box. TextBox1 then
         ' has focus, so the TextBox1 block below also runs and sets clrcounter back to 1. Every
@@ -986,7 +986,7 @@ Public Class Smith_Shrugs_Sheet
     ''' <summary>
     ''' Next-field key.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim forwardflag As Integer = 0
         ' Focus() moves focus at once, so the next If would see the newly focused box and move on
         ' again. forwardflag makes each tap move exactly one field.

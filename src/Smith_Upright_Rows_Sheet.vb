@@ -184,7 +184,7 @@ Public Class Smith_Upright_Rows_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         clrcounter = 0
         ' Only the box that has focus receives the digit. If no entry box has focus, the tap
@@ -268,7 +268,7 @@ Public Class Smith_Upright_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         clrcounter = 0
 
@@ -344,7 +344,7 @@ Public Class Smith_Upright_Rows_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -420,7 +420,7 @@ Public Class Smith_Upright_Rows_Sheet
     End Sub
 
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused = True Then
@@ -495,7 +495,7 @@ Public Class Smith_Upright_Rows_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -569,7 +569,7 @@ Public Class Smith_Upright_Rows_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         clrcounter = 0
 
@@ -645,7 +645,7 @@ Public Class Smith_Upright_Rows_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -720,7 +720,7 @@ Public Class Smith_Upright_Rows_Sheet
 
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -795,7 +795,7 @@ Public Class Smith_Upright_Rows_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -870,7 +870,7 @@ Public Class Smith_Upright_Rows_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
 
         ' On an empty box this gives "0"; more zeros may follow and still convert to 0.
@@ -951,7 +951,7 @@ Public Class Smith_Upright_Rows_Sheet
     ''' The clear key works in two stages, tracked by clrcounter; the first tap empties one box, a
     ''' repeat tap empties all of them.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' This clear-all block must stay ahead of the per-box checks below. If they were swapped,
         ' the first tap would set clrcounter to 1 and the same tap would then clear every box.
         If clrcounter = 1 Then
@@ -1079,7 +1079,7 @@ Public Class Smith_Upright_Rows_Sheet
     ''' The next-field key moves focus one box forward and wraps from the last box back to the
     ''' first.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' flag makes each tap move focus by exactly one box. Without it, moving focus from
         ' TextBox1 to TextBox2 would make the next check true too, and focus would run on to the
         ' end of the chain in a single tap.

@@ -191,7 +191,7 @@ Public Class Squats_Sheet
 
     'Event handler for the numberpad, ScrollingPanel group buttons. 0-9   
     'Values are appended to whatever text had previously been entered in the selected textbox.
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit press disarms the clear-all step of the Clear button.
         clrcounter = 0
 
@@ -296,7 +296,7 @@ Public Class Squats_Sheet
     ''' <summary>
     ''' Same as the 1 key, appending 2, or restarting the box at 2 past 10000.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -391,7 +391,7 @@ Public Class Squats_Sheet
     ''' <summary>
     ''' Same as the 1 key, appending 3, or restarting the box at 3 past 10000.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -486,7 +486,7 @@ Public Class Squats_Sheet
     ''' <summary>
     ''' Same as the 1 key, appending 4, or restarting the box at 4 past 10000.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -581,7 +581,7 @@ Public Class Squats_Sheet
     ''' <summary>
     ''' Same as the 1 key, appending 5, or restarting the box at 5 past 10000.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -676,7 +676,7 @@ Public Class Squats_Sheet
     ''' <summary>
     ''' Same as the 1 key, appending 6, or restarting the box at 6 past 10000.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -771,7 +771,7 @@ Public Class Squats_Sheet
     ''' <summary>
     ''' Same as the 1 key, appending 7, or restarting the box at 7 past 10000.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -866,7 +866,7 @@ Public Class Squats_Sheet
     ''' <summary>
     ''' Same as the 1 key, appending 8, or restarting the box at 8 past 10000.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -961,7 +961,7 @@ Public Class Squats_Sheet
     ''' <summary>
     ''' Same as the 1 key, appending 9, or restarting the box at 9 past 10000.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -1058,7 +1058,7 @@ Public Class Squats_Sheet
     ''' then "5" shows "05" and stores 5. "10000" plus "0" gives 100000, which is over the limit, so
     ''' the box restarts as "0".
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
 
         If TextBox1.Focused Then
@@ -1154,7 +1154,7 @@ Public Class Squats_Sheet
     ''' The clear-all test has to come before the per-box blocks. Each block sets clrcounter to 1,
     ''' so if they ran first, a single press would clear the whole sheet.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         'Event handler for the "Clear" button. 
         If clrcounter = 1 Then 'Performs as favorite algorithm    Clr button function: click once to clear a text line, click twice to clr all
             TextBox1.Text = ""
@@ -1286,7 +1286,7 @@ Public Class Squats_Sheet
         clrcounter = 0
     End Sub
 
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         'Event handler for the "Next" button. 
         'After clicking next, perform jump-focus to the next text line.
         'The variable "c" in the CONDITIONAL parameters below prevents another jump; 

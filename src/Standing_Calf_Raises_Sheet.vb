@@ -168,7 +168,7 @@ Public Class Standing_Calf_Raises_Sheet
     ''' Keypad digit 1. The handlers for digits 2 to 9 and for 0 follow the same pattern with their
     ''' own digit.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' Any digit cancels a pending clear-all, so the next clear tap empties one box again
         ' rather than all nine.
         clrcounter = 0
@@ -230,7 +230,7 @@ Public Class Standing_Calf_Raises_Sheet
     End Sub
 
 
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If textbox1.Focused Then
             textbox1.Text = textbox1.Text & "2"
@@ -279,7 +279,7 @@ Public Class Standing_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If textbox1.Focused Then
             textbox1.Text = textbox1.Text & "3"
@@ -328,7 +328,7 @@ Public Class Standing_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If textbox1.Focused Then
             textbox1.Text = textbox1.Text & "4"
@@ -377,7 +377,7 @@ Public Class Standing_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If textbox1.Focused Then
             textbox1.Text = textbox1.Text & "5"
@@ -426,7 +426,7 @@ Public Class Standing_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If textbox1.Focused Then
             textbox1.Text = textbox1.Text & "6"
@@ -475,7 +475,7 @@ Public Class Standing_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If textbox1.Focused Then
             textbox1.Text = textbox1.Text & "7"
@@ -524,7 +524,7 @@ Public Class Standing_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If textbox1.Focused Then
             textbox1.Text = textbox1.Text & "8"
@@ -573,7 +573,7 @@ Public Class Standing_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If textbox1.Focused Then
             textbox1.Text = textbox1.Text & "9"
@@ -622,7 +622,7 @@ Public Class Standing_Calf_Raises_Sheet
         End If
     End Sub
 
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If textbox1.Focused Then
             textbox1.Text = textbox1.Text & "0"
@@ -677,7 +677,7 @@ Public Class Standing_Calf_Raises_Sheet
     ''' <summary>
     ''' Clear button: one tap clears the focused box, and a second tap in a row clears all boxes.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' Two clear taps in a row empty the whole sheet. The first tap clears only the focused box
         ' and sets clrcounter to 1. The second finds 1 and resets all nine boxes and their values.
         ' A digit tap or a focus change in between sets clrcounter back to 0.
@@ -796,7 +796,7 @@ Public Class Standing_Calf_Raises_Sheet
     ''' <summary>
     ''' Next-field button: moves focus one box along the grid.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Stops after the first move. Without it, the box just focused would pass its own check
         ' further down, and focus would run to the end of the chain in one tap.
         Dim focuscounter As Integer = 0

@@ -175,7 +175,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' Digit key 1. It relies on focus staying in the text box when the picture box is tapped. Only
     ''' one box can hold focus, so at most one branch below does anything.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "1"
@@ -250,7 +250,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' <summary>
     ''' Digit key 2. Same append rule, 10000 cap and restart as key 1.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "2"
@@ -320,7 +320,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' <summary>
     ''' Digit key 3. Same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "3"
@@ -390,7 +390,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' <summary>
     ''' Digit key 4. Same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "4"
@@ -460,7 +460,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' <summary>
     ''' Digit key 5. Same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "5"
@@ -530,7 +530,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' <summary>
     ''' Digit key 6. Same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "6"
@@ -600,7 +600,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' <summary>
     ''' Digit key 7. Same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "7"
@@ -670,7 +670,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' <summary>
     ''' Digit key 8. Same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "8"
@@ -740,7 +740,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' <summary>
     ''' Digit key 9. Same rules as key 1.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "9"
@@ -811,7 +811,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' Digit key 0. Appending 0 can land exactly on 10000, which is kept; one more digit restarts
     ''' the box at that digit. Leading zeros such as "05" parse to 5.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused() Then
             TextBox1.Text = TextBox1.Text + "0"
@@ -881,7 +881,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' Clear key. The first tap empties only the focused box. A second consecutive tap empties all
     ''' nine and returns focus to TextBox1.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click 'Clr button
+    Private Sub PictureBox12_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick 'Clr button
         ' The full clear runs before the per-box checks. After it TextBox1 has focus, so the
         ' TextBox1 check below sets clrcounter back to 1, and one more tap clears everything
         ' again.
@@ -998,7 +998,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
     ''' Next key. Moves focus row by row through set, weight and reps, and wraps from TextBox9 back
     ''' to TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Set once focus has moved. Without it, the check for the box that just gained focus would
         ' also pass, and one tap would run focus on through every later box.
         Dim Focusedbox As Integer = 0

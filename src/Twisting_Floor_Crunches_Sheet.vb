@@ -157,7 +157,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
     ''' changes. It relies on the text box keeping focus while the image is tapped, so a tap with no
     ''' box focused does nothing.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
 
         ' A digit tap cancels a pending full clear.
         clrcounter = 0
@@ -238,7 +238,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
 
     End Sub
 
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
 
         clrcounter = 0
         If TextBox1.Focused = True Then
@@ -308,7 +308,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
 
     End Sub
 
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
 
         clrcounter = 0
 
@@ -379,7 +379,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
 
     End Sub
 
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
 
         clrcounter = 0
 
@@ -451,7 +451,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
 
     End Sub
 
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
 
         clrcounter = 0
 
@@ -522,7 +522,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
 
     End Sub
 
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
 
         clrcounter = 0
 
@@ -593,7 +593,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
 
     End Sub
 
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
 
         clrcounter = 0
 
@@ -664,7 +664,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
 
     End Sub
 
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
 
         clrcounter = 0
 
@@ -735,7 +735,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
 
     End Sub
 
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
 
         clrcounter = 0
 
@@ -810,7 +810,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
     ''' The 0 key. An empty box becomes "0", and the leading zero drops out when the text is read as
     ''' a number, so "05" is stored as 5.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
 
         clrcounter = 0
 
@@ -888,7 +888,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
     ''' 1. A second tap, with no digit or focus change in between, empties all nine boxes and
     ''' returns focus to TextBox1.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
 
         ' This block runs before the single-box checks below. Once focus has moved to TextBox1,
         ' those checks see it, and clrcounter can end as 1 again. A further clear tap then empties
@@ -1001,7 +1001,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
     ''' Moves focus one box forward in reading order: set, weight and reps of row one, then row two,
     ''' then row three. From TextBox9 it wraps back to TextBox1. If no box has focus, nothing moves.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' findFocus stops the chain after one move. Without it, moving focus from TextBox1 to
         ' TextBox2 would make the next check see TextBox2 focused and move again. Focus would then
         ' run through the whole list in one tap.

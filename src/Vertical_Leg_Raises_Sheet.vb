@@ -173,7 +173,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' Digit 1 key. It appends the digit to whichever field has focus. Only one field can be
     ''' focused, so at most one branch below runs.
     ''' </summary>
-    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
+    Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick
         ' A digit press breaks a pending double clear, so the next clear only empties the focused
         ' field.
         clrcounter = 0
@@ -232,7 +232,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit 2 key. Same rules as the 1 key: append, then reset to "2" above 10000.
     ''' </summary>
-    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+    Private Sub PictureBox2_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click, PictureBox2.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "2"
@@ -284,7 +284,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit 3 key. Same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click, PictureBox3.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "3"
@@ -336,7 +336,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit 4 key. Same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
+    Private Sub PictureBox4_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox4.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "4"
@@ -388,7 +388,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit 5 key. Same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
+    Private Sub PictureBox5_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox5.Click, PictureBox5.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "5"
@@ -440,7 +440,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit 6 key. Same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
+    Private Sub PictureBox6_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click, PictureBox6.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "6"
@@ -492,7 +492,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit 7 key. Same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
+    Private Sub PictureBox7_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox7.Click, PictureBox7.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "7"
@@ -544,7 +544,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit 8 key. Same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
+    Private Sub PictureBox8_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox8.Click, PictureBox8.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "8"
@@ -596,7 +596,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' <summary>
     ''' Digit 9 key. Same rules as the 1 key.
     ''' </summary>
-    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
+    Private Sub PictureBox9_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox9.Click, PictureBox9.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "9"
@@ -649,7 +649,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' Digit 0 key. "1000" then 0 gives "10000", which is kept because the test is strictly
     ''' greater. A further digit resets the field.
     ''' </summary>
-    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
+    Private Sub PictureBox10_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox10.Click, PictureBox10.DoubleClick
         clrcounter = 0
         If TextBox1.Focused = True Then
             TextBox1.Text = TextBox1.Text & "0"
@@ -703,7 +703,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' Clear key. One press empties the focused field. A second press in a row empties every field
     ''' and moves focus to the first one.
     ''' </summary>
-    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
+    Private Sub PictureBox12_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox12.Click, PictureBox12.DoubleClick
         ' Only true when the previous action was a clear with no digit press or focus change
         ' since.
         If clrcounter = 1 Then
@@ -823,7 +823,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
     ''' Next key. It moves focus row by row through set, weight and reps, and wraps from TextBox9
     ''' back to TextBox1.
     ''' </summary>
-    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
+    Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' The flag limits each press to one move. Without it, focusing TextBox2 would make the
         ' next test true as well, and focus would run on through all nine fields.
         Dim flag As Int32 = 0

@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 Public Class WorksheetTests
     Inherits ProgramTest
 
@@ -10,6 +12,12 @@ Public Class WorksheetTests
         For Each key As String In keys
             Tap(pad(key))
         Next
+    End Sub
+
+    ''' <summary>Raises a control's DoubleClick, as a quick second tap does, then lets the screens settle.</summary>
+    Private Shared Sub TapAgainQuickly(ByVal control As Control)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, New Object() {EventArgs.Empty})
+        Application.DoEvents()
     End Sub
 
     <Fact>
@@ -43,6 +51,14 @@ Public Class WorksheetTests
         Assert.Equal("", sheet.TextBox2.Text)
         Press(sheet, "clear")
         Assert.Equal("", sheet.TextBox1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SquatsSheetKeyTappedTwiceQuicklyEntersTwoDigits()
+        Dim sheet = Opened(New Squats_Sheet)
+        Tap(sheet.PictureBox4)
+        TapAgainQuickly(sheet.PictureBox4)
+        Assert.Equal("44", sheet.TextBox1.Text)
     End Sub
 
     <Fact>
