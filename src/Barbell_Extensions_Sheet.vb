@@ -1179,6 +1179,9 @@ Public Class Barbell_Extensions_Sheet
                 cmd_03.Parameters("reps").Value = exReps3
                 cmd_03.ExecuteNonQuery()
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, vbExclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 If cn.State = ConnectionState.Open Then
                     cn.Close()
