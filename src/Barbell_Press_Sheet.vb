@@ -1221,6 +1221,9 @@ Public Class Barbell_Press_Sheet
                 dbcommand3.ExecuteNonQuery()
 
             Catch ex As Data.SqlServerCe.SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, Microsoft.VisualBasic.MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Open is called only just before the first insert, so an exception raised before
                 ' that point leaves the connection closed. That is why the state is checked before
