@@ -140,18 +140,25 @@ Public Class Barbell_Shrugs_Sheet
         ' already hold Workout_ppc.
         If System.IO.File.Exists("\My Documents\pww_dbase.sdf") = False Then
             Dim MyData As New System.Data.SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
-            MyData.CreateDatabase()
+            Try
+                MyData.CreateDatabase()
+            Finally
+                MyData.Dispose()
+            End Try
 
             Dim cn As New System.Data.SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            cn.Open()
-            ' exercise_id starts at 0 and goes up by 1 per row. This screen never writes the
-            ' comment column, so it stays null. nchar columns are fixed length, so names read back
-            ' are padded with spaces to 30 or 35 characters.
-            Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim command As New System.Data.SqlServerCe.SqlCeCommand(sql, cn)
-            command.CommandType = CommandType.Text
-            command.ExecuteNonQuery()
-            cn.Close()
+            Try
+                cn.Open()
+                ' exercise_id starts at 0 and goes up by 1 per row. This screen never writes the
+                ' comment column, so it stays null. nchar columns are fixed length, so names read back
+                ' are padded with spaces to 30 or 35 characters.
+                Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim command As New System.Data.SqlServerCe.SqlCeCommand(sql, cn)
+                command.CommandType = CommandType.Text
+                command.ExecuteNonQuery()
+            Finally
+                cn.Close()
+            End Try
         End If
     End Sub
 
@@ -1122,9 +1129,12 @@ Public Class Barbell_Shrugs_Sheet
                 SQL3object.Parameters("reps").Value = exReps3
                 SQL3object.ExecuteNonQuery()        '3rd insert here
             Catch exp As SqlServerCe.SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & exp.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
-                ' A SqlCeException from any step is caught above and leaves the rest of the
-                ' inserts unrun, and execution still goes on to the message below. The connection
+                ' A SqlCeException from any step is caught above, leaves the rest of the
+                ' inserts unrun and ends the save without the message below. The connection
                 ' is closed only if it reached the open state.
                 If SQLconn.State = System.Data.ConnectionState.Open Then SQLconn.Close()
             End Try
