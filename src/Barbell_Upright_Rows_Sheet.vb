@@ -1075,8 +1075,8 @@ Public Class Barbell_Upright_Rows_Sheet
                 ' second and third commands need no open of their own.
                 cn.Open()
                 ' There is no transaction, so each insert commits on its own. If one throws, the
-                ' Catch below ends the remaining inserts and keeps the rows already written, and
-                ' the saved message below still shows.
+                ' Catch below ends the remaining inserts and keeps the rows already written, then
+                ' reports the error instead of the saved message below.
                 objCmd.ExecuteNonQuery()
 
                 objCmd2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
@@ -1114,6 +1114,9 @@ Public Class Barbell_Upright_Rows_Sheet
                 objCmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' be sure to close the connection before exiting
                 If cn.State = ConnectionState.Open Then
