@@ -1110,6 +1110,9 @@ Public Class Barbell_Wrist_Curls_Sheet
                 insertcommand3.ExecuteNonQuery()
 
             Catch ex As System.Data.SqlServerCe.SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not all be saved. " & ex.Message, MsgBoxStyle.OkOnly, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Closes the connection whether or not an insert failed, so the file is released
                 ' before the message box appears.
