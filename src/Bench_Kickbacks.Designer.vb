@@ -226,9 +226,8 @@ Partial Public Class Bench_Kickbacks
     Me.Label7.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
     Me.Label7.Location = New System.Drawing.Point(8, 25)
     Me.Label7.Size = New System.Drawing.Size(208, 112)
-    Me.Label7.Text = "making sure to keep it from touching the bench when returning to the starting pos" & _
-        "ition. Repeat the movement for the desired number of repetitions and then perfo" & _
-        "rm it for the other leg."
+    Me.Label7.Text = "Your back should be slightly above parallel to the floor, with your head up. Brin" & _
+        "g one leg up toward your chest."
     '
     'performance_p1
     '
@@ -286,8 +285,9 @@ Partial Public Class Bench_Kickbacks
     Me.Label11.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular)
     Me.Label11.Location = New System.Drawing.Point(8, 32)
     Me.Label11.Size = New System.Drawing.Size(208, 96)
-    Me.Label11.Text = "Your back should be slightly above parallel to the floor, with your head up. Brin" & _
-        "g one leg up toward your chest."
+    Me.Label11.Text = "making sure to keep it from touching the bench when returning to the starting pos" & _
+        "ition. Repeat the movement for the desired number of repetitions and then perfo" & _
+        "rm it for the other leg."
     '
     'Bench_Kickbacks
     '
