@@ -1016,9 +1016,11 @@ Partial Public Class Bench_Kickbacks_Sheets
                 commandSet3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
-                ' The exception is only kept in a local, so control always goes on to the message
-                ' box below whatever the inserts did.
+                ' The user is told the sets were not saved, and the fields are left as they are.
                 Dim error1 As SqlCeException = ex
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & error1.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Return
 
             Finally
                 If connection.State = ConnectionState.Open Then
