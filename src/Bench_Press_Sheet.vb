@@ -1125,6 +1125,9 @@ Partial Public Class Bench_Press_Sheet
                 cmd2.Parameters("reps").Value = exReps3
                 cmd2.ExecuteNonQuery()
             Catch se As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + se.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Runs whether the inserts finished or threw, so the file is not left with an open
                 ' connection.
