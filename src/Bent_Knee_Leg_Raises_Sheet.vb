@@ -1133,9 +1133,12 @@ Public Class Bent_Knee_Leg_Raises_Sheet
 
             Catch CEx As SqlCeException
                 ' A SqlCeException stops the inserts at the failing row. Rows already inserted
-                ' stay, since no transaction wraps them. The exception is held in a local only and
-                ' is not shown or rethrown.
+                ' stay, since no transaction wraps them. The error is shown and the save ends
+                ' without the saved message.
                 Dim trycatch As SqlCeException = CEx
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & trycatch.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The State check covers a failure before Open, when there is nothing to close.
                 If connection.State = ConnectionState.Open Then
@@ -1143,7 +1146,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
                 End If
             End Try
 
-            ' Shown after the Try block whether the inserts succeeded or not. Yes clears the grid
+            ' Shown after the Try block only when the inserts succeeded. Yes clears the grid
             ' for more sets. No hides the form. Cancel leaves the values in place, so saving again
             ' inserts the same three rows a second time.
             ReturnValue = MsgBox("Your " & thisexercise & " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel, "Workout Wizard")
