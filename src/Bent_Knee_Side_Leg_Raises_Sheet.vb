@@ -1121,6 +1121,9 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
                 cmd5.ExecuteNonQuery()
 
             Catch sqlex As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not all be saved. " + sqlex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Closes the connection whether the inserts completed or threw.
                 If conn.State = ConnectionState.Open Then
