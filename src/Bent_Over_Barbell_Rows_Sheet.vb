@@ -1120,6 +1120,9 @@ Public Class Bent_Over_Barbell_Rows_Sheet
                 set3Command.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The connection is closed only if it was opened. If opening failed, its state is
                 ' not Open and there is nothing to close.
