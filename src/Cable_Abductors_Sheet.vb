@@ -1006,6 +1006,15 @@ Public Class Cable_Abductors_Sheet
         clrcounter = 0
     End Sub
     ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+    ''' <summary>
     ''' Next key. Moves focus along the fields row by row, through set, weight and reps, and wraps
     ''' from TextBox9 back to TextBox1.
     ''' </summary>
@@ -1067,7 +1076,7 @@ Public Class Cable_Abductors_Sheet
         'Invoke debounce clode so that only one save is done for every time
         'the save button is clicked
         If savecounter = 0 Then
-            ' savecounter returns to 0 only after the confirmation is answered. An exception other
+            ' savecounter returns to 0 only after the confirmation or error message is answered. An exception other
             ' than SqlCeException leaves this method early with savecounter still at 1, and from
             ' then on this handler does nothing.
             savecounter = 1
@@ -1152,7 +1161,7 @@ Public Class Cable_Abductors_Sheet
                 cmdsets2.Parameters.Item("reps").Value = exReps2
 
                 ' The inserts run one at a time with no transaction. A failure here leaves set 1
-                ' stored and sets 2 and 3 missing, and the empty Catch below hides it.
+                ' stored and sets 2 and 3 missing, and the Catch below reports it.
                 cmdsets2.ExecuteNonQuery()
 
                 'Save set 3
@@ -1175,6 +1184,9 @@ Public Class Cable_Abductors_Sheet
                 cmdsets3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not all be saved. " & ex.Message, vbOKOnly, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Runs whether or not an insert failed, so the file is closed before the message
                 ' box appears.
@@ -1183,8 +1195,8 @@ Public Class Cable_Abductors_Sheet
                 End If
             End Try
 
-            ' Shown after the Try in every case, whether the inserts succeeded or a SqlCeException
-            ' was swallowed by the empty Catch.
+            ' Shown after the Try only when all three inserts succeeded; a SqlCeException is
+            ' reported by the Catch, which returns early.
             answer = MsgBox("Your " & thisexercise & " sets have been saved. Will you be adding more sets for this exercise?", vbYesNoCancel, "Workout Wizard")
             ' Yes empties all nine boxes and their Integer fields for the next three sets. Cancel
             ' changes nothing, so the next save press writes the same values again.
