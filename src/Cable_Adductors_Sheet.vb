@@ -1086,8 +1086,8 @@ Partial Public Class Cable_Adductors_Sheet
             thisexercise = "Cable Adductors"
             thisConnection = Nothing
 
-            ' A SqlCeException from opening or from any insert skips the remaining inserts without
-            ' a message, and the prompt below is still shown. Other exception types leave this
+            ' A SqlCeException from opening or from any insert skips the remaining inserts, shows
+            ' a message and leaves before the prompt below. Other exception types leave this
             ' handler before the prompt and before savecounter is reset.
             Try
                 thisConnection = New SqlCeConnection( _
@@ -1174,6 +1174,10 @@ Partial Public Class Cable_Adductors_Sheet
                 thisCommand3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets were not all saved. " & ex.Message, _
+                       MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' This closes only a connection that actually opened, whether the inserts finished
                 ' or stopped part way.
