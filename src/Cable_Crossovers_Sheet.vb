@@ -1056,7 +1056,8 @@ Public Class Cable_Crossovers_Sheet
 
             Dim cnn As SqlCeConnection = Nothing
             ' A SqlCeException stops the inserts where it happened, and rows already inserted stay
-            ' in the table. The prompt below still appears and still reports the sets as saved.
+            ' in the table. The user is then told the sets were not saved, and the prompt below
+            ' does not appear.
             ' Other exception types are not caught here.
             Try
                 cnn = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
@@ -1115,6 +1116,9 @@ Public Class Cable_Crossovers_Sheet
 
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Return
 
             Finally
                 ' Closes the connection only if Open succeeded.
