@@ -1152,7 +1152,7 @@ Partial Public Class Chest_Dips_Sheet
             Dim cmd1str As String = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) " & "Values (?,?,?,?,?,?)"
             ' Each insert runs on its own, with no transaction around the three. If one throws a
             ' SqlCeException, the rows already written stay and the remaining inserts are skipped.
-            ' The catch is empty, so the message below is shown either way.
+            ' The catch reports the error and leaves, so the message below is shown only on success.
             Try
                 SqlCeCon = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
                 cmd1 = SqlCeCon.CreateCommand()
@@ -1231,6 +1231,9 @@ Partial Public Class Chest_Dips_Sheet
 
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 If SqlCeCon.State = ConnectionState.Open Then
                     SqlCeCon.Close()
