@@ -1280,6 +1280,9 @@ Public Class Close_Grip_Chins_Sheet
                 objectCommand3.ExecuteNonQuery()
 
             Catch objectException As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + objectException.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Closes only if Open was reached.
                 If objectConnection.State = ConnectionState.Open Then
@@ -1287,8 +1290,7 @@ Public Class Close_Grip_Chins_Sheet
                 End If
             End Try
 
-            ' Execution reaches this line after a caught SqlCeException as well as after all three
-            ' inserts succeed.
+            ' Execution reaches this line only after all three inserts succeed.
             response = MsgBox("Your " + thisexercise + " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel, "Workout Wizard")
 
 
