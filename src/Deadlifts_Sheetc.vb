@@ -1182,9 +1182,12 @@ Partial Public Class Deadlifts_Sheet
                 Scmd3.Parameters("reps").Value = exReps3
                 Scmd3.ExecuteNonQuery()
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
-                ' A SqlCeException from any insert is caught with no action, so the confirmation
-                ' below is still shown.
+                ' A SqlCeException from any insert is reported and the handler exits, so the
+                ' confirmation below is not shown.
                 If conn.State = ConnectionState.Open Then
                     conn.Close()
                 End If
