@@ -1030,7 +1030,7 @@ Public Class Decline_Bench_Press_Sheet
             Dim myconnection1 As SqlCeConnection = Nothing
             ' The three inserts share one connection and no transaction. If one raises
             ' SqlCeException, the rows already written stay, the rest are skipped, and the
-            ' exception is swallowed. Other exception types are not caught here.
+            ' user is told the save failed. Other exception types are not caught here.
             Try
                 ' Create the database connection
                 myconnection1 = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
@@ -1102,7 +1102,9 @@ Public Class Decline_Bench_Press_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
-                ' No processing.
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Close the connection.
                 If myconnection1.State = ConnectionState.Open Then
