@@ -1208,7 +1208,9 @@ Public Class Dumbbell_Bench_Press_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
-
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, vbOKOnly, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
 
             Finally
                 If con.State = ConnectionState.Open Then
@@ -1217,8 +1219,8 @@ Public Class Dumbbell_Bench_Press_Sheet
 
             End Try
 
-            ' This message appears whether or not the inserts succeeded. A SqlCeException is
-            ' caught above without any action, so the user is never told about it.
+            ' This message appears only when the inserts succeeded. A SqlCeException is
+            ' reported above and ends the save, leaving every field as it was.
             Dim result As MsgBoxResult = MsgBox("Your " & thisexercise & " sets have been saved. Will you be adding more sets for this exercise?", vbYesNoCancel, "Workout Wizard")
 
             ' Yes clears the sheet for more sets and starts again at the first set number. Cancel
