@@ -1086,6 +1086,9 @@ Public Class Dumbbell_Concentration_Curls_Sheet
 
                 cmd3.ExecuteNonQuery()
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Closes only an opened connection. The connection is opened just before the first
                 ' insert, so an exception before that point leaves it closed.
