@@ -1097,7 +1097,9 @@ Partial Public Class Dumbbell_Extensions_Sheet
                 mycm3.Parameters("reps").Value = exReps3
                 mycm3.ExecuteNonQuery()
             Catch ex As SqlServerCe.SqlCeException
-
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 If mycn.State = ConnectionState.Open Then
                     mycn.Close()
