@@ -1098,7 +1098,7 @@ Public Class Dumbbell_Flyes_Sheet
 
                 ' The three inserts run one after another with no transaction. If one throws an
                 ' SqlCeException, the rows already inserted stay, the remaining inserts are
-                ' skipped, and the code goes on to the message box.
+                ' skipped, and the error is shown in place of the message box.
                 Try
 
                     ' first create a connection from our sdf file
@@ -1190,7 +1190,9 @@ Public Class Dumbbell_Flyes_Sheet
 
 
                 Catch ex As SqlCeException
-
+                    MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                    savecounter = 0
+                    Exit Sub
                 Finally
                     ' Close runs only when the connection is open, because the exception may come
                     ' before Open is reached.
@@ -1199,7 +1201,7 @@ Public Class Dumbbell_Flyes_Sheet
                     End If
                 End Try
 
-            ' The message is shown after the Try block whatever its outcome.
+            ' The message is shown after the Try block only when every insert ran.
             re = MsgBox("Your " & thisexercise & " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel, "Workout Wizard")
             ' Yes clears all nine boxes and their fields so the next three sets can be entered,
             ' starting at the first box. Cancel leaves the entries in place, so saving again
