@@ -1142,8 +1142,8 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
             thisexercise = "Dumbbell Leg Curls"
             Dim cnSQL As SqlCeConnection = Nothing
             ' The three inserts share one connection and no transaction. A SqlCeException stops
-            ' the remaining inserts, rows already written stay, and the prompt below is still
-            ' shown.
+            ' the remaining inserts, rows already written stay, and an error message is shown in
+            ' place of the prompt below.
             Try
                 cnSQL = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
                 Dim cmd As SqlCeCommand = cnSQL.CreateCommand()
@@ -1209,6 +1209,9 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
                 cmd2.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Not all of your " & thisexercise & " sets could be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The connection is closed only if Open succeeded.
                 If cnSQL.State = ConnectionState.Open Then
