@@ -1114,6 +1114,16 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     End Sub
 
     ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Next key. It moves focus one box along, row by row, and wraps from TextBox9 back to
     ''' TextBox1.
     ''' </summary>
@@ -1266,6 +1276,9 @@ Public Class Dumbbell_Preacher_Curls_Sheet
                 oCommand3.ExecuteNonQuery()
 
             Catch exc As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & exc.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Return
 
             Finally
                 ' The connection may still be closed if the failure came before Open, so it is
@@ -1275,8 +1288,8 @@ Public Class Dumbbell_Preacher_Curls_Sheet
                 End If
             End Try
 
-            ' This message appears even when an insert raised SqlCeException, because the Catch
-            ' above reports nothing. Style 3 shows Yes, No and Cancel, and Cancel keeps the
+            ' This message appears only when all inserts succeeded, because the Catch above
+            ' reports the error and returns. Style 3 shows Yes, No and Cancel, and Cancel keeps the
             ' entered values and leaves the form open.
             Selection = MsgBox("Your " & thisexercise & " sets have been saved. Will you be adding more sets for this exercise?", 3, "Workout Wizard")
             ' Yes empties all nine boxes and their tracked values for the next sets, then puts
