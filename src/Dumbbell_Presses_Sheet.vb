@@ -1057,8 +1057,8 @@ Public Class Dumbbell_Presses_Sheet
             ' column and parameter size.
             thisexercise = "Dumbbell Presses"
             Dim conn As SqlCeConnection = Nothing
-            ' Only SqlCeException is caught, and it is dropped. The save message below appears
-            ' whether or not all three rows were written. Other exception types leave this handler
+            ' Only SqlCeException is caught. It is reported and the save message below is skipped.
+            ' Other exception types leave this handler
             ' with savecounter still 1.
             Try
                 conn = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
@@ -1123,7 +1123,9 @@ Public Class Dumbbell_Presses_Sheet
                 cmd3.Parameters("reps").Value = exReps3
                 cmd3.ExecuteNonQuery()
             Catch ex As System.Data.SqlServerCe.SqlCeException
-
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Closes the connection only if it was opened. This also runs when an insert has
                 ' thrown.
