@@ -170,20 +170,27 @@ Public Class Dumbbell_Pullovers_Sheet
             ' A rooted Windows CE path with no drive letter. It must match the connection strings
             ' here and in the save handler.
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
-            engine.CreateDatabase()
+            Try
+                engine.CreateDatabase()
+            Finally
+                engine.Dispose()
+            End Try
 
             'Create Table - workout_ppc dbase
             Dim connection As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             connection.Open()
-            Dim createtable_ppc As String
-            ' exercise_id starts at 0 and rises by 1, so the first three rows saved get ids 0, 1
-            ' and 2. This form never fills the comment column, so it stays NULL.
-            createtable_ppc = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim ceCommand As New SqlCeCommand(createtable_ppc, connection)
-            ceCommand.CommandType = System.Data.CommandType.Text
-            ceCommand.ExecuteNonQuery()
+            Try
+                Dim createtable_ppc As String
+                ' exercise_id starts at 0 and rises by 1, so the first three rows saved get ids 0, 1
+                ' and 2. This form never fills the comment column, so it stays NULL.
+                createtable_ppc = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim ceCommand As New SqlCeCommand(createtable_ppc, connection)
+                ceCommand.CommandType = System.Data.CommandType.Text
+                ceCommand.ExecuteNonQuery()
 
-            connection.Close()
+            Finally
+                connection.Close()
+            End Try
         End If
     End Sub
 
@@ -1121,7 +1128,9 @@ Public Class Dumbbell_Pullovers_Sheet
                 insertCommandSet3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
-
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.OkOnly, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Open is tested because a failure before connection.Open leaves the connection
                 ' closed.
