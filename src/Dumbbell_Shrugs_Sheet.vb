@@ -1114,6 +1114,11 @@ Public Class Dumbbell_Shrugs_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                savecounter = 0
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, _
+                       MsgBoxStyle.Exclamation, _
+                       "Workout Wizard")
+                Exit Sub
             Finally
                 If cn.State = ConnectionState.Open Then
                     cn.Close()
