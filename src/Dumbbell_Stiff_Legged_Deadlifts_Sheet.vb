@@ -1045,7 +1045,7 @@ Public Class Dumbbell_Stiff_Legged_Deadlifts_Sheet
             thisexercise = "Dumbbell Stiff-Legged Deadlifts"
             Dim connDB As SqlServerCe.SqlCeConnection = Nothing
             ' If any insert raises SqlCeException, the remaining inserts are skipped and the error
-            ' is not shown. The saved prompt below still appears. Rows inserted before the
+            ' is shown instead of the saved prompt below. Rows inserted before the
             ' exception stay in the table.
             Try
                 connDB = New SqlServerCe.SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
@@ -1107,6 +1107,9 @@ Public Class Dumbbell_Stiff_Legged_Deadlifts_Sheet
                 cmdDB3.ExecuteNonQuery()
 
             Catch exp As SqlServerCe.SqlCeException
+                MsgBox(exp.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Closes the connection whether the inserts finished or stopped on an exception.
                 If connDB.State = ConnectionState.Open Then
