@@ -1140,6 +1140,9 @@ Public Class Dumbbell_Upright_Rows_Sheet
                 insert3.Parameters("reps").Value = exReps3
                 insert3.ExecuteNonQuery()
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The state check closes the connection only when Open succeeded. It runs after a
                 ' normal finish and after a caught SqlCeException alike.
