@@ -178,20 +178,26 @@ Public Class Dumbbell_Wrist_Curls_Sheet
             ' The same file path is written out here, in the connection below and in the save; all
             ' of them must name the same file.
             Dim engine As SqlCeEngine = New SqlCeEngine("data source=" & "\My Documents\pww_dbase.sdf")
+            Dim conn As SqlCeConnection = Nothing
+            Try
+                engine.CreateDatabase()
+                conn = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
-            engine.CreateDatabase()
-            Dim conn As SqlCeConnection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
+                conn.Open()
+                ' exercise_id starts at 0 and grows by 1 per row. The nchar widths of 30 and 35 must
+                ' match the parameter sizes in the inserts. The comment column is never written by
+                ' this form, so rows saved here hold NULL there.
+                Dim sqlstring As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            conn.Open()
-            ' exercise_id starts at 0 and grows by 1 per row. The nchar widths of 30 and 35 must
-            ' match the parameter sizes in the inserts. The comment column is never written by
-            ' this form, so rows saved here hold NULL there.
-            Dim sqlstring As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-
-            Dim cmd As SqlCeCommand = New SqlCeCommand(sqlstring, conn)
-            cmd.CommandType = System.Data.CommandType.Text
-            cmd.ExecuteNonQuery()
-            conn.Close()
+                Dim cmd As SqlCeCommand = New SqlCeCommand(sqlstring, conn)
+                cmd.CommandType = System.Data.CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                If Not conn Is Nothing Then
+                    conn.Close()
+                End If
+                engine.Dispose()
+            End Try
         End If
     End Sub
 
@@ -1175,7 +1181,9 @@ Public Class Dumbbell_Wrist_Curls_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
-
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Return
             Finally
                 ' Closes the connection only if it was opened.
                 If conn.State = ConnectionState.Open Then
