@@ -1118,6 +1118,9 @@ Partial Public Class Floor_Crunches_Sheet
 
 
             Catch ex As SqlCeException
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The connection is closed only if it reached the open state, so a failure before
                 ' Open does not call Close on it.
