@@ -1642,11 +1642,14 @@ Public Class Front_Dumbbell_Raises_Sheet
                 cmd_third.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Return
 
             Finally
-                ' This closes the connection whether or not an insert failed. The SqlCeException
-                ' is caught above and goes no further, so the saved prompt below appears even when
-                ' some or all rows were not written.
+                ' This closes the connection whether or not an insert failed. A SqlCeException
+                ' is reported above and ends the save, so the saved prompt below does not appear
+                ' and the entries stay in their boxes.
                 If conn.State = ConnectionState.Open Then conn.Close()
 
             End Try
