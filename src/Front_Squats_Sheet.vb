@@ -1013,8 +1013,8 @@ Public Class Front_Squats_Sheet
                 ' Opened once and shared by all three commands; the Finally block below closes it.
                 cnn.Open()
                 ' Each insert commits on its own. If one throws a SqlCeException, the remaining
-                ' inserts are skipped and rows already written stay in the table. The confirmation
-                ' below is still shown.
+                ' inserts are skipped and rows already written stay in the table. An error message
+                ' is shown instead of the confirmation below.
                 cmd.ExecuteNonQuery()
 
                 cmd2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
@@ -1051,6 +1051,9 @@ Public Class Front_Squats_Sheet
 
                 cmd3.ExecuteNonQuery()
             Catch exc As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & exc.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' State is checked because the exception may have come before or during Open,
                 ' leaving the connection closed.
