@@ -1084,6 +1084,9 @@ Public Class Good_Mornings_Sheet
 
             Catch exp As SqlCeException
                 Dim err As SqlCeException = exp
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & err.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Runs whether or not an insert threw, so the database file is not left open after
                 ' a failed insert.
