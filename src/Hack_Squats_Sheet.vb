@@ -1130,6 +1130,9 @@ Public Class Hack_Squats_Sheet
                 command3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The connection is closed only if it reached the open state. A failure before
                 ' cn.Open leaves nothing to close.
