@@ -1092,6 +1092,9 @@ Partial Public Class Hammer_Curls_Sheet
                 cmd3.Parameters("reps").Value = Me.exReps3
                 cmd3.ExecuteNonQuery()
             Catch ex As SqlCeException
+                MsgBox("Not all of your " & Me.thisexercise & " sets could be saved. " & ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
 
                 If cn.State = ConnectionState.Open Then
