@@ -1059,9 +1059,9 @@ Partial Public Class Hyperextensions_Sheet
             thisexercise = "Hyperextensions"
 
             Dim mydb As SqlCeConnection = Nothing
-            ' A SqlCeException stops the remaining inserts and is dropped without a message. Rows
-            ' already inserted stay, as no transaction wraps the three commands. The confirmation
-            ' below is still shown.
+            ' A SqlCeException stops the remaining inserts, is shown in a message and ends the
+            ' save. Rows already inserted stay, as no transaction wraps the three commands. The
+            ' confirmation below is then not shown.
             Try
                 mydb = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
                 Dim cmd As SqlCeCommand = mydb.CreateCommand()
@@ -1122,7 +1122,9 @@ Partial Public Class Hyperextensions_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 If mydb.State = ConnectionState.Open Then
                     mydb.Close()
