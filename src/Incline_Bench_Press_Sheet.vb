@@ -1050,6 +1050,16 @@ Partial Class Incline_Bench_Press_Sheet
     End Sub
 
     ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Next key. Moves focus one box forward in reading order.
     ''' </summary>
     Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
@@ -1213,6 +1223,9 @@ Partial Class Incline_Bench_Press_Sheet
                 cmd2.ExecuteNonQuery()
 
             Catch sqx As SqlServerCe.SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not all be saved. " + sqx.Message, MsgBoxStyle.OkOnly, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Only an open connection is closed, because the failure may have come before
                 ' Open.
