@@ -1160,6 +1160,10 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
 
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, _
+                    MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Closing only when open keeps the Finally block from acting on a connection that
                 ' never opened.
