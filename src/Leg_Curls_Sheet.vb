@@ -1113,6 +1113,9 @@ Public Class Leg_Curls_Sheet
                 cmz.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not all be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The connection is closed only if Open succeeded; otherwise it was never opened.
                 If conn.State = ConnectionState.Open Then
