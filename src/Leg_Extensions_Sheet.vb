@@ -1228,11 +1228,13 @@ Partial Public Class Leg_Extensions_Sheet
             cmd3.ExecuteNonQuery()
 
         Catch ex As SqlCeException
-
+            MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.OkOnly, "Workout Wizard")
+            savecounter = 0
+            Exit Sub
 
         Finally
-            ' A SqlCeException from any insert is caught with no message, and the remaining
-            ' inserts are skipped. The confirmation below is shown either way. Other exception
+            ' A SqlCeException from any insert is shown to the user, the remaining inserts are
+            ' skipped and the confirmation below is not shown. Other exception
             ' types are not caught and leave this handler before the message.
             If cn.State = ConnectionState.Open Then
                 cn.Close()
