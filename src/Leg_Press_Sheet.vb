@@ -1168,6 +1168,9 @@ Partial Public Class Leg_Press_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch myerror As SqlCeException
+                MsgBox("Your " & thisexercise & " sets were not saved. " & myerror.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 If con.State = ConnectionState.Open Then
                     con.Close()
