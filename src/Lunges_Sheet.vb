@@ -1112,6 +1112,9 @@ Public Class Lunges_Sheet
                 command3.Parameters("reps").Value = exReps3
                 command3.ExecuteNonQuery()
             Catch err As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not all be saved. " & err.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Closes only when Open was reached. A failure before Open leaves the connection
                 ' closed already.
