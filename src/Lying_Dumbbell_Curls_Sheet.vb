@@ -1313,7 +1313,10 @@ Public Class Lying_Dumbbell_Curls_Sheet
                 InsCmd3.Parameters("reps").Value = exReps3
                 InsCmd3.ExecuteNonQuery()
             Catch ex As SqlCeException
-                'do nothing
+                ' Tell the user the sets were not stored and keep the entered values on screen.
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' MyConn starts as Nothing so that it is assigned before the Try. The connection
                 ' is closed only if it actually reached the Open state.
