@@ -1003,6 +1003,9 @@ Partial Class Lying_Leg_Raises_Sheet
                 insert_cmd_set3.ExecuteNonQuery()
 
             Catch err As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & err.Message, MsgBoxStyle.OKOnly, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
 
             Finally
                 ' Closes the connection only if it reached Open. A failure before Open leaves it
