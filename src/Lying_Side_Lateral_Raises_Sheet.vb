@@ -1254,6 +1254,10 @@ Public Class Lying_Side_Lateral_Raises_Sheet
                 workoutCMD3.ExecuteNonQuery()
 
             Catch ex As SqlServerCe.SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, _
+                    MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The connection is closed only if it actually reached the Open state.
                 If mySqlConnection.State = ConnectionState.Open Then
