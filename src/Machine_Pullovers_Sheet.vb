@@ -1285,6 +1285,9 @@ Public Class Machine_Pullovers_Sheet
                 select3.ExecuteNonQuery()
 
             Catch qerror
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & qerror.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 If sqlceconnect.State = ConnectionState.Open Then
                     sqlceconnect.Close()
