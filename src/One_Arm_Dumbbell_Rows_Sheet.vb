@@ -1417,6 +1417,9 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch myException As System.Data.SqlServerCe.SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + myException.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                Me.savecounter = 0
+                Exit Sub
 
             Finally
 
