@@ -936,7 +936,9 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
                 Command3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
-
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 If insertConnection.State = ConnectionState.Open Then
                     insertConnection.Close()
