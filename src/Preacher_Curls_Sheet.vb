@@ -162,6 +162,7 @@ Public Class Preacher_Curls_Sheet
         Else
             Dim wu_engine As New SqlServerCe.SqlCeEngine(cstring)
             wu_engine.CreateDatabase()
+            wu_engine.Dispose()
             Dim wu_conn As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             wu_conn.Open()
             ' exercise_id counts from 0 in steps of 1. The comment column is never filled by this
@@ -1374,6 +1375,9 @@ Public Class Preacher_Curls_Sheet
                 wuCmdicate3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 'Makes sure the Connexion to the SQL Server CE Database is closed
 
