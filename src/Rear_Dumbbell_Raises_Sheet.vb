@@ -1191,6 +1191,9 @@ Public Class Rear_Dumbbell_Raises_Sheet
                 sqlString3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
 
             Finally
                 ' Runs on success and after a caught SqlCeException alike.
@@ -1199,7 +1202,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
                 End If
 
             End Try
-            ' Shown after the Try whether or not the inserts raised an SqlCeException. Yes clears
+            ' Shown after the Try only when all the inserts succeeded. Yes clears
             ' the sheet for more sets and No hides the form. Cancel leaves the entries in place,
             ' so saving again would write the same rows a second time.
             msgboxValue = MsgBox("Your " + thisexercise + " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel, "Workout Wizard")
