@@ -130,21 +130,23 @@ Partial Public Class Rear_Leg_Scissors_Sheet
     ''' </summary>
     Private Sub CreateDatabase()
         If System.IO.File.Exists("\My Documents\pww_dbase.sdf") = False Then
-            Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
-            engine.CreateDatabase()
+            Using engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
+                engine.CreateDatabase()
+            End Using
 
 
-            Dim sqlconn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            sqlconn.Open()
-            ' exercise_id starts at 0 and goes up by 1 for each row. The column sizes must match
-            ' the parameter sizes used in PictureBox13_Clicked. nchar columns are fixed length, so
-            ' shorter names come back padded with spaces.
-            Dim ddlText As String = _
-    "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim createTableCmd As New SqlCeCommand(ddlText, sqlconn)
-            createTableCmd.CommandType = CommandType.Text
-            createTableCmd.ExecuteNonQuery()
-            sqlconn.Close()
+            Using sqlconn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
+                sqlconn.Open()
+                ' exercise_id starts at 0 and goes up by 1 for each row. The column sizes must match
+                ' the parameter sizes used in PictureBox13_Clicked. nchar columns are fixed length, so
+                ' shorter names come back padded with spaces.
+                Dim ddlText As String = _
+        "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim createTableCmd As New SqlCeCommand(ddlText, sqlconn)
+                createTableCmd.CommandType = CommandType.Text
+                createTableCmd.ExecuteNonQuery()
+                sqlconn.Close()
+            End Using
 
         End If
     End Sub
@@ -1001,6 +1003,9 @@ Partial Public Class Rear_Leg_Scissors_Sheet
                 ctl3b3.ExecuteNonQuery()
 
             Catch tryCatchException As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & tryCatchException.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
 
             Finally
 
