@@ -173,20 +173,27 @@ Public Class Reverse_Crunches_Sheet
             ' This path must match the connection string used when saving, or the insert opens a
             ' different file. Windows CE paths have no drive letter and start at the root.
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
-            engine.CreateDatabase()
+            Try
+                engine.CreateDatabase()
+            Finally
+                engine.Dispose()
+            End Try
             Dim cn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
-            cn.Open()
-            ' Column names and sizes here must match the insert in the save handler. IDENTITY(0,1)
-            ' numbers rows from 0 upward. The comment column is never written by this form, so it
-            ' stays NULL.
-            Dim strSQLcmd As String = "CREATE TABLE Workout_ppc " & _
-               "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-               "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim mycmd1 As New SqlCeCommand(strSQLcmd, cn)
-            mycmd1.CommandType = CommandType.Text
-            mycmd1.ExecuteNonQuery()
-            cn.Close()
+            Try
+                cn.Open()
+                ' Column names and sizes here must match the insert in the save handler. IDENTITY(0,1)
+                ' numbers rows from 0 upward. The comment column is never written by this form, so it
+                ' stays NULL.
+                Dim strSQLcmd As String = "CREATE TABLE Workout_ppc " & _
+                   "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                   "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim mycmd1 As New SqlCeCommand(strSQLcmd, cn)
+                mycmd1.CommandType = CommandType.Text
+                mycmd1.ExecuteNonQuery()
+            Finally
+                cn.Close()
+            End Try
 
         End If
 
@@ -1396,10 +1403,13 @@ Public Class Reverse_Crunches_Sheet
                 setThree.Parameters("weight").Value = exWeight3
                 setThree.Parameters("reps").Value = exReps3
 
-                ' An SqlCeException from any insert skips the inserts after it, and the code then
-                ' carries on to the prompt below.
+                ' An SqlCeException from any insert skips the inserts after it, shows the error and
+                ' returns without the prompt below.
                 setThree.ExecuteNonQuery()
             Catch ex As SqlCeException
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Runs whether or not an insert failed, and closes only a connection that reached
                 ' the open state.
