@@ -1249,7 +1249,7 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
             Dim conn As SqlCeConnection = Nothing
             ' No transaction wraps the three inserts. A SqlCeException from any insert skips the
             ' inserts after it, and rows already inserted stay in the file. The exception is
-            ' caught here and not rethrown, so the code continues to the message box either way.
+            ' caught here and not rethrown; the user is told the save failed and the sub ends.
             Try
                 'Try to connect to the database
                 conn = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
@@ -1330,6 +1330,10 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
                 conn_Command_3.ExecuteNonQuery()
             Catch ex As SqlCeException
                 'Catch error 
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message _
+                , MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 'If the connection state is open then close the connection to the database.
 
