@@ -990,6 +990,10 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
                 cmdexdata3.ExecuteNonQuery() 'execute database command
                 '
             Catch ex As System.Data.SqlServerCe.SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message _
+                       , MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' This runs both after all three inserts and after a caught SqlCeException, so the
                 ' file connection is released either way.
