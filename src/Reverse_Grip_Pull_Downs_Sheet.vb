@@ -1148,6 +1148,10 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
 
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, _
+                    MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Return
             Finally
                 ' A SqlCeException from any insert skips the inserts after it. Rows already
                 ' written stay, since no transaction wraps the three inserts. The connection is
