@@ -1367,7 +1367,7 @@ Public Class Reverse_Preacher_Curls_Sheet
             Dim conn As SqlCeConnection = Nothing
             ' The three inserts are separate statements with no transaction around them. If one
             ' throws a SqlCeException, the inserts after it are skipped, rows already inserted
-            ' stay in the table, and control goes on to the message box after End Try.
+            ' stay in the table, and the error is shown in place of the saved message.
             Try
                 ' here we we open a connection. Since the connection is long-lived, 
                 ' open it only once and do not close it until you are done with it.
@@ -1441,6 +1441,9 @@ Public Class Reverse_Preacher_Curls_Sheet
 
             Catch ex As SqlCeException
                 Dim sqlEx As SqlCeException = ex ' unexpected error occured
+                MsgBox(sqlEx.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' always clean your resources, in this case the connection
                 If conn.State = Data.ConnectionState.Open Then
