@@ -913,7 +913,7 @@ Public Class Rope_Crunches_Sheet
             thisexercise = "Rope Crunches"
             Dim testCon As SqlCeConnection = Nothing
             ' A SqlCeException from the open or from any insert is caught here and ends the
-            ' inserts. The "saved" message below still appears.
+            ' inserts. The user is told and the entries stay on the sheet.
             Try
                 testCon = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
 
@@ -987,6 +987,9 @@ Public Class Rope_Crunches_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 If testCon.State = ConnectionState.Open Then
                     testCon.Close()
