@@ -1039,8 +1039,8 @@ Public Class Rope_Pulldowns_Sheet
             thisexercise = "Rope Pull Downs"
             Dim conn As SqlCeConnection = Nothing
             ' The three inserts are not in a transaction. If a SqlCeException stops a later
-            ' insert, rows already written stay. The exception is caught without a message, and
-            ' the saved message below still appears.
+            ' insert, rows already written stay. The exception shows an error message, and the
+            ' saved message below does not appear.
             Try
 
                 conn = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
@@ -1109,6 +1109,9 @@ Public Class Rope_Pulldowns_Sheet
                 cmd3.Parameters("reps").Value = exReps3
                 cmd3.ExecuteNonQuery()
             Catch ex As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The state check is needed because an exception can happen before Open is
                 ' reached.
