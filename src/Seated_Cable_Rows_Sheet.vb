@@ -1044,7 +1044,7 @@ Partial Public Class Seated_Cable_Rows_Sheet
         ' before the insert below opens it.
         CreateDatabase()
 
-        ' The flag is set before any insert and cleared only at the end of this handler. A save
+        ' The flag is set before any insert and cleared only when this handler finishes. A save
         ' click that arrives before the handler finishes returns without inserting anything.
         If savecounter = 1 Then
             Exit Sub
@@ -1146,6 +1146,10 @@ Partial Public Class Seated_Cable_Rows_Sheet
             cmd3.ExecuteNonQuery()
 
         Catch ex As SqlCeException
+
+            MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+            savecounter = 0
+            Exit Sub
 
         Finally
 
