@@ -1185,6 +1185,9 @@ Public Class Seated_Calf_Raises_Sheet
                 sqlCmd_set3.Parameters("reps").Value = exReps3
                 sqlCmd_set3.ExecuteNonQuery()
             Catch sqlE As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & sqlE.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Return
             Finally
                 ' The connection is closed only if it reached the open state, so a failure before
                 ' Open does not try to close it.
