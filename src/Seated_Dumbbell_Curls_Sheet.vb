@@ -1099,7 +1099,7 @@ Public Class Seated_Dumbbell_Curls_Sheet
                 ' then run on the same open connection.
                 conn.Open()
                 ' Each insert commits on its own. If one throws SqlCeException, the later ones are
-                ' skipped, rows already written stay, and the message box below still appears.
+                ' skipped, rows already written stay, and the user is told the save failed.
                 cmd.ExecuteNonQuery()
 
                 cmd2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
@@ -1139,6 +1139,9 @@ Public Class Seated_Dumbbell_Curls_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch sqlexception As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not all be saved. " + sqlexception.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Closes the connection whether or not an insert threw.
                 If conn.State = ConnectionState.Open Then
