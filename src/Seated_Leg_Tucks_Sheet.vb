@@ -1214,6 +1214,9 @@ Public Class Seated_Leg_Tucks_Sheet
                 cmdSet3.Parameters("reps").Value = exReps3
                 cmdSet3.ExecuteNonQuery()
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Runs whether or not the inserts succeeded, and closes the connection only if
                 ' Open was reached.
