@@ -213,22 +213,29 @@ Public Class Side_Dumbbell_Raises_Sheet
             ' connection.
             Dim en As New SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
 
-            en.CreateDatabase()
+            Try
+                en.CreateDatabase()
+            Finally
+                en.Dispose()
+            End Try
 
             Dim sqlcon As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
-            sqlcon.Open()
+            Try
+                sqlcon.Open()
 
-            ' exercise_id is filled by the engine, starting at 0 and counting up by 1. The nchar
-            ' columns are fixed width, so shorter values are padded with spaces. This form never
-            ' writes the comment column, so it stays NULL in every row it saves.
-            Dim sqlText As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim sqlcmd As New SqlServerCe.SqlCeCommand(sqlText, sqlcon)
+                ' exercise_id is filled by the engine, starting at 0 and counting up by 1. The nchar
+                ' columns are fixed width, so shorter values are padded with spaces. This form never
+                ' writes the comment column, so it stays NULL in every row it saves.
+                Dim sqlText As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim sqlcmd As New SqlServerCe.SqlCeCommand(sqlText, sqlcon)
 
-            sqlcmd.CommandType = CommandType.Text
-            sqlcmd.ExecuteNonQuery()
-            ' The connection is closed here, so the save opens its own.
-            sqlcon.Close()
+                sqlcmd.CommandType = CommandType.Text
+                sqlcmd.ExecuteNonQuery()
+            Finally
+                ' The connection is closed here, so the save opens its own.
+                sqlcon.Close()
+            End Try
 
         End If
 
@@ -1358,6 +1365,9 @@ Public Class Side_Dumbbell_Raises_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch cfExeception As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & cfExeception.Message, MsgBoxStyle.OkOnly, "Workout Wizard")
+                savecounter = 0
+                Return
 
             Finally
                 ' Closes the connection only if it reached the open state.
