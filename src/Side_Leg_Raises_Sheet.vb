@@ -995,6 +995,16 @@ Public Class Side_Leg_Raises_Sheet
         clrcounter = 0
     End Sub
     'code for down button
+
+    ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
     Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' Moving focus makes the next box Focused at once. Without this flag, one press would fall
         ' through every later check and carry focus all the way down the chain. The flag limits
@@ -1151,7 +1161,10 @@ Public Class Side_Leg_Raises_Sheet
                 sqlCommand3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
-                'just bypass this in case user clicks save button more than once for this screen
+                'report the failure and leave the boxes as entered so the user can try again
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Close only what was opened. If Open itself failed, the state is still Closed.
                 If sqlConnection_var2.State = ConnectionState.Open Then
@@ -1159,8 +1172,8 @@ Public Class Side_Leg_Raises_Sheet
                 End If
 
             End Try
-            ' Shown after the Try block ends, so the message appears whether or not every insert
-            ' succeeded. Yes, No and Cancel are the three outcomes handled below.
+            ' Shown after the Try block ends, and only when no insert raised a database error.
+            ' Yes, No and Cancel are the three outcomes handled below.
             response = MsgBox("Your " & thisexercise & " sets have been saved. Will you be adding more sets for this exercise?", _
                              MsgBoxStyle.YesNoCancel, "Workout Wizard")
             ' Yes empties the boxes for the next three sets and returns focus to the first box.
