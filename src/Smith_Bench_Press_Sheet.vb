@@ -1159,7 +1159,9 @@ Public Class Smith_Bench_Press_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch exc As SqlCeException
-
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & exc.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Either way, we close the connection
                 If cn.State = ConnectionState.Open Then
