@@ -1328,6 +1328,9 @@ Public Class Smith_Incline_Bench_Press_Sheet
                 ' Execute the command
                 cmd3.ExecuteNonQuery()
             Catch exc As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not all be saved. " + exc.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Close the connection
                 If conn.State = ConnectionState.Open Then
@@ -1336,8 +1339,8 @@ Public Class Smith_Incline_Bench_Press_Sheet
                     conn.Close()
                 End If
             End Try
-            ' Reached after a SqlCeException as well, because the Catch does not rethrow. The
-            ' message is therefore shown even when an insert did not go through.
+            ' Reached only when every insert went through, since the Catch reports the error and
+            ' leaves the sub.
             answerYesOrno = MsgBox("Your " + thisexercise + " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel, "Workout Wizard")
 
             ' Yes clears all nine boxes and their values and refocuses the first set box, ready
