@@ -1146,6 +1146,9 @@ Public Class Smith_Shrugs_Sheet
                 ABLcmdSet2.ExecuteNonQuery()
 
             Catch ABLexcp As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + ABLexcp.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The connection is closed only if Open succeeded and left it open.
                 If ABLconn.State = System.Data.ConnectionState.Open Then
