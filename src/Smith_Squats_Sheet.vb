@@ -1083,9 +1083,12 @@ Public Class Smith_Squats_Sheet
                 cmd3.Parameters("reps").Value = exReps3
                 cmd3.ExecuteNonQuery()
             Catch ex As Data.SqlServerCe.SqlCeException
-                ' The exception is caught and not reported, so the code after the Try, including
-                ' the "saved" message, runs as it does after a full save.
+                ' The exception is reported and the save stops here, so the "saved" message below
+                ' is not shown. The entered values stay in place.
                 Dim errors As SqlCeException = ex
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & errors.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Return
             Finally
                 ' The connection is closed only if it is still open. This covers an exception
                 ' thrown either before or after Open.
