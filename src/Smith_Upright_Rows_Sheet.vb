@@ -1163,8 +1163,8 @@ Public Class Smith_Upright_Rows_Sheet
             'write the record to the database
             Dim dbconn As SqlServerCe.SqlCeConnection = Nothing
             ' No transaction wraps the three inserts. If one throws a SqlCeException, rows already
-            ' written stay, the remaining inserts are skipped, and the message below is still
-            ' shown.
+            ' written stay, the remaining inserts are skipped, and an error message is shown
+            ' instead of the saved message below.
             Try
                 dbconn = New SqlServerCe.SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
                 Dim dbcomm1 As SqlServerCe.SqlCeCommand = dbconn.CreateCommand
@@ -1231,6 +1231,9 @@ Public Class Smith_Upright_Rows_Sheet
                 dbcomm3.ExecuteNonQuery()
 
             Catch ex As SqlServerCe.SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not all be saved. " & ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The connection is closed only when the open step succeeded, so a failure before
                 ' Open does not attempt a close.
