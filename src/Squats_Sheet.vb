@@ -1508,6 +1508,9 @@ Public Class Squats_Sheet
                 mycommand3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Close is called only when Open succeeded. A connection that never opened is left
                 ' alone.
