@@ -151,23 +151,30 @@ Public Class Standing_Barbell_Curls_Sheet
             Dim sqlcreate As String
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             'Create DataBase here.
-            engine.CreateDatabase()
+            Try
+                engine.CreateDatabase()
+            Finally
+                engine.Dispose()
+            End Try
             cn = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             ' The engine makes an empty database file. The table has to be created over a
             ' separately opened connection.
             cn.Open()
+            Try
 
-            ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. Text goes into fixed-width
-            ' nchar columns, 30 wide for the user name and 35 for the exercise name. The comment
-            ' column is left out of every insert made by this form.
-            sqlcreate = "CREATE TABLE Workout_ppc (exercise_id int " _
-                          + "IDENTITY(0,1) Primary Key NOT NULL," _
-                          + "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. Text goes into fixed-width
+                ' nchar columns, 30 wide for the user name and 35 for the exercise name. The comment
+                ' column is left out of every insert made by this form.
+                sqlcreate = "CREATE TABLE Workout_ppc (exercise_id int " _
+                              + "IDENTITY(0,1) Primary Key NOT NULL," _
+                              + "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            Dim cmd = New SqlCeCommand(sqlcreate, cn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            cn.Close()
+                Dim cmd = New SqlCeCommand(sqlcreate, cn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                cn.Close()
+            End Try
 
         End If
     End Sub
@@ -1120,6 +1127,9 @@ Public Class Standing_Barbell_Curls_Sheet
                 insertcommand3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 If connection.State = ConnectionState.Open Then
                     connection.Close()
