@@ -848,7 +848,7 @@ Public Class Standing_Calf_Raises_Sheet
         Dim msgAnswer As New MsgBoxResult
         ' Ensures the database file and table exist before the connection below opens the file.
         CreateDatabase()
-        ' savecounter is set here and reset only at the end. Any exception other than
+        ' savecounter is set here and reset at the end or when a SqlCeException is caught. Any exception other than
         ' SqlCeException leaves it at 1, so later save taps are skipped for the life of this form.
         If savecounter = 0 Then
             savecounter = 1
@@ -941,6 +941,9 @@ Public Class Standing_Calf_Raises_Sheet
 
 
             Catch exceptionObject As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & exceptionObject.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
 
             Finally
                 ' The connection is closed only if it was opened, since cn.Open may not have been
@@ -949,8 +952,8 @@ Public Class Standing_Calf_Raises_Sheet
                     cn.Close()
                 End If
             End Try
-            ' A SqlCeException during the inserts is caught with no action, so this message
-            ' appears whether or not the rows were written. Yes is the default button.
+            ' A SqlCeException during the inserts shows an error and leaves the handler, so this
+            ' message appears only after all rows were written. Yes is the default button.
             msgAnswer = MsgBox("Your " & thisexercise & " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton1, "Workout Wizard")
 
             ' Yes clears the sheet for the next three sets. No hides the form, which keeps this
