@@ -1294,6 +1294,9 @@ Public Class Standing_Leg_Curls_Sheet
                 DB_CMD_3.ExecuteNonQuery()
 
             Catch EX As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & EX.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' make sure to close the connection
                 If DB_Connect.State = ConnectionState.Open Then DB_Connect.Close()
