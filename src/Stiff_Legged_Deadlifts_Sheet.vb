@@ -1134,6 +1134,9 @@ Public Class Stiff_Legged_Deadlifts_Sheet
                 exerCmd3.Parameters("reps").Value = exReps3
                 exerCmd3.ExecuteNonQuery()
             Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets were not all saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
 
             Finally
                 ' Closes the connection whether or not an insert threw.
