@@ -1417,6 +1417,9 @@ Partial Public Class T_Bar_Rows_Sheet
                 insertCmd3.ExecuteNonQuery()
 
             Catch myx As SqlServerCe.SqlCeException
+                MsgBox(myx.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
 
                 ' The connection is closed only if it reached the Open state.
@@ -1426,7 +1429,7 @@ Partial Public Class T_Bar_Rows_Sheet
             End Try
 
 
-            ' The prompt is shown after the Try block has finished, whatever happened inside it.
+            ' The prompt is shown after the Try block has finished without a database error.
             myq = (MsgBox("Your " + thisexercise + " sets have been saved. " & _
             "Will you be adding more sets for this exercise?", _
             MsgBoxStyle.YesNoCancel, "Workout Wizard"))
