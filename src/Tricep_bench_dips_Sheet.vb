@@ -1153,6 +1153,10 @@ Public Class Tricep_bench_dips_Sheet
             cmd3.ExecuteNonQuery()
 
         Catch ex As System.Data.SqlServerCe.SqlCeException
+            MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, _
+                MsgBoxStyle.OkOnly, "Workout Wizard")
+            savecounter = 0
+            Exit Sub
 
         Finally
             ' Runs whether or not an insert failed, so the connection is closed before the message
