@@ -1160,9 +1160,11 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
-                ' The exception is not shown to the user, and the message below appears whether or
-                ' not the inserts succeeded.
+                ' The error is shown to the user, and the saved message below is skipped.
                 Dim x As SqlCeException = ex
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & x.Message, MsgBoxStyle.OkOnly, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
 
             Finally
                 If conn.State = ConnectionState.Open Then
