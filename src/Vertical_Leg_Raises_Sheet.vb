@@ -968,7 +968,9 @@ Partial Public Class Vertical_Leg_Raises_Sheet
                 cmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
-
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The state is checked first because an exception can happen before or during
                 ' Open.
@@ -976,7 +978,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
                     cn.Close()
                 End If
             End Try
-            ' This prompt appears after the Try block, whether or not the inserts raised a
+            ' This prompt appears after the Try block, only when the inserts raised no
             ' SqlCeException.
             TheResponseSaved = MsgBox("Your " & thisexercise & " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel, "Workout Wizard")
 
