@@ -114,7 +114,7 @@ Public Class journal_addnotes
             Dim sql As String
             sql = "SELECT words FROM notes WHERE "
             sql += "(date = ?"
-            sql += ") "
+            sql += ") ORDER BY exercise_id"
 
             Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(sql, con)
             cmd.Parameters.Add(New SqlServerCe.SqlCeParameter("date", SqlDbType.DateTime))
@@ -124,7 +124,7 @@ Public Class journal_addnotes
             Dim notetext As String
 
             ' Each row read overwrites the box, so with several notes for a date only the last row
-            ' read is shown; the query has no ORDER BY.
+            ' read is shown; rows are ordered by exercise_id, so that is the latest note.
             While dr.Read() = True
                 notetext = dr("words")
                 TextBox2.Text = notetext
@@ -301,7 +301,7 @@ Public Class journal_addnotes
     End Sub
 
     Private Sub cmbDate_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDate.SelectedIndexChanged
-        If cmbDate Is Nothing Then
+        If cmbDate.SelectedIndex = -1 Then
             lvwOrder.Items.Clear()
             TextBox1.Text = " "
         Else
@@ -363,6 +363,9 @@ Public Sub savenotes()
             cmd.ExecuteNonQuery()
 
         Catch ex As SqlServerCe.SqlCeException
+            MsgBox("Sorry, your notes could not be saved. " & ex.Message, , "Workout Wizard")
+            savecounter = 0
+            Exit Sub
         Finally
             ' The connection is closed only if Open succeeded.
             If (con.State = ConnectionState.Open) Then
