@@ -132,6 +132,7 @@ Partial Public Class journal_erase_exercise
 		' Create an instance of the engine class and use that object to create the database.
 		Dim eng As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
 		eng.CreateDatabase()
+		eng.Dispose()
 
 		' Create a table in the database by first creating a connection object and a query object.
 		Dim connection As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
@@ -194,59 +195,62 @@ Partial Public Class journal_erase_exercise
 		' Create a connection object and an SQLcommand object.
 		Dim connection As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 		connection.Open()
+		Try
 
-		Dim weight As Integer
-		Dim set_number As Integer
-		Dim reps As Integer
-		Dim exercise As String
+			Dim weight As Integer
+			Dim set_number As Integer
+			Dim reps As Integer
+			Dim exercise As String
 
-		' Create a string and use it to set the SQLcommand's text.
-		Dim tsql As String = _
-			"SELECT exercise,weight,set_number,reps FROM workout_ppc WHERE "
-		tsql += "(date = @date"
-		' Rows with set number 0 are left out of this list, but the delete in Button2_Click
-		' removes every row for the exercise and date, including those.
-		tsql += ") AND set_number!=0 ORDER BY exercise, set_number"
-		Dim cmd As New SqlCeCommand(tsql, connection)
-		' The match is on the exact datetime, time of day included. Entries stored at other times
-		' on the same day form separate list items and do not match.
-		cmd.Parameters.Add(New SqlCeParameter("@date", CDate(cmbDate.Text)))
+			' Create a string and use it to set the SQLcommand's text.
+			Dim tsql As String = _
+				"SELECT exercise,weight,set_number,reps FROM workout_ppc WHERE "
+			tsql += "(date = @date"
+			' Rows with set number 0 are left out of this list, but the delete in Button2_Click
+			' removes every row for the exercise and date, including those.
+			tsql += ") AND set_number!=0 ORDER BY exercise, set_number"
+			Dim cmd As New SqlCeCommand(tsql, connection)
+			' The match is on the exact datetime, time of day included. Entries stored at other times
+			' on the same day form separate list items and do not match.
+			cmd.Parameters.Add(New SqlCeParameter("@date", CDate(cmbDate.Text)))
 
-		' Create a DataReader object from 'cmd'.
-		Dim dataReader As SqlCeDataReader = cmd.ExecuteReader()
+			' Create a DataReader object from 'cmd'.
+			Dim dataReader As SqlCeDataReader = cmd.ExecuteReader()
 
-		Dim lvi As ListViewItem
+			Dim lvi As ListViewItem
 
-		longDate = cmbDate.Text
-		TextBox1.Text = longDate.ToLongDateString
+			longDate = cmbDate.Text
+			TextBox1.Text = longDate.ToLongDateString
 
-		' Update the list view with data from the database.
-		lvwOrder.Items.Clear()
+			' Update the list view with data from the database.
+			lvwOrder.Items.Clear()
 
-		' Every column read here must be non-null, because DBNull cannot be converted to String or
-		' Integer.
-		Do While dataReader.Read()
-			exercise = dataReader("exercise")
-			lvi = New ListViewItem(exercise)
-			set_number = dataReader("set_number")
-			' The order of the sub-items must match the column order set in FormatListView.
-			lvi.SubItems.Add(set_number)
-			weight = dataReader("weight")
-			lvi.SubItems.Add(weight)
-			reps = dataReader("reps")
-			lvi.SubItems.Add(reps)
-			lvwOrder.Items.Add(lvi)
-		Loop
+			' Every column read here must be non-null, because DBNull cannot be converted to String or
+			' Integer.
+			Do While dataReader.Read()
+				exercise = dataReader("exercise")
+				lvi = New ListViewItem(exercise)
+				set_number = dataReader("set_number")
+				' The order of the sub-items must match the column order set in FormatListView.
+				lvi.SubItems.Add(set_number)
+				weight = dataReader("weight")
+				lvi.SubItems.Add(weight)
+				reps = dataReader("reps")
+				lvi.SubItems.Add(reps)
+				lvwOrder.Items.Add(lvi)
+			Loop
 
-		' Clean up after the program
-		dataReader.Close()
-		connection.Close()
+			' Clean up after the program
+			dataReader.Close()
+		Finally
+			connection.Close()
+		End Try
 
 	End Sub
 
     Private Sub cmbDate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDate.SelectedIndexChanged
 
-        If cmbDate Is Nothing Then
+        If cmbDate.SelectedIndex = -1 Then
             lvwOrder.Items.Clear()
             cmbExercise.Items.Clear()
             TextBox1.Text = " "
@@ -266,10 +270,10 @@ Partial Public Class journal_erase_exercise
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         'This routine "erases" entries for the selected exercise and date chosen by the user.
-        If cmbDate.Text = "" Or cmbExercise.Text = "" Then
+        If cmbDate.Text = "" Or Not IsDate(cmbDate.Text) Or cmbExercise.Text = "" Then
 
             ' When both boxes are empty, only the date message is shown.
-            If cmbDate.Text = "" Then
+            If cmbDate.Text = "" Or Not IsDate(cmbDate.Text) Then
                 MsgBox("Please select the date that you wish to delete.", MsgBoxStyle.OkOnly, "Workout Wizard")
             ElseIf cmbExercise.Text = "" Then
                 MsgBox("Please select the exercise that you wish to delete.", MsgBoxStyle.OkOnly, "Workout Wizard")
