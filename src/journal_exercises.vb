@@ -149,6 +149,7 @@ Public Class journal_exercises
             engine = New System.Data.SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
 
             engine.CreateDatabase()
+            engine.Dispose()
 
             Dim conn As New System.Data.SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             Dim cmdString As String
