@@ -146,19 +146,29 @@ Public Class Wide_Grip_Chins_Sheet
         If System.IO.File.Exists("\My Documents\pww_dbase.sdf") Then Return
         Dim db As SqlServerCe.SqlCeEngine
         db = New SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
-        db.CreateDatabase()
+        Try
+            db.CreateDatabase()
+        Finally
+            db.Dispose()
+        End Try
         Dim c1 As SqlServerCe.SqlCeConnection
         c1 = New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
+        Dim cmd As SqlServerCe.SqlCeCommand = Nothing
 
-        c1.Open()
-        ' exercise_id starts at 0 and rises by 1 per row. user_name and exercise are fixed-length
-        ' nchar and padded with spaces; their lengths, 30 and 35, match the parameter sizes used
-        ' in the inserts.
-        Dim cmdText As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-        Dim cmd As New SqlServerCe.SqlCeCommand(cmdText, c1)
-        cmd.CommandType = CommandType.Text
-        cmd.ExecuteNonQuery()
-        c1.Close()
+        Try
+            c1.Open()
+            ' exercise_id starts at 0 and rises by 1 per row. user_name and exercise are fixed-length
+            ' nchar and padded with spaces; their lengths, 30 and 35, match the parameter sizes used
+            ' in the inserts.
+            Dim cmdText As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+            cmd = New SqlServerCe.SqlCeCommand(cmdText, c1)
+            cmd.CommandType = CommandType.Text
+            cmd.ExecuteNonQuery()
+        Finally
+            If Not cmd Is Nothing Then cmd.Dispose()
+            c1.Close()
+            c1.Dispose()
+        End Try
     End Sub
 
 
@@ -1132,8 +1142,8 @@ Public Class Wide_Grip_Chins_Sheet
 
             Dim cn As SqlServerCe.SqlCeConnection = Nothing
             ' There is no transaction. A SqlCeException from any insert ends the block and rows
-            ' already inserted stay in the table. The Catch does not report the error, so the
-            ' saved message below still appears.
+            ' already inserted stay in the table. The Catch reports the error and returns before
+            ' the saved message below.
             Try
                 cn = New SqlServerCe.SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
                 ' Each insert has its own command because each carries its own parameter
@@ -1211,6 +1221,9 @@ Public Class Wide_Grip_Chins_Sheet
 
                 cmd3.ExecuteNonQuery()
             Catch ex As SqlServerCe.SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, 0, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Runs whether or not an insert threw; the state check skips Close when Open was
                 ' never reached.
