@@ -7,6 +7,7 @@ Imports Mono.Data.Sqlite
 Namespace System.Data.SqlServerCe
 
     Public Class SqlCeCommand
+        Implements IDisposable
 
         Public CommandText As String
         Public CommandType As CommandType = CommandType.Text
@@ -67,6 +68,10 @@ Namespace System.Data.SqlServerCe
             End Using
             Return sql
         End Function
+
+        ''' <summary>Each run makes and drops its own SQLite command, so there is nothing to release.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
 
     End Class
 

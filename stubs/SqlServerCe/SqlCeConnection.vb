@@ -4,6 +4,7 @@ Imports Mono.Data.Sqlite
 Namespace System.Data.SqlServerCe
 
     Public Class SqlCeConnection
+        Implements IDisposable
 
         Friend ReadOnly Sqlite As SqliteConnection
 
@@ -43,6 +44,10 @@ Namespace System.Data.SqlServerCe
         Public Function CreateCommand() As SqlCeCommand
             Return New SqlCeCommand(Nothing, Me)
         End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Sqlite.Dispose()
+        End Sub
 
     End Class
 

@@ -5,6 +5,7 @@ Imports Mono.Data.Sqlite
 Namespace System.Data.SqlServerCe
 
     Public Class SqlCeEngine
+        Implements IDisposable
 
         Private ReadOnly path As String
 
@@ -19,6 +20,10 @@ Namespace System.Data.SqlServerCe
             Catch ex As Exception
                 Throw New SqlCeException(ex.Message, ex)
             End Try
+        End Sub
+
+        ''' <summary>The engine keeps nothing open between calls, so there is nothing to release.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
 
     End Class
