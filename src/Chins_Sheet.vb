@@ -1293,7 +1293,9 @@ Public Class Chins_Sheet
                 cmdInsertCustomer3.ExecuteNonQuery()
 
             Catch sqlException As SqlCeException
-                Exit Try
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & sqlException.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' The connection is closed whether the inserts finished or stopped early.
                 If cnSet1.State = ConnectionState.Open Then

@@ -1175,9 +1175,11 @@ Partial Public Class Dumbbell_Squats_Sheet
             Catch ex As SqlCeException
                 ' A SqlCeException stops any inserts after the one that failed. Rows already
                 ' inserted stay in the table, because no transaction wraps the three inserts. The
-                ' exception is kept in a local variable and is not rethrown, so the prompt below
-                ' is still shown.
+                ' error is shown and the save ends without the prompt below.
                 exception = CType(ex, SqlCeException)
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & exception.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                savecounter = 0
+                Exit Sub
             Finally
                 ' Closes the connection whether the inserts succeeded or failed.
                 If con.State = ConnectionState.Open Then con.Close()
