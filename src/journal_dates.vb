@@ -207,7 +207,7 @@ Public Class journal_dates
 
     Private Sub cmbDate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDate.SelectedIndexChanged
 
-        If cmbDate Is Nothing Then
+        If cmbDate.SelectedIndex = -1 Then
             lvwOrder.Items.Clear()
             TextBox1.Text = " "
         Else

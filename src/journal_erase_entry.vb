@@ -281,7 +281,7 @@ Public Class journal_erase_entry
 
     Private Sub cmbDate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDate.SelectedIndexChanged
 
-        If cmbDate Is Nothing Then
+        If cmbDate.SelectedIndex = -1 Then
             lvwOrder.Items.Clear()
             TextBox1.Text = " "
         Else

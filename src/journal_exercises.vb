@@ -256,7 +256,7 @@ Public Class journal_exercises
     End Sub
 
     Private Sub cmbDate_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDate.SelectedIndexChanged
-        If cmbDate Is Nothing Then
+        If cmbDate.SelectedIndex = -1 Then
             lvwOrder.Items.Clear()
 
         Else

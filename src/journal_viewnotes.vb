@@ -136,7 +136,7 @@ Public Class journal_viewnotes
     End Sub
 
     Private Sub cmbDate_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDate.SelectedIndexChanged
-        If cmbDate Is Nothing Then
+        If cmbDate.SelectedIndex = -1 Then
             TextBox2.Text = ""
             TextBox1.Text = " "
         Else
