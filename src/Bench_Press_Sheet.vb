@@ -979,6 +979,16 @@ Partial Public Class Bench_Press_Sheet
     End Sub
 
 
+    ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
     Private Sub PictureBox11_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         ' brkTst limits each tap to one move. Without it, the box just given focus would match the
         ' following If in the same pass, and one tap would cascade through the remaining checks.

@@ -965,6 +965,16 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
     Private Sub TextBox9_focused(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox9.GotFocus
         clrcounter = 0
     End Sub
+
+    ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
     ''' <summary>
     ''' Moves focus one box forward. Focus changes also reset the clear counter through the GotFocus
     ''' handlers.

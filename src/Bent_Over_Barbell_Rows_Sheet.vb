@@ -972,6 +972,16 @@ Public Class Bent_Over_Barbell_Rows_Sheet
     End Sub
 
     ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
     ''' This is the return key. It moves focus one box forward: set, weight and reps for set 1, then
     ''' set 2, then set 3. That is TextBox1, 2, 3, 4b, 5, 6, 7b, 8, 9. From TextBox9 it wraps to
     ''' TextBox1, and with no box focused it does nothing.

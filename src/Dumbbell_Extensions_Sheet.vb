@@ -949,6 +949,16 @@ Partial Public Class Dumbbell_Extensions_Sheet
 
     'When next button is hit set focus to next textbox.
 
+    ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
     Private Sub PictureBox11_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click, PictureBox11.DoubleClick
         Dim check As Integer = 0 ' this variable rechecks if textbox has focus. 
         ' check lets only the first matching block run. Focus moves at once, so without it the box

@@ -972,6 +972,16 @@ Public Class Dumbbell_Stiff_Legged_Deadlifts_Sheet
     End Sub
 
     ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Moves focus one field forward per tap, in the order set, weight, reps of row one, then rows
     ''' two and three, and wraps from TextBox9 back to TextBox1. firstTime stops the chain after the
     ''' first move. Without it, focusing TextBox2 would make the next test true as well, and focus

@@ -979,6 +979,16 @@ Partial Public Class Floor_Crunches_Sheet
     End Sub
 
     ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Next key. It moves focus one box forward in row order (set, weight, reps for row 1, then
     ''' rows 2 and 3), and from TextBox9 it wraps back to TextBox1. Focus() takes effect at once, so
     ''' the box just focused would pass the next If and move again. focusflag stops that, so one

@@ -1109,6 +1109,16 @@ Public Class Lying_Side_Lateral_Raises_Sheet
 #End Region
 
 #Region " Left to Right Box Hop - frmLying_Side_Lateral_Raises_Sheet "
+
+    ''' <summary>
+    ''' Only digits and control keys such as backspace can be typed straight into a box, so the
+    ''' keypad handlers can always convert the text.
+    ''' </summary>
+    Private Sub TextBoxes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress, TextBox3.KeyPress, TextBox4b.KeyPress, TextBox5.KeyPress, TextBox6.KeyPress, TextBox7b.KeyPress, TextBox8.KeyPress, TextBox9.KeyPress
+        If (e.KeyChar < "0"c OrElse e.KeyChar > "9"c) AndAlso Not Char.IsControl(e.KeyChar) Then
+            e.Handled = True
+        End If
+    End Sub
     ''' <summary>
     ''' Next-box key. Focus moves through Set, Weight, Reps of set 1, then set 2, then set 3, and
     ''' wraps from TextBox9 back to TextBox1. If no box has focus, nothing moves.
