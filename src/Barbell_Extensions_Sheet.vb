@@ -164,20 +164,24 @@ Public Class Barbell_Extensions_Sheet
         If (Not IO.File.Exists("\My Documents\pww_dbase.sdf")) Then
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
+            Try
+                conn.Open()
 
-            ' Create_str for table "workout_ppc", a new table that includes primary peripheral components (ppc) in order to better store and display user data 
-            Dim Create_str As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) " _
-            & "Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number" _
-            & " int,weight int,reps int,comment nchar(255))"
+                ' Create_str for table "workout_ppc", a new table that includes primary peripheral components (ppc) in order to better store and display user data 
+                Dim Create_str As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) " _
+                & "Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number" _
+                & " int,weight int,reps int,comment nchar(255))"
 
-            Dim Cmd As SqlCeCommand = New SqlCeCommand(Create_str, conn)
-            Cmd.CommandType = CommandType.Text
-            Cmd.ExecuteNonQuery()
+                Dim Cmd As SqlCeCommand = New SqlCeCommand(Create_str, conn)
+                Cmd.CommandType = CommandType.Text
+                Cmd.ExecuteNonQuery()
 
-            conn.Close()
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
     Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick

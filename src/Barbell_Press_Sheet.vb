@@ -152,18 +152,22 @@ Public Class Barbell_Press_Sheet
         If Not System.IO.File.Exists("\My Documents\pww_dbase.sdf") Then
             Dim DB As New Data.SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             DB.CreateDatabase()
+            DB.Dispose()
             Dim connection As New Data.SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            connection.Open()
-            ' exercise_id is an identity starting at 0 and stepping by 1, so inserts leave it out.
-            ' comment is not filled by the save below and stays NULL. nchar columns are fixed
-            ' width, so stored names are padded with spaces to 30 or 35 characters.
-            Dim sqlString As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim dbcommand As New SqlCeCommand(sqlString, connection)
-            dbcommand.CommandType = Data.CommandType.Text
-            dbcommand.ExecuteNonQuery()
-            ' There is no Try here, so an exception escapes to the caller. In PictureBox13_Clicked
-            ' this call sits before the save's Try block.
-            connection.Close()
+            Try
+                connection.Open()
+                ' exercise_id is an identity starting at 0 and stepping by 1, so inserts leave it out.
+                ' comment is not filled by the save below and stays NULL. nchar columns are fixed
+                ' width, so stored names are padded with spaces to 30 or 35 characters.
+                Dim sqlString As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim dbcommand As New SqlCeCommand(sqlString, connection)
+                dbcommand.CommandType = Data.CommandType.Text
+                dbcommand.ExecuteNonQuery()
+                ' There is no Try here, so an exception escapes to the caller. In PictureBox13_Clicked
+                ' this call sits before the save's Try block.
+            Finally
+                connection.Close()
+            End Try
         End If
         
     End Sub

@@ -146,17 +146,21 @@ Public Class Barbell_Wrist_Curls_Sheet
         If Not System.IO.File.Exists("\My Documents\pww_dbase.sdf") Then
             Dim engine As New System.Data.SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             Dim prog_cn As New System.Data.SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            prog_cn.Open()
-            ' IDENTITY(0,1) numbers rows from 0 upward. The nchar columns are fixed length and
-            ' space-padded, so "Barbell Wrist Curls" is stored padded to 35 characters. The
-            ' inserts never set comment, so it stays NULL.
-            Dim prog_cmdstr As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim prog_cmd As New System.Data.SqlServerCe.SqlCeCommand(prog_cmdstr, prog_cn)
+            Try
+                prog_cn.Open()
+                ' IDENTITY(0,1) numbers rows from 0 upward. The nchar columns are fixed length and
+                ' space-padded, so "Barbell Wrist Curls" is stored padded to 35 characters. The
+                ' inserts never set comment, so it stays NULL.
+                Dim prog_cmdstr As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim prog_cmd As New System.Data.SqlServerCe.SqlCeCommand(prog_cmdstr, prog_cn)
 
-            prog_cmd.CommandType = CommandType.Text
-            prog_cmd.ExecuteNonQuery()
-            prog_cn.Close()
+                prog_cmd.CommandType = CommandType.Text
+                prog_cmd.ExecuteNonQuery()
+            Finally
+                prog_cn.Close()
+            End Try
 
         End If
     End Sub

@@ -147,15 +147,19 @@ Partial Public Class Bench_Kickbacks_Sheets
         If File.Exists("\My Documents\pww_dbase.sdf") Then Return
         Dim engine As SqlCeEngine = New SqlCeEngine(connectionString)
         engine.CreateDatabase()
+        engine.Dispose()
         Dim connection As SqlCeConnection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-        connection.Open()
-        ' exercise_id starts at 0 and goes up by 1. The nchar sizes 30 and 35 match the parameter
-        ' sizes used in Save.
-        commandString = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-        Dim command As SqlCeCommand = New SqlCeCommand(commandString, connection)
-        command.CommandType = CommandType.Text
-        command.ExecuteNonQuery()
-        connection.Close()
+        Try
+            connection.Open()
+            ' exercise_id starts at 0 and goes up by 1. The nchar sizes 30 and 35 match the parameter
+            ' sizes used in Save.
+            commandString = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+            Dim command As SqlCeCommand = New SqlCeCommand(commandString, connection)
+            command.CommandType = CommandType.Text
+            command.ExecuteNonQuery()
+        Finally
+            connection.Close()
+        End Try
 
     End Sub
     ''' <summary>

@@ -138,18 +138,22 @@ Partial Public Class Bench_Press_Sheet
             Dim engine As New _
              System.Data.SqlServerCe.SqlCeEngine(dbconn)
             engine.CreateDatabase()
+            engine.Dispose()
 
             Dim sqlCnn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            sqlCnn.Open()
-            Dim sqlCmd As SqlCeCommand
-            ' exercise_id starts at 0 and rises by 1 per row. The comment column is never written
-            ' by this form, so it stays NULL. Column widths 30 and 35 must match the NChar
-            ' parameter sizes in the save handler.
-            Dim sSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            sqlCmd = New SqlCeCommand(sSql, sqlCnn)
-            sqlCmd.CommandType = CommandType.Text
-            sqlCmd.ExecuteNonQuery()
-            sqlCnn.Close()
+            Try
+                sqlCnn.Open()
+                Dim sqlCmd As SqlCeCommand
+                ' exercise_id starts at 0 and rises by 1 per row. The comment column is never written
+                ' by this form, so it stays NULL. Column widths 30 and 35 must match the NChar
+                ' parameter sizes in the save handler.
+                Dim sSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                sqlCmd = New SqlCeCommand(sSql, sqlCnn)
+                sqlCmd.CommandType = CommandType.Text
+                sqlCmd.ExecuteNonQuery()
+            Finally
+                sqlCnn.Close()
+            End Try
         End If
 
     End Sub

@@ -154,24 +154,28 @@ Public Class Bent_Knee_Leg_Raises_Sheet
             ' This makes only an empty database file. The table is added below over a separate
             ' connection.
             engine.CreateDatabase()
+            engine.Dispose()
             Dim cnn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            cnn.Open()
-            ' IDENTITY(0,1) numbers rows from 0 in steps of 1. The nchar columns are fixed length,
-            ' so stored text is padded with spaces to 30, 35 or 255 characters. The save never
-            ' writes comment, so it stays NULL.
-            Dim sqlCommand As String = "CREATE TABLE Workout_ppc " _
-            & "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL" _
-            & ",user_name nchar(30)" _
-            & ",date datetime" _
-            & ",exercise nchar(35)" _
-            & ",set_number int" _
-            & ",weight int" _
-            & ",reps int" _
-            & ",comment nchar(255))"
-            Dim cmd As New SqlCeCommand(sqlCommand, cnn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            cnn.Close()
+            Try
+                cnn.Open()
+                ' IDENTITY(0,1) numbers rows from 0 in steps of 1. The nchar columns are fixed length,
+                ' so stored text is padded with spaces to 30, 35 or 255 characters. The save never
+                ' writes comment, so it stays NULL.
+                Dim sqlCommand As String = "CREATE TABLE Workout_ppc " _
+                & "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL" _
+                & ",user_name nchar(30)" _
+                & ",date datetime" _
+                & ",exercise nchar(35)" _
+                & ",set_number int" _
+                & ",weight int" _
+                & ",reps int" _
+                & ",comment nchar(255))"
+                Dim cmd As New SqlCeCommand(sqlCommand, cnn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                cnn.Close()
+            End Try
         End If
     End Sub
 

@@ -163,24 +163,28 @@ Public Class Bent_Knee_Side_Leg_Raises_Sheet
         If File.Exists(dbFilePath) = False Then
             sce = New SqlCeEngine("data source=" + dbFilePath)
             sce.CreateDatabase()
+            sce.Dispose()
             cn = New SqlCeConnection("Data Source=" + dbFilePath)
 
 
-            cn.Open()
+            Try
+                cn.Open()
 
 
-            ' IDENTITY(0,1) numbers rows from 0 upward. The nchar columns are fixed width and pad
-            ' shorter values with spaces. The exercise name has 25 characters and fits in 35.
-            sql = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                ' IDENTITY(0,1) numbers rows from 0 upward. The nchar columns are fixed width and pad
+                ' shorter values with spaces. The exercise name has 25 characters and fits in 35.
+                sql = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            cmd = New SqlCeCommand(sql, cn)
+                cmd = New SqlCeCommand(sql, cn)
 
-            cmd.CommandType = CommandType.Text
+                cmd.CommandType = CommandType.Text
 
-            cmd.ExecuteNonQuery()
+                cmd.ExecuteNonQuery()
 
 
-            cn.Close()
+            Finally
+                cn.Close()
+            End Try
 
 
         End If

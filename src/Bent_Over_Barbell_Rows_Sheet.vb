@@ -150,18 +150,22 @@ Public Class Bent_Over_Barbell_Rows_Sheet
         If retVal = False Then
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             ' the line below creates a string containing SQL command to do the work (to create the table) that we need...
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
-            ' exercise_id counts from 0 in steps of 1. The comment column is part of the table,
-            ' but this screen never writes it.
-            Dim command1 As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            ' Create the SqlCeCommand object and pass in the SQL string and connection
-            Dim cmd As New SqlCeCommand(command1, conn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            conn.Close()
+            Try
+                conn.Open()
+                ' exercise_id counts from 0 in steps of 1. The comment column is part of the table,
+                ' but this screen never writes it.
+                Dim command1 As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                ' Create the SqlCeCommand object and pass in the SQL string and connection
+                Dim cmd As New SqlCeCommand(command1, conn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
         End If
 
     End Sub

@@ -155,22 +155,26 @@ Public Class Cable_Abductors_Sheet
         'Create the database
         Dim engine As New System.Data.SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
         engine.CreateDatabase()
+        engine.Dispose()
 
         Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-        conn.Open()
+        Try
+            conn.Open()
 
-        ' Column sizes must match the parameter sizes in the save handler: user_name nchar(30),
-        ' exercise nchar(35). IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The save
-        ' never writes the comment column, so it stays NULL.
-        Dim sSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-            "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+            ' Column sizes must match the parameter sizes in the save handler: user_name nchar(30),
+            ' exercise nchar(35). IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The save
+            ' never writes the comment column, so it stays NULL.
+            Dim sSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-        ' If CREATE TABLE throws, the exception reaches the caller and the file is left in place
-        ' without the table. The existence check above then skips creation on every later call.
-        Dim cmd As New SqlCeCommand(sSql, conn)
-        cmd.CommandType = CommandType.Text
-        cmd.ExecuteNonQuery()
-        conn.Close()
+            ' If CREATE TABLE throws, the exception reaches the caller and the file is left in place
+            ' without the table. The existence check above then skips creation on every later call.
+            Dim cmd As New SqlCeCommand(sSql, conn)
+            cmd.CommandType = CommandType.Text
+            cmd.ExecuteNonQuery()
+        Finally
+            conn.Close()
+        End Try
 
     End Sub
 

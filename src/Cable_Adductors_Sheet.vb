@@ -179,27 +179,31 @@ Partial Public Class Cable_Adductors_Sheet
         If File.Exists(filename) = False Then
             Dim ceEngine As New SqlCeEngine("data source=" & filename)
             ceEngine.CreateDatabase()
+            ceEngine.Dispose()
             Dim thisConnection As SqlCeConnection
             thisConnection = New SqlCeConnection("Data Source=" & filename)
-            thisConnection.Open()
-            ' exercise_id starts at 0 and counts up by 1 per row. The nchar sizes match the
-            ' parameter sizes used in the inserts: 30 for user_name and 35 for exercise. The
-            ' comment column is never filled by this form.
-            Dim mySQL7 As String = "CREATE TABLE Workout_ppc " & _
-                "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-                "user_name nchar(30)," & _
-                "date datetime," & _
-                "exercise nchar(35)," & _
-                "set_number int," & _
-                "weight int," & _
-                "reps int," & _
-                "comment nchar(255))"
+            Try
+                thisConnection.Open()
+                ' exercise_id starts at 0 and counts up by 1 per row. The nchar sizes match the
+                ' parameter sizes used in the inserts: 30 for user_name and 35 for exercise. The
+                ' comment column is never filled by this form.
+                Dim mySQL7 As String = "CREATE TABLE Workout_ppc " & _
+                    "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                    "user_name nchar(30)," & _
+                    "date datetime," & _
+                    "exercise nchar(35)," & _
+                    "set_number int," & _
+                    "weight int," & _
+                    "reps int," & _
+                    "comment nchar(255))"
 
-            Dim myCommand7 As New SqlCeCommand(mySQL7, thisConnection)
-            myCommand7.CommandType = CommandType.Text
-            myCommand7.ExecuteNonQuery()
+                Dim myCommand7 As New SqlCeCommand(mySQL7, thisConnection)
+                myCommand7.CommandType = CommandType.Text
+                myCommand7.ExecuteNonQuery()
 
-            thisConnection.Close()
+            Finally
+                thisConnection.Close()
+            End Try
         End If
     End Sub
     '  numeric buttons click event code sections.  These start the subroutines that determine

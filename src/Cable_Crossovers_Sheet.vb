@@ -158,15 +158,19 @@ Public Class Cable_Crossovers_Sheet
         If (Not System.IO.File.Exists("\My Documents\pww_dbase.sdf")) Then
             Dim engine As SqlCeEngine = New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             Dim cnn As SqlCeConnection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            cnn.Open()
-            ' IDENTITY(0,1) numbers rows from 0 upward. The nchar columns are fixed width, so a
-            ' 16-character exercise name comes back padded to 35. The inserts never set comment.
-            Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As SqlCeCommand = New SqlCeCommand(sql, cnn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            cnn.Close()
+            Try
+                cnn.Open()
+                ' IDENTITY(0,1) numbers rows from 0 upward. The nchar columns are fixed width, so a
+                ' 16-character exercise name comes back padded to 35. The inserts never set comment.
+                Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As SqlCeCommand = New SqlCeCommand(sql, cnn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                cnn.Close()
+            End Try
         End If
     End Sub
     Private Sub PictureBox1_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick

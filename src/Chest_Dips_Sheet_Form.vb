@@ -168,20 +168,24 @@ Partial Public Class Chest_Dips_Sheet
             ' connection before the file is used.
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             Dim conn1 As Data.SqlServerCe.SqlCeConnection
             conn1 = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn1.Open()
+            Try
+                conn1.Open()
 
 
-            '// Create tables
-            Dim tablestr As [String] = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As New SqlCeCommand(tablestr, conn1)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
+                '// Create tables
+                Dim tablestr As [String] = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As New SqlCeCommand(tablestr, conn1)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
 
 
-            conn1.Close()
+            Finally
+                conn1.Close()
+            End Try
         End If
     End Sub
 

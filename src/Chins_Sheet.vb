@@ -166,20 +166,24 @@ Public Class Chins_Sheet
         If Not File.Exists("\My Documents\pww_dbase.sdf") Then ' If Database file does not exist, so create
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             Dim cnConnection As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
-            cnConnection.Open()
+            Try
+                cnConnection.Open()
 
-            ' exercise_id starts at 0 and rises by 1 per row. The nchar columns are fixed length,
-            ' so "Chins" is stored padded with spaces to 35 characters. This form never sets
-            ' comment, so it stays null.
-            Dim strSQL As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As SqlCeCommand = New SqlCeCommand(strSQL, cnConnection)
-            cmd.CommandType = CommandType.Text
-            ' The table is created on the new, otherwise empty file, right after CreateDatabase.
-            cmd.ExecuteNonQuery()
+                ' exercise_id starts at 0 and rises by 1 per row. The nchar columns are fixed length,
+                ' so "Chins" is stored padded with spaces to 35 characters. This form never sets
+                ' comment, so it stays null.
+                Dim strSQL As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As SqlCeCommand = New SqlCeCommand(strSQL, cnConnection)
+                cmd.CommandType = CommandType.Text
+                ' The table is created on the new, otherwise empty file, right after CreateDatabase.
+                cmd.ExecuteNonQuery()
 
-            cnConnection.Close()
+            Finally
+                cnConnection.Close()
+            End Try
 
         End If
     End Sub

@@ -168,26 +168,30 @@ Public Class Close_Grip_Chins_Sheet
 
             ' The engine has to create the file before a connection to it can be opened.
             Engine.CreateDatabase()
+            Engine.Dispose()
 
 
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
 
-            conn.Open()
+            Try
+                conn.Open()
 
 
-            ' exercise_id starts at 0 and counts up by 1. The nchar sizes 30 and 35 match the
-            ' parameter sizes in the save handler. nchar is fixed length, so stored text is padded
-            ' with spaces to that length.
-            Dim strSQL As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                ' exercise_id starts at 0 and counts up by 1. The nchar sizes 30 and 35 match the
+                ' parameter sizes in the save handler. nchar is fixed length, so stored text is padded
+                ' with spaces to that length.
+                Dim strSQL As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            Dim cmd As New SqlCeCommand(strSQL, conn)
+                Dim cmd As New SqlCeCommand(strSQL, conn)
 
-            cmd.CommandType = CommandType.Text
+                cmd.CommandType = CommandType.Text
 
 
-            cmd.ExecuteNonQuery()
-            conn.Close()
+                cmd.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
 

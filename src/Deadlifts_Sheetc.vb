@@ -156,16 +156,20 @@ Partial Public Class Deadlifts_Sheet
         If File.Exists(newSourcePath) = False Then 'database doesn't exist, so create it.
             Dim pwwdb As New SqlCeEngine("data source=" + newSourcePath)
             pwwdb.CreateDatabase()
+            pwwdb.Dispose()
             Dim sqlConn As New SqlCeConnection("Data Source=" + newSourcePath)
-            sqlConn.Open()
-            ' exercise_id starts at 0 and rises by 1. The inserts never supply it.
-            Dim SqlStmnt As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-                "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim sqlCmnd As New SqlCeCommand(SqlStmnt, sqlConn)
-            sqlCmnd.CommandType = CommandType.Text
-            sqlCmnd.ExecuteNonQuery() 'create the table
-            ' The connection closes after the table is created. Save opens its own connection.
-            sqlConn.Close()
+            Try
+                sqlConn.Open()
+                ' exercise_id starts at 0 and rises by 1. The inserts never supply it.
+                Dim SqlStmnt As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                    "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim sqlCmnd As New SqlCeCommand(SqlStmnt, sqlConn)
+                sqlCmnd.CommandType = CommandType.Text
+                sqlCmnd.ExecuteNonQuery() 'create the table
+                ' The connection closes after the table is created. Save opens its own connection.
+            Finally
+                sqlConn.Close()
+            End Try
         End If
     End Sub
 #End Region

@@ -146,17 +146,21 @@ Public Class Decline_Bench_Press_Sheet
         If Not (File.Exists("\My Documents\pww_dbase.sdf")) Then
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             Dim connection As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            connection.Open()
-            ' exercise_id is IDENTITY(0,1): the first row gets 0 and each insert adds 1, which is
-            ' why the inserts leave that column out. The nchar columns are fixed length, so stored
-            ' text comes back space-padded to 30 or 35 characters. The insert parameter sizes
-            ' match these widths.
-            Dim command_definition As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim command As New SqlCeCommand(command_definition, connection)
-            command.CommandType = CommandType.Text
-            command.ExecuteNonQuery()
-            connection.Close()
+            Try
+                connection.Open()
+                ' exercise_id is IDENTITY(0,1): the first row gets 0 and each insert adds 1, which is
+                ' why the inserts leave that column out. The nchar columns are fixed length, so stored
+                ' text comes back space-padded to 30 or 35 characters. The insert parameter sizes
+                ' match these widths.
+                Dim command_definition As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim command As New SqlCeCommand(command_definition, connection)
+                command.CommandType = CommandType.Text
+                command.ExecuteNonQuery()
+            Finally
+                connection.Close()
+            End Try
         End If
     End Sub
 

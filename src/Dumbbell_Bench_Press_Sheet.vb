@@ -161,32 +161,36 @@ Public Class Dumbbell_Bench_Press_Sheet
 
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             ' The engine only creates the empty file. The table has to be added over its own
             ' connection.
             Dim sqlConnection1 As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
-            sqlConnection1.Open()
+            Try
+                sqlConnection1.Open()
 
 
-            ' IDENTITY(0,1) numbers the first row 0 and counts up by 1. The comment column is
-            ' never filled by this form, so it stays NULL.
-            Dim strSQL As String = "CREATE TABLE Workout_ppc " + _
-            "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," + _
-            "user_name nchar(30)," + _
-            "date datetime," + _
-            "exercise nchar(35)," + _
-            "set_number int," + _
-            "weight int," + _
-            "reps int," + _
-            "comment nchar(255))"
+                ' IDENTITY(0,1) numbers the first row 0 and counts up by 1. The comment column is
+                ' never filled by this form, so it stays NULL.
+                Dim strSQL As String = "CREATE TABLE Workout_ppc " + _
+                "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," + _
+                "user_name nchar(30)," + _
+                "date datetime," + _
+                "exercise nchar(35)," + _
+                "set_number int," + _
+                "weight int," + _
+                "reps int," + _
+                "comment nchar(255))"
 
-            Dim com As New SqlCeCommand(strSQL, sqlConnection1)
+                Dim com As New SqlCeCommand(strSQL, sqlConnection1)
 
-            com.CommandType = CommandType.Text
-            com.ExecuteNonQuery()
+                com.CommandType = CommandType.Text
+                com.ExecuteNonQuery()
 
-            sqlConnection1.Close()
+            Finally
+                sqlConnection1.Close()
+            End Try
 
         End If
     End Sub

@@ -129,16 +129,20 @@ Public Class Dumbbell_Concentration_Curls_Sheet
             ' create the database file and create a table in it            
             Dim sdf As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             sdf.CreateDatabase()
+            sdf.Dispose()
 
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
-            ' IDENTITY(0,1) numbers rows from 0 upward, so the first row saved gets exercise_id 0.
-            ' The exercise name "Dumbbell Concentration Curls" is 28 characters and fits
-            ' nchar(35).
-            Dim cmd As New SqlCeCommand("CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))", conn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            conn.Close()
+            Try
+                conn.Open()
+                ' IDENTITY(0,1) numbers rows from 0 upward, so the first row saved gets exercise_id 0.
+                ' The exercise name "Dumbbell Concentration Curls" is 28 characters and fits
+                ' nchar(35).
+                Dim cmd As New SqlCeCommand("CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))", conn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
         End If
 
     End Sub

@@ -172,27 +172,31 @@ Partial Public Class Dumbbell_Extensions_Sheet
         If IO.File.Exists("\My Documents\pww_dbase.sdf") = False Then
             Dim engine As SqlServerCe.SqlCeEngine = New SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             'then create the table
             cnn = New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             ' The engine call only makes an empty file, so a separate connection is needed to add
             ' the table.
-            cnn.Open()
-            ' exercise_id is numbered by the engine from 0 upward in steps of 1, so the inserts
-            ' never supply it. The comment column is not in any insert list on this form, so it
-            ' stays null here.
-            cmdStr = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
-                & "user_name nchar(30)," _
-                & "date datetime," _
-                & "exercise nchar(35)," _
-                & "set_number int," _
-                & "weight int," _
-                & "reps int," _
-                & "comment nchar(255))"
-            Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(cmdStr, cnn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            cnn.Close()
+            Try
+                cnn.Open()
+                ' exercise_id is numbered by the engine from 0 upward in steps of 1, so the inserts
+                ' never supply it. The comment column is not in any insert list on this form, so it
+                ' stays null here.
+                cmdStr = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
+                    & "user_name nchar(30)," _
+                    & "date datetime," _
+                    & "exercise nchar(35)," _
+                    & "set_number int," _
+                    & "weight int," _
+                    & "reps int," _
+                    & "comment nchar(255))"
+                Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(cmdStr, cnn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                cnn.Close()
+            End Try
         End If
 
     End Sub

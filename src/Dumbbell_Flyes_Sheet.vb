@@ -96,34 +96,38 @@ Public Class Dumbbell_Flyes_Sheet
             ' File.Exists check comes first. Because the whole block is skipped for an existing
             ' file, that file is taken to already hold Workout_ppc.
             engine.CreateDatabase()
+            engine.Dispose()
 
             ' Create a connection to the new database. 
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
+            Try
+                conn.Open()
 
 
-            ' Create a SqlCeCommand, set it to CREATE TABLE
-            ' the SQL syntax, and execute it against the new database.
-            Dim sql As String
-            ' The nchar lengths 30 and 35 must match the parameter sizes used by the inserts in
-            ' the save handler. exercise_id is IDENTITY(0,1), so the first row gets 0, then 1, 2
-            ' and so on. The comment column is never filled by this form.
-            sql = "CREATE TABLE Workout_ppc " & _
-                    "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-                    "user_name nchar(30)," & _
-                    "date datetime," & _
-                    "exercise nchar(35)," & _
-                    "set_number int," & _
-                    "weight int," & _
-                    "reps int," & _
-                    "comment nchar(255))"
+                ' Create a SqlCeCommand, set it to CREATE TABLE
+                ' the SQL syntax, and execute it against the new database.
+                Dim sql As String
+                ' The nchar lengths 30 and 35 must match the parameter sizes used by the inserts in
+                ' the save handler. exercise_id is IDENTITY(0,1), so the first row gets 0, then 1, 2
+                ' and so on. The comment column is never filled by this form.
+                sql = "CREATE TABLE Workout_ppc " & _
+                        "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                        "user_name nchar(30)," & _
+                        "date datetime," & _
+                        "exercise nchar(35)," & _
+                        "set_number int," & _
+                        "weight int," & _
+                        "reps int," & _
+                        "comment nchar(255))"
 
-            Dim cmd As New SqlCeCommand(sql, conn)
-            cmd.CommandType = System.Data.CommandType.Text
-            ' The table is created only in the same call that creates the file.
-            cmd.ExecuteNonQuery()
+                Dim cmd As New SqlCeCommand(sql, conn)
+                cmd.CommandType = System.Data.CommandType.Text
+                ' The table is created only in the same call that creates the file.
+                cmd.ExecuteNonQuery()
 
-            conn.Close()
+            Finally
+                conn.Close()
+            End Try
 
         End If
     End Sub

@@ -170,26 +170,30 @@ Public Class Dumbbell_Preacher_Curls_Sheet
         If Not (System.IO.File.Exists("\My Documents\pww_dbase.sdf")) Then
             Dim eng As New SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             eng.CreateDatabase()
+            eng.Dispose()
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
-            conn.Open()
-            ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The nchar lengths of 30 and
-            ' 35 must stay equal to the parameter sizes in the save handler. The inserts never set
-            ' the comment column, so saved rows leave it NULL.
-            db_conn_string = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-            "user_name nchar(30)," & _
-            "date datetime," & _
-            "exercise nchar(35)," & _
-            "set_number int," & _
-            "weight int," & _
-            "reps int," & _
-            "comment nchar(255))"
+            Try
+                conn.Open()
+                ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The nchar lengths of 30 and
+                ' 35 must stay equal to the parameter sizes in the save handler. The inserts never set
+                ' the comment column, so saved rows leave it NULL.
+                db_conn_string = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                "user_name nchar(30)," & _
+                "date datetime," & _
+                "exercise nchar(35)," & _
+                "set_number int," & _
+                "weight int," & _
+                "reps int," & _
+                "comment nchar(255))"
 
-            Dim cmd As SqlCeCommand = New SqlCeCommand(db_conn_string, conn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
+                Dim cmd As SqlCeCommand = New SqlCeCommand(db_conn_string, conn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
 
-            conn.Close()
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
 

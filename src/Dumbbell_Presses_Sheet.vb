@@ -121,22 +121,26 @@ Public Class Dumbbell_Presses_Sheet
             ' Create the SqlCeEngine and Database
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             ' Create the SqlCeConnection for the database, open
             ' the database and execute a table-creation command
             ' for the Workout_ppc table, then close the database
             Dim db As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            db.Open()
+            Try
+                db.Open()
 
-            ' The nchar widths match the parameter sizes used by the inserts: user_name 30,
-            ' exercise 35. IDENTITY(0,1) numbers the first row 0 and adds 1 for each row after it.
-            ' This page never writes the comment column.
-            Dim createTable1 As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                ' The nchar widths match the parameter sizes used by the inserts: user_name 30,
+                ' exercise 35. IDENTITY(0,1) numbers the first row 0 and adds 1 for each row after it.
+                ' This page never writes the comment column.
+                Dim createTable1 As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            Dim cmd1 As New SqlCeCommand(createTable1, db)
-            cmd1.CommandType = System.Data.CommandType.Text
-            cmd1.ExecuteNonQuery()
-            db.Close()
+                Dim cmd1 As New SqlCeCommand(createTable1, db)
+                cmd1.CommandType = System.Data.CommandType.Text
+                cmd1.ExecuteNonQuery()
+            Finally
+                db.Close()
+            End Try
         End If
     End Sub
 

@@ -162,20 +162,24 @@ Public Class Dumbbell_Shrugs_Sheet
             ' same file.
             Dim engine As New System.Data.SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             Dim connection As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            connection.Open()
-            ' exercise_id starts at 0 and counts up by 1. The nchar columns are fixed length, so
-            ' stored names are padded with trailing spaces when read back. This form never fills
-            ' comment, so that column stays NULL.
-            Dim createTable As [String] = "CREATE TABLE Workout_ppc " + _
-            "(" + _
-                "exercise_id int IDENTITY(0,1) Primary Key" & " NOT NULL" + ",user_name nchar(30)" + ",date datetime" + ",exercise nchar(35)" + ",set_number int" + ",weight int" + ",reps int" + _
-                ",comment nchar(255)" + ")"
-            Dim command As New SqlCeCommand(createTable, connection)
-            command.CommandType = CommandType.Text
-            command.ExecuteNonQuery()
-            connection.Close()
+            Try
+                connection.Open()
+                ' exercise_id starts at 0 and counts up by 1. The nchar columns are fixed length, so
+                ' stored names are padded with trailing spaces when read back. This form never fills
+                ' comment, so that column stays NULL.
+                Dim createTable As [String] = "CREATE TABLE Workout_ppc " + _
+                "(" + _
+                    "exercise_id int IDENTITY(0,1) Primary Key" & " NOT NULL" + ",user_name nchar(30)" + ",date datetime" + ",exercise nchar(35)" + ",set_number int" + ",weight int" + ",reps int" + _
+                    ",comment nchar(255)" + ")"
+                Dim command As New SqlCeCommand(createTable, connection)
+                command.CommandType = CommandType.Text
+                command.ExecuteNonQuery()
+            Finally
+                connection.Close()
+            End Try
         End If
 
     End Sub

@@ -162,21 +162,25 @@ Partial Public Class Dumbbell_Squats_Sheet
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             ' Creates an empty database file. The table is added below on a separate connection.
             engine.CreateDatabase()
+            engine.Dispose()
 
             'Open connection to the database
             Dim cn As SqlCeConnection
             cn = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            cn.Open()
+            Try
+                cn.Open()
 
-            Dim sCreateTableCommand As String
-            ' IDENTITY(0,1) numbers rows from 0 upward. The comment column is never filled by this
-            ' form.
-            sCreateTableCommand = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As New SqlCeCommand(sCreateTableCommand, cn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
+                Dim sCreateTableCommand As String
+                ' IDENTITY(0,1) numbers rows from 0 upward. The comment column is never filled by this
+                ' form.
+                sCreateTableCommand = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As New SqlCeCommand(sCreateTableCommand, cn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
 
-            cn.Close()
+            Finally
+                cn.Close()
+            End Try
 
         End If
     End Sub

@@ -158,17 +158,21 @@ Public Class Dumbbell_Stiff_Legged_Deadlifts_Sheet
         If Not System.IO.File.Exists("\My Documents\pww_dbase.sdf") Then
             Dim engine As New System.Data.SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             Dim connection As New System.Data.SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            connection.Open()
+            Try
+                connection.Open()
 
-            Dim commandText As String = _
-                "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim commandText As String = _
+                    "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            Dim command As System.Data.SqlServerCe.SqlCeCommand = New System.Data.SqlServerCe.SqlCeCommand(commandText, connection)
+                Dim command As System.Data.SqlServerCe.SqlCeCommand = New System.Data.SqlServerCe.SqlCeCommand(commandText, connection)
 
-            command.CommandType = System.Data.CommandType.Text
-            command.ExecuteNonQuery()
-            connection.Close()
+                command.CommandType = System.Data.CommandType.Text
+                command.ExecuteNonQuery()
+            Finally
+                connection.Close()
+            End Try
         End If
 
     End Sub

@@ -162,17 +162,21 @@ Public Class Dumbbell_Upright_Rows_Sheet
             ' CreateDatabase makes an empty database file. The table is added afterwards over a
             ' separate connection.
             enginee.CreateDatabase()
+            enginee.Dispose()
             'create the workout table for that database, name it Workout_ppc
             Dim cnn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            cnn.Open()
-            ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The nchar sizes 30 and 35
-            ' must agree with the parameter sizes used by the inserts. nchar columns pad shorter
-            ' values with trailing spaces.
-            Dim tsql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As New SqlCeCommand(tsql, cnn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            cnn.Close()
+            Try
+                cnn.Open()
+                ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The nchar sizes 30 and 35
+                ' must agree with the parameter sizes used by the inserts. nchar columns pad shorter
+                ' values with trailing spaces.
+                Dim tsql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As New SqlCeCommand(tsql, cnn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                cnn.Close()
+            End Try
         End If
     End Sub
 

@@ -159,18 +159,22 @@ Partial Public Class Floor_Crunches_Sheet
             ' CreateDatabase creates an empty file. The table has to be added on a separate
             ' connection afterwards.
             ce.CreateDatabase()
+            ce.Dispose()
             Dim CN As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            CN.Open()
-            ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The save code inserts into
-            ' workout_ppc. Table names are not case sensitive here, so this still matches
-            ' Workout_ppc. Each row of the grid becomes one row in this table.
-            sqlcString = "CREATE TABLE Workout_ppc " & "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-                "user_name nchar(30)," & "date datetime," & "exercise nchar(35)," & "set_number int," & _
-                           "weight int," & "reps int," & "comment nchar(255))"
-            sqlcCommand = New SqlCeCommand(sqlcString, CN)
-            sqlcCommand.CommandType = CommandType.Text
-            sqlcCommand.ExecuteNonQuery()
-            CN.Close()
+            Try
+                CN.Open()
+                ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The save code inserts into
+                ' workout_ppc. Table names are not case sensitive here, so this still matches
+                ' Workout_ppc. Each row of the grid becomes one row in this table.
+                sqlcString = "CREATE TABLE Workout_ppc " & "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                    "user_name nchar(30)," & "date datetime," & "exercise nchar(35)," & "set_number int," & _
+                               "weight int," & "reps int," & "comment nchar(255))"
+                sqlcCommand = New SqlCeCommand(sqlcString, CN)
+                sqlcCommand.CommandType = CommandType.Text
+                sqlcCommand.ExecuteNonQuery()
+            Finally
+                CN.Close()
+            End Try
         End If
     End Sub
 

@@ -202,26 +202,30 @@ Public Class Front_Dumbbell_Raises_Sheet
         ' prevents. This path must match the one in File.Exists and the one in the Save connection
         ' string, or the check and the inserts would look at different files.
         en.CreateDatabase()
+        en.Dispose()
 
         'Create table
         Dim conn As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
         ' If opening the connection or running the CREATE TABLE fails from here on, the file
         ' exists without the table. Later calls then return early because the file is there.
-        conn.Open()
+        Try
+            conn.Open()
 
-        Dim sql As String
-        ' IDENTITY(0,1) numbers rows from 0 in steps of 1, so the first save writes ids 0, 1 and
-        ' 2. The exercise name "Front Dumbbell Raises" is 21 characters and fits in nchar(35).
-        ' Save never writes comment, so that column stays NULL.
-        sql = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-            "user_name nchar(30),date datetime,exercise nchar(35)," & _
-            "set_number int,weight int,reps int,comment nchar(255))"
+            Dim sql As String
+            ' IDENTITY(0,1) numbers rows from 0 in steps of 1, so the first save writes ids 0, 1 and
+            ' 2. The exercise name "Front Dumbbell Raises" is 21 characters and fits in nchar(35).
+            ' Save never writes comment, so that column stays NULL.
+            sql = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                "user_name nchar(30),date datetime,exercise nchar(35)," & _
+                "set_number int,weight int,reps int,comment nchar(255))"
 
-        Dim comm As New SqlServerCe.SqlCeCommand(sql, conn)
-        comm.CommandType = CommandType.Text
-        comm.ExecuteNonQuery()
+            Dim comm As New SqlServerCe.SqlCeCommand(sql, conn)
+            comm.CommandType = CommandType.Text
+            comm.ExecuteNonQuery()
 
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
     End Sub
 

@@ -170,20 +170,24 @@ Public Class Front_Squats_Sheet
         If Not File.Exists(dbName) Then
             Dim engine As New SqlCeEngine("data source=" & dbName)
             engine.CreateDatabase()
+            engine.Dispose()
 
             'create table
             Dim conn As New SqlCeConnection("Data Source=" & dbName)
-            conn.Open()
+            Try
+                conn.Open()
 
-            ' IDENTITY(0,1) numbers rows from 0 upward. The save never fills the comment column,
-            ' so it stays null for rows written by this sheet.
-            Dim strSqlCreateTable As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
-            & "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As New SqlCeCommand(strSqlCreateTable, conn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
+                ' IDENTITY(0,1) numbers rows from 0 upward. The save never fills the comment column,
+                ' so it stays null for rows written by this sheet.
+                Dim strSqlCreateTable As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
+                & "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As New SqlCeCommand(strSqlCreateTable, conn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
 
-            conn.Close()
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
 

@@ -132,17 +132,21 @@ Public Class Good_Mornings_Sheet
         If IO.File.Exists(dbase) = False Then
             Dim engine As SqlCeEngine = New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             Dim conn As SqlCeConnection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
-            ' IDENTITY(0,1) numbers rows from 0 upward by 1. The save handler never writes
-            ' comment, so it stays NULL in saved rows.
-            Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1)" & _
-                                " Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35)," & _
-                                "set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As SqlCeCommand = New SqlCeCommand(sql, conn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            conn.Close()
+            Try
+                conn.Open()
+                ' IDENTITY(0,1) numbers rows from 0 upward by 1. The save handler never writes
+                ' comment, so it stays NULL in saved rows.
+                Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1)" & _
+                                    " Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35)," & _
+                                    "set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As SqlCeCommand = New SqlCeCommand(sql, conn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
 

@@ -152,23 +152,27 @@ Public Class Hack_Squats_Sheet
             ' device root.
             Dim engine As SqlCeEngine = New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             ' Create a connection to the new file.
             Dim c As SqlCeConnection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            c.Open()
+            Try
+                c.Open()
 
-            ' Create a command and run it.
-            Dim sql As String = _
-                "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As System.Data.SqlServerCe.SqlCeCommand
-            cmd = New SqlCeCommand(sql, c)
-            ' The statement is plain text with no parameters. It runs once, only when the file has
-            ' just been created.
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
+                ' Create a command and run it.
+                Dim sql As String = _
+                    "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As System.Data.SqlServerCe.SqlCeCommand
+                cmd = New SqlCeCommand(sql, c)
+                ' The statement is plain text with no parameters. It runs once, only when the file has
+                ' just been created.
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
 
-            ' Close the connection.
-            c.Close()
+                ' Close the connection.
+            Finally
+                c.Close()
+            End Try
         End If
 
     End Sub

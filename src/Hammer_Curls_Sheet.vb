@@ -149,15 +149,19 @@ Partial Public Class Hammer_Curls_Sheet
         If Not System.IO.File.Exists("\My Documents\pww_dbase.sdf") Then
             Dim en As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             en.CreateDatabase()
+            en.Dispose()
 
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
+            Try
+                conn.Open()
 
-            Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As New SqlCeCommand(sql, conn)
-            cmd.CommandType = System.Data.CommandType.Text
-            cmd.ExecuteNonQuery()
-            conn.Close()
+                Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As New SqlCeCommand(sql, conn)
+                cmd.CommandType = System.Data.CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
     ''' <summary>

@@ -171,22 +171,26 @@ Partial Public Class Hyperextensions_Sheet
             ' on that file.
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
-            ' exercise_id starts at 0 and rises by 1 per row. The comment column is never filled
-            ' by this form.
-            Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-                                "user_name nchar(30)," & _
-                                "date datetime," & _
-                                "exercise nchar(35)," & _
-                                "set_number int," & _
-                                "weight int," & _
-                                "reps int," & _
-                                "comment nchar(255))"
-            Dim command As New SqlCeCommand(sql, conn)
-            command.CommandType = CommandType.Text
-            command.ExecuteNonQuery()
-            conn.Close()
+            Try
+                conn.Open()
+                ' exercise_id starts at 0 and rises by 1 per row. The comment column is never filled
+                ' by this form.
+                Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                                    "user_name nchar(30)," & _
+                                    "date datetime," & _
+                                    "exercise nchar(35)," & _
+                                    "set_number int," & _
+                                    "weight int," & _
+                                    "reps int," & _
+                                    "comment nchar(255))"
+                Dim command As New SqlCeCommand(sql, conn)
+                command.CommandType = CommandType.Text
+                command.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
 

@@ -151,27 +151,31 @@ Public Class Incline_Dumbbell_Bench_Press_Sheet
         If File.Exists("\My Documents\pww_dbase.sdf") = False Then
             Dim engine As SqlCeEngine = New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
+            Try
+                conn.Open()
 
 
-            ' IDENTITY(0,1) numbers rows from 0 upward. The nchar columns are fixed width, so
-            ' shorter values read back padded with spaces. The comment column is never written by
-            ' this form and stays NULL.
-            Dim schema As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
-            & "user_name nchar(30)," _
-            & "date datetime," _
-            & "exercise nchar(35)," _
-            & "set_number int," _
-            & "weight int," _
-            & "reps int," _
-            & "comment nchar(255))"
+                ' IDENTITY(0,1) numbers rows from 0 upward. The nchar columns are fixed width, so
+                ' shorter values read back padded with spaces. The comment column is never written by
+                ' this form and stays NULL.
+                Dim schema As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
+                & "user_name nchar(30)," _
+                & "date datetime," _
+                & "exercise nchar(35)," _
+                & "set_number int," _
+                & "weight int," _
+                & "reps int," _
+                & "comment nchar(255))"
 
-            ' The table is created on a fresh connection. The engine only makes an empty file.
-            Dim command As New SqlCeCommand(schema, conn)
-            command.CommandType = CommandType.Text
-            command.ExecuteNonQuery()
-            conn.Close()
+                ' The table is created on a fresh connection. The engine only makes an empty file.
+                Dim command As New SqlCeCommand(schema, conn)
+                command.CommandType = CommandType.Text
+                command.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
 
         End If
     End Sub

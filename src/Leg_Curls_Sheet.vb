@@ -160,29 +160,33 @@ Public Class Leg_Curls_Sheet
             ' The engine creates an empty database with no tables; the table is added through the
             ' connection below.
             ce.CreateDatabase()
+            ce.Dispose()
 
             ' Verify that the file actually exists
             Dim cn As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            cn.Open()
+            Try
+                cn.Open()
 
-            ' A command to execute against the database
-            Dim sqlCreate As String = "CREATE TABLE Workout_ppc (" + _
-                "exercise_id int IDENTITY(0,1) Primary Key NOT NULL," + _
-                "user_name nchar(30)," + _
-                "date datetime," + _
-                "exercise nchar(35)," + _
-                "set_number int," + _
-                "weight int," + _
-                "reps int," + _
-                "comment nchar(255))"
+                ' A command to execute against the database
+                Dim sqlCreate As String = "CREATE TABLE Workout_ppc (" + _
+                    "exercise_id int IDENTITY(0,1) Primary Key NOT NULL," + _
+                    "user_name nchar(30)," + _
+                    "date datetime," + _
+                    "exercise nchar(35)," + _
+                    "set_number int," + _
+                    "weight int," + _
+                    "reps int," + _
+                    "comment nchar(255))"
 
-            Dim command As SqlCeCommand = New SqlCeCommand(sqlCreate, cn)
-            command.CommandType = CommandType.Text
-            ' Creates the table the save handler inserts into. Its column sizes set the parameter
-            ' sizes used there: 30 for user_name and 35 for exercise.
-            command.ExecuteNonQuery()
+                Dim command As SqlCeCommand = New SqlCeCommand(sqlCreate, cn)
+                command.CommandType = CommandType.Text
+                ' Creates the table the save handler inserts into. Its column sizes set the parameter
+                ' sizes used there: 30 for user_name and 35 for exercise.
+                command.ExecuteNonQuery()
 
-            cn.Close()
+            Finally
+                cn.Close()
+            End Try
         End If
     End Sub
     Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick

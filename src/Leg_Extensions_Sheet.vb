@@ -156,22 +156,26 @@ Partial Public Class Leg_Extensions_Sheet
             ' This creates an empty database file at the same path the save connects to.
             Dim CreateDBase As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             CreateDBase.CreateDatabase()
+            CreateDBase.Dispose()
 
             Dim CreateTable As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            CreateTable.Open()
+            Try
+                CreateTable.Open()
 
-            ' exercise_id counts up from 0 by 1. The save fills neither exercise_id nor comment,
-            ' so comment stays null. nchar columns are fixed length, so shorter values are stored
-            ' padded with spaces.
-            Dim CreateCmd As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                ' exercise_id counts up from 0 by 1. The save fills neither exercise_id nor comment,
+                ' so comment stays null. nchar columns are fixed length, so shorter values are stored
+                ' padded with spaces.
+                Dim CreateCmd As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            Dim CreateTableCmd As New SqlCeCommand(CreateCmd, CreateTable)
+                Dim CreateTableCmd As New SqlCeCommand(CreateCmd, CreateTable)
 
-            CreateTableCmd.CommandType = CommandType.Text
-            CreateTableCmd.ExecuteNonQuery()
+                CreateTableCmd.CommandType = CommandType.Text
+                CreateTableCmd.ExecuteNonQuery()
 
-            ' This connection is used only to create the table; the save opens its own.
-            CreateTable.Close()
+                ' This connection is used only to create the table; the save opens its own.
+            Finally
+                CreateTable.Close()
+            End Try
 
 
         End If

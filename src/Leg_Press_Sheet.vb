@@ -154,15 +154,19 @@ Partial Public Class Leg_Press_Sheet
             ' This makes an empty database file. The table is then added over a separate
             ' connection.
             eng.CreateDatabase()
+            eng.Dispose()
             Dim conn As SqlCeConnection = New SqlCeConnection("Data Source=" & filePath)
-            conn.Open()
-            ' exercise_id starts at 0 and goes up by 1. The nchar columns are fixed width, so
-            ' stored text is padded with spaces to 30, 35 and 255 characters.
-            Dim sqlCmd As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As SqlCeCommand = New SqlCeCommand(sqlCmd, conn)
-            cmd.CommandType = System.Data.CommandType.Text
-            cmd.ExecuteNonQuery()
-            conn.Close()
+            Try
+                conn.Open()
+                ' exercise_id starts at 0 and goes up by 1. The nchar columns are fixed width, so
+                ' stored text is padded with spaces to 30, 35 and 255 characters.
+                Dim sqlCmd As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As SqlCeCommand = New SqlCeCommand(sqlCmd, conn)
+                cmd.CommandType = System.Data.CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
         End If
 
     End Sub

@@ -144,15 +144,19 @@ Public Class Lunges_Sheet
             Dim SQLConnection1 As SqlCeConnection
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             SQLConnection1 = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            SQLConnection1.Open()
-            ' exercise_id starts at 0 and rises by 1. This form never writes the comment column,
-            ' so it stays null in rows saved here.
-            Dim sSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As New SqlCeCommand(sSql, SQLConnection1)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            SQLConnection1.Close()
+            Try
+                SQLConnection1.Open()
+                ' exercise_id starts at 0 and rises by 1. This form never writes the comment column,
+                ' so it stays null in rows saved here.
+                Dim sSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As New SqlCeCommand(sSql, SQLConnection1)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                SQLConnection1.Close()
+            End Try
         End If
     End Sub
 

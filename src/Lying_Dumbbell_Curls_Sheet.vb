@@ -143,17 +143,21 @@ Public Class Lying_Dumbbell_Curls_Sheet
         If System.IO.File.Exists(DBFileName) = False Then
             Dim Engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             Engine.CreateDatabase()
+            Engine.Dispose()
             Dim MyConn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            MyConn.Open()
-            Dim create_table As String
-            ' IDENTITY(0,1) numbers rows from 0 upward by 1. The comment column is never filled by
-            ' this sheet's insert, so it is left null.
-            create_table = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-                 "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim askfortable As New SqlCeCommand(create_table, MyConn)
-            askfortable.CommandType = CommandType.Text
-            askfortable.ExecuteNonQuery()
-            MyConn.Close()
+            Try
+                MyConn.Open()
+                Dim create_table As String
+                ' IDENTITY(0,1) numbers rows from 0 upward by 1. The comment column is never filled by
+                ' this sheet's insert, so it is left null.
+                create_table = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                     "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim askfortable As New SqlCeCommand(create_table, MyConn)
+                askfortable.CommandType = CommandType.Text
+                askfortable.ExecuteNonQuery()
+            Finally
+                MyConn.Close()
+            End Try
         End If
 
     End Sub

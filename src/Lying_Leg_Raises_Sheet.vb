@@ -150,17 +150,21 @@ Partial Class Lying_Leg_Raises_Sheet
             ' Otherwise rows go to a different file than the one created here.
             engine = New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             strConn = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            strConn.Open()
-            ' exercise_id starts at 0 and goes up by 1 per row. Saving fills every column except
-            ' comment.
-            sqlQuery = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim sc As SqlCeCommand = New SqlCeCommand(sqlQuery, strConn)
-            sc.CommandType = CommandType.Text
-            sc.ExecuteNonQuery()
-            ' Closed here so the file is not held open when the save handler opens its own
-            ' connection.
-            strConn.Close()
+            Try
+                strConn.Open()
+                ' exercise_id starts at 0 and goes up by 1 per row. Saving fills every column except
+                ' comment.
+                sqlQuery = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim sc As SqlCeCommand = New SqlCeCommand(sqlQuery, strConn)
+                sc.CommandType = CommandType.Text
+                sc.ExecuteNonQuery()
+                ' Closed here so the file is not held open when the save handler opens its own
+                ' connection.
+            Finally
+                strConn.Close()
+            End Try
         End If
     End Sub
 

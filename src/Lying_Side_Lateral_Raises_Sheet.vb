@@ -174,27 +174,31 @@ Public Class Lying_Side_Lateral_Raises_Sheet
             'The create database method checks the path, if no database,
             'then the database is created.
             en.CreateDatabase()
+            en.Dispose()
 
             Dim conADOX As SqlServerCe.SqlCeConnection
             conADOX = New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conADOX.Open()
+            Try
+                conADOX.Open()
 
-            ' exercise_id counts from 0 in steps of 1. The nchar sizes 30 and 35 match the
-            ' parameter sizes used on save. The comment column is never filled by this sheet and
-            ' stays null.
-            strSQLCE = "CREATE TABLE Workout_ppc " & _
-                  "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-                  "user_name nchar(30)," & _
-                  "date datetime," & _
-                  "exercise nchar(35)," & _
-                  "set_number int," & _
-                  "weight int," & _
-                  "reps int," & _
-                  "comment nchar(255))"
-            Dim Command As New SqlServerCe.SqlCeCommand(strSQLCE, conADOX)
-            Command.CommandType = CommandType.Text
-            Command.ExecuteNonQuery()
-            conADOX.Close()
+                ' exercise_id counts from 0 in steps of 1. The nchar sizes 30 and 35 match the
+                ' parameter sizes used on save. The comment column is never filled by this sheet and
+                ' stays null.
+                strSQLCE = "CREATE TABLE Workout_ppc " & _
+                      "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                      "user_name nchar(30)," & _
+                      "date datetime," & _
+                      "exercise nchar(35)," & _
+                      "set_number int," & _
+                      "weight int," & _
+                      "reps int," & _
+                      "comment nchar(255))"
+                Dim Command As New SqlServerCe.SqlCeCommand(strSQLCE, conADOX)
+                Command.CommandType = CommandType.Text
+                Command.ExecuteNonQuery()
+            Finally
+                conADOX.Close()
+            End Try
         End If
 
     End Sub

@@ -161,25 +161,29 @@ Public Class Machine_Pullovers_Sheet
             ' This path must stay the same as the one in the save connection string. A different
             ' path here would create one file while the inserts open another.
             engine.CreateDatabase()
+            engine.Dispose()
             Dim sqlceconn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            sqlceconn.Open()
-            ' The file check above is the only test, so a file that exists without this table is
-            ' left as it is. IDENTITY(0,1) numbers rows from 0 up by 1: the first row gets
-            ' exercise_id 0, the next 1. The comment column is left null by the inserts on this
-            ' form.
-            sqlcestr = "CREATE TABLE Workout_ppc " & _
-            "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-            "user_name nchar(30)," & _
-            "date datetime," & _
-            "exercise nchar(35)," & _
-            "set_number int," & _
-            "weight int," & _
-            "reps int," & _
-            "comment nchar(255))"
-            sqlcekcmd = New SqlCeCommand(sqlcestr, sqlceconn)
-            sqlcekcmd.CommandType = CommandType.Text
-            sqlcekcmd.ExecuteNonQuery()
-            sqlceconn.Close()
+            Try
+                sqlceconn.Open()
+                ' The file check above is the only test, so a file that exists without this table is
+                ' left as it is. IDENTITY(0,1) numbers rows from 0 up by 1: the first row gets
+                ' exercise_id 0, the next 1. The comment column is left null by the inserts on this
+                ' form.
+                sqlcestr = "CREATE TABLE Workout_ppc " & _
+                "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                "user_name nchar(30)," & _
+                "date datetime," & _
+                "exercise nchar(35)," & _
+                "set_number int," & _
+                "weight int," & _
+                "reps int," & _
+                "comment nchar(255))"
+                sqlcekcmd = New SqlCeCommand(sqlcestr, sqlceconn)
+                sqlcekcmd.CommandType = CommandType.Text
+                sqlcekcmd.ExecuteNonQuery()
+            Finally
+                sqlceconn.Close()
+            End Try
         End If
 
 

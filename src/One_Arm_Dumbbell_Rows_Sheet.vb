@@ -193,24 +193,28 @@ Public Class One_Arm_Dumbbell_Rows_Sheet
                                     "data source=\My Documents\pww_dbase.sdf")
 
             dbengine.CreateDatabase()
+            dbengine.Dispose()
 
             ' CreateDatabase only makes an empty file; the table needs its own connection and
             ' command.
             Dim thiscon As New System.Data.SqlServerCe.SqlCeConnection( _
             "Data Source=\My Documents\pww_dbase.sdf")
 
-            thiscon.Open()
+            Try
+                thiscon.Open()
 
-            ' exercise_id is assigned by the database, starting at 0 and rising by 1, and the
-            ' insert never supplies it. This form never fills comment. The exercise name saved
-            ' here is 21 characters, inside the 35 of nchar(35).
-            Dim SQLstring As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim mycommand As New System.Data.SqlServerCe.SqlCeCommand(SQLstring, thiscon)
+                ' exercise_id is assigned by the database, starting at 0 and rising by 1, and the
+                ' insert never supplies it. This form never fills comment. The exercise name saved
+                ' here is 21 characters, inside the 35 of nchar(35).
+                Dim SQLstring As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim mycommand As New System.Data.SqlServerCe.SqlCeCommand(SQLstring, thiscon)
 
-            mycommand.CommandType = CommandType.Text
-            mycommand.ExecuteNonQuery()
+                mycommand.CommandType = CommandType.Text
+                mycommand.ExecuteNonQuery()
 
-            thiscon.Close()
+            Finally
+                thiscon.Close()
+            End Try
         End If
 
     End Sub

@@ -153,18 +153,22 @@ Partial Public Class One_leg_Dumbbell_Calf_Raises_Sheet
         If System.IO.File.Exists("\My Documents\pww_dbase.sdf") = False Then
             Dim clientengine As SqlCeEngine = New SqlCeEngine("data source=" & "\My Documents\pww_dbase.sdf")
             clientengine.CreateDatabase()
+            clientengine.Dispose()
 
             Dim MyConnection As SqlCeConnection = New SqlCeConnection("Data Source=" & "\My Documents\pww_dbase.sdf")
-            MyConnection.Open()
-            ' IDENTITY(0,1) gives the first row id 0 and adds 1 per row. This screen never fills
-            ' the comment column, so it stays null.
-            Dim mySQL As String = _
-                "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+            Try
+                MyConnection.Open()
+                ' IDENTITY(0,1) gives the first row id 0 and adds 1 per row. This screen never fills
+                ' the comment column, so it stays null.
+                Dim mySQL As String = _
+                    "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            Dim myCommand As New SqlCeCommand(mySQL, MyConnection)
-            myCommand.CommandType = CommandType.Text
-            myCommand.ExecuteNonQuery()
-            MyConnection.Close()
+                Dim myCommand As New SqlCeCommand(mySQL, MyConnection)
+                myCommand.CommandType = CommandType.Text
+                myCommand.ExecuteNonQuery()
+            Finally
+                MyConnection.Close()
+            End Try
         End If
     End Sub
 

@@ -164,14 +164,17 @@ Public Class Preacher_Curls_Sheet
             wu_engine.CreateDatabase()
             wu_engine.Dispose()
             Dim wu_conn As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            wu_conn.Open()
-            ' exercise_id counts from 0 in steps of 1. The comment column is never filled by this
-            ' screen and stays null.
-            Dim wu_dept As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim wu_cmdicate As New SqlCeCommand(wu_dept, wu_conn)
-            wu_cmdicate.CommandType = CommandType.Text
-            wu_cmdicate.ExecuteNonQuery()
-            wu_conn.Close()
+            Try
+                wu_conn.Open()
+                ' exercise_id counts from 0 in steps of 1. The comment column is never filled by this
+                ' screen and stays null.
+                Dim wu_dept As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim wu_cmdicate As New SqlCeCommand(wu_dept, wu_conn)
+                wu_cmdicate.CommandType = CommandType.Text
+                wu_cmdicate.ExecuteNonQuery()
+            Finally
+                wu_conn.Close()
+            End Try
         End If
 
     End Sub

@@ -144,26 +144,30 @@ Public Class Rear_Dumbbell_Raises_Sheet
             ' the check above.
             Dim eng As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             eng.CreateDatabase()
+            eng.Dispose()
 
             Dim connect As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            connect.Open()
+            Try
+                connect.Open()
 
-            ' IDENTITY(0,1) numbers rows from 0 in steps of 1. This form never fills comment, so
-            ' that column is left null in every row it writes.
-            Dim sqlTable As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," + _
-            "user_name nchar(30)," + _
-            "date datetime," + _
-            "exercise nchar(35)," + _
-            "set_number int," + _
-            "weight int," + _
-            "reps int," + _
-            "comment nchar(255))"
+                ' IDENTITY(0,1) numbers rows from 0 in steps of 1. This form never fills comment, so
+                ' that column is left null in every row it writes.
+                Dim sqlTable As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," + _
+                "user_name nchar(30)," + _
+                "date datetime," + _
+                "exercise nchar(35)," + _
+                "set_number int," + _
+                "weight int," + _
+                "reps int," + _
+                "comment nchar(255))"
 
 
-            Dim command As New SqlCeCommand(sqlTable, connect)
-            command.CommandType = CommandType.Text
-            command.ExecuteNonQuery()
-            connect.Close()
+                Dim command As New SqlCeCommand(sqlTable, connect)
+                command.CommandType = CommandType.Text
+                command.ExecuteNonQuery()
+            Finally
+                connect.Close()
+            End Try
         End If
     End Sub
 

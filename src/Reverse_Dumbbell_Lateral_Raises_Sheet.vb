@@ -128,23 +128,27 @@ Partial Public Class Reverse_Dumbbell_Lateral_Raises_Sheet
             ' CreateDatabase fails when the file already exists. The File.Exists check above
             ' limits it to the first save.
             DatabaseEngine.CreateDatabase()
+            DatabaseEngine.Dispose()
 
             'set up the connection to the database
             Connection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            Connection.Open()
+            Try
+                Connection.Open()
 
 
-            'Create Workout_ppc table in Database
-            Dim Command As SqlCeCommand
-            ' exercise_id starts at 0 and goes up by 1 for each row. This form never writes
-            ' comment, so it stays null in saved rows. set_number, weight and reps are int, which
-            ' holds the pad's maximum of 10000.
-            Dim CreateSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Command = New SqlCeCommand(CreateSql, Connection)
-            Command.CommandType = CommandType.Text
-            Command.ExecuteNonQuery()
+                'Create Workout_ppc table in Database
+                Dim Command As SqlCeCommand
+                ' exercise_id starts at 0 and goes up by 1 for each row. This form never writes
+                ' comment, so it stays null in saved rows. set_number, weight and reps are int, which
+                ' holds the pad's maximum of 10000.
+                Dim CreateSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Command = New SqlCeCommand(CreateSql, Connection)
+                Command.CommandType = CommandType.Text
+                Command.ExecuteNonQuery()
 
-            Connection.Close()
+            Finally
+                Connection.Close()
+            End Try
 
         End If
     End Sub

@@ -156,27 +156,31 @@ Partial Public Class Reverse_Grip_Barbell_Rows_Sheet
         'If you reach this point then the database does not exist and must be recreated.
         Dim engine As SqlCeEngine = New SqlCeEngine("data source=" & "\My Documents\" & "pww_dbase.sdf")
         engine.CreateDatabase()
+        engine.Dispose()
         Dim conn As SqlCeConnection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
         ' The connection is opened only to run the CREATE TABLE below and is closed right after.
-        conn.Open()
-        '
-        'Setup Optional "Flags" in case you want to expand this database later
-        strSqlCreateTable = "CREATE TABLE Workout_ppc " _
-         & "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL" _
-         & ",user_name nchar(30)" _
-         & ",date datetime" _
-         & ",exercise nchar(35)" _
-         & ",set_number int" _
-         & ",weight int" _
-         & ",reps int" _
-         & ",comment nchar(255))"
+        Try
+            conn.Open()
+            '
+            'Setup Optional "Flags" in case you want to expand this database later
+            strSqlCreateTable = "CREATE TABLE Workout_ppc " _
+             & "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL" _
+             & ",user_name nchar(30)" _
+             & ",date datetime" _
+             & ",exercise nchar(35)" _
+             & ",set_number int" _
+             & ",weight int" _
+             & ",reps int" _
+             & ",comment nchar(255))"
 
-        ' exercise_id starts at 0, goes up by 1 and is filled by the engine, so inserts leave it
-        ' out. The save handler never writes the comment column, so it stays null.
-        Dim cmd As SqlCeCommand = New SqlCeCommand(strSqlCreateTable, conn)
-        cmd.CommandType = CommandType.Text 'Used for any general SQL command
-        cmd.ExecuteNonQuery()
-        conn.Close()
+            ' exercise_id starts at 0, goes up by 1 and is filled by the engine, so inserts leave it
+            ' out. The save handler never writes the comment column, so it stays null.
+            Dim cmd As SqlCeCommand = New SqlCeCommand(strSqlCreateTable, conn)
+            cmd.CommandType = CommandType.Text 'Used for any general SQL command
+            cmd.ExecuteNonQuery()
+        Finally
+            conn.Close()
+        End Try
     End Sub
 #Region "None by Number Code"
     ''' <summary>

@@ -153,6 +153,7 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
         ' Create the Database
         Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
         engine.CreateDatabase()
+        engine.Dispose()
 
         ' Create a connection and a table within it
         Const TABLE_CMD As String = _
@@ -163,13 +164,16 @@ Public Class Reverse_Grip_Pull_Downs_Sheet
         ' This form never fills the comment column.
         Dim connection As New SqlCeConnection( _
               "Data Source=\My Documents\pww_dbase.sdf")
-        connection.Open()
-        Dim cmd As New SqlCeCommand(TABLE_CMD, connection)
-        cmd.CommandType = CommandType.Text
-        ' The table is created on a freshly made, empty file, so no check for an existing table is
-        ' needed.
-        cmd.ExecuteNonQuery()
-        connection.Close()
+        Try
+            connection.Open()
+            Dim cmd As New SqlCeCommand(TABLE_CMD, connection)
+            cmd.CommandType = CommandType.Text
+            ' The table is created on a freshly made, empty file, so no check for an existing table is
+            ' needed.
+            cmd.ExecuteNonQuery()
+        Finally
+            connection.Close()
+        End Try
 
     End Sub
 

@@ -182,20 +182,24 @@ Public Class Reverse_Preacher_Curls_Sheet
             ' CreateDatabase makes an empty .sdf file. The table has to be added afterward through
             ' a separate connection.
             Engine.CreateDatabase()
+            Engine.Dispose()
 
             'Create the Workouts Table if it does not already exist
             Dim connection As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            connection.Open()
-            ' exercise_id is an identity that starts at 0 and rises by 1, so the first row gets 0
-            ' and the second gets 1. The save handler never fills the comment column, so rows from
-            ' this sheet hold NULL there. user_name is limited to 30 characters and exercise to
-            ' 35.
-            Dim createTable As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As New SqlCeCommand(createTable, connection)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
+            Try
+                connection.Open()
+                ' exercise_id is an identity that starts at 0 and rises by 1, so the first row gets 0
+                ' and the second gets 1. The save handler never fills the comment column, so rows from
+                ' this sheet hold NULL there. user_name is limited to 30 characters and exercise to
+                ' 35.
+                Dim createTable As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As New SqlCeCommand(createTable, connection)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
 
-            connection.Close()
+            Finally
+                connection.Close()
+            End Try
         End If
     End Sub
 

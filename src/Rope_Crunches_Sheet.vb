@@ -140,19 +140,23 @@ Public Class Rope_Crunches_Sheet
             Dim Engine As SqlCeEngine
             Engine = New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             Engine.CreateDatabase()
+            Engine.Dispose()
             Dim testCon As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            testCon.Open()
+            Try
+                testCon.Open()
 
-            ' exercise_id counts from 0 in steps of 1. user_name and exercise are fixed-length
-            ' nchar, so stored text is padded with spaces to 30 and 35 characters; the insert
-            ' parameters use the same lengths. Rows inserted by this screen leave comment NULL.
-            Dim table_query As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT " & _
-                                       "NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight " & _
-                                       "int,reps int,comment nchar(255))"
-            Dim cmd As New SqlCeCommand(table_query, testCon)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            testCon.Close()
+                ' exercise_id counts from 0 in steps of 1. user_name and exercise are fixed-length
+                ' nchar, so stored text is padded with spaces to 30 and 35 characters; the insert
+                ' parameters use the same lengths. Rows inserted by this screen leave comment NULL.
+                Dim table_query As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT " & _
+                                           "NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight " & _
+                                           "int,reps int,comment nchar(255))"
+                Dim cmd As New SqlCeCommand(table_query, testCon)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                testCon.Close()
+            End Try
         End If
     End Sub
     ''' <summary>

@@ -117,28 +117,32 @@ Public Class Rope_Pulldowns_Sheet
         If Not System.IO.File.Exists("\My Documents\pww_dbase.sdf") Then
             Dim myEngine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             myEngine.CreateDatabase()
+            myEngine.Dispose()
             ' Create a connection object for the new database
             Dim cn As New SqlCeConnection("Data Source=" & "\My Documents\" & "pww_dbase.sdf")
             ' The connection here uses the same path as the engine above, so the table is created
             ' in the file just made.
-            cn.Open()
-            ' Create a new database table.
-            Dim TheSQL As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-            "user_name nchar(30)," & _
-            "date datetime," & _
-            "exercise nchar(35)," & _
-            "set_number int," & _
-            "weight int," & _
-            "reps int," & _
-            "comment nchar(255))"
+            Try
+                cn.Open()
+                ' Create a new database table.
+                Dim TheSQL As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                "user_name nchar(30)," & _
+                "date datetime," & _
+                "exercise nchar(35)," & _
+                "set_number int," & _
+                "weight int," & _
+                "reps int," & _
+                "comment nchar(255))"
 
-            ' exercise_id is an identity starting at 0 and rising by 1. The inserts leave it out
-            ' and let the database number the rows. The comment column is never filled by this
-            ' form.
-            Dim cmd As New SqlCeCommand(TheSQL, cn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            cn.Close()
+                ' exercise_id is an identity starting at 0 and rising by 1. The inserts leave it out
+                ' and let the database number the rows. The comment column is never filled by this
+                ' form.
+                Dim cmd As New SqlCeCommand(TheSQL, cn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                cn.Close()
+            End Try
         Else
         End If
 

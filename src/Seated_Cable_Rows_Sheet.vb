@@ -163,15 +163,19 @@ Partial Public Class Seated_Cable_Rows_Sheet
         If (System.IO.File.Exists("\My Documents\pww_dbase.sdf") = False) Then
             Dim engine As SqlCeEngine = New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
             Dim con As SqlCeConnection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            con.Open()
-            ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The insert never supplies
-            ' exercise_id, and leaves comment empty.
-            Dim createDatabase As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As SqlCeCommand = New SqlCeCommand(createDatabase, con)
-            cmd.CommandType = System.Data.CommandType.Text
-            cmd.ExecuteNonQuery()
-            con.Close()
+            Try
+                con.Open()
+                ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The insert never supplies
+                ' exercise_id, and leaves comment empty.
+                Dim createDatabase As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As SqlCeCommand = New SqlCeCommand(createDatabase, con)
+                cmd.CommandType = System.Data.CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                con.Close()
+            End Try
         End If
 
     End Sub

@@ -149,17 +149,21 @@ Public Class Seated_Calf_Raises_Sheet
             ' Create the CE database
             Dim db As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             db.CreateDatabase()
+            db.Dispose()
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
-            ' IDENTITY(0,1) numbers rows from 0 upward. The comment column is never written by
-            ' this form, so it stays NULL for these rows.
-            Dim cmdText As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As New SqlCeCommand(cmdText, conn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            ' The connection is closed before the save handler opens its own connection to the
-            ' same file.
-            conn.Close()
+            Try
+                conn.Open()
+                ' IDENTITY(0,1) numbers rows from 0 upward. The comment column is never written by
+                ' this form, so it stays NULL for these rows.
+                Dim cmdText As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As New SqlCeCommand(cmdText, conn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+                ' The connection is closed before the save handler opens its own connection to the
+                ' same file.
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
     Private Sub PictureBox1_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click, PictureBox1.DoubleClick

@@ -153,16 +153,20 @@ Public Class Seated_Dumbbell_Curls_Sheet
         If Not File.Exists(path) Then
             Dim engine As New SqlCeEngine("data source=" & path)
             engine.CreateDatabase()
+            engine.Dispose()
             Dim dbConnection As New SqlCeConnection("Data Source=" & path)
-            dbConnection.Open()
-            ' exercise_id counts up from 0 and is assigned by the engine, so repeated saves of
-            ' identical sets give separate rows. The comment column is not written by this form
-            ' and stays empty for its rows.
-            Dim CommandString As String = ("CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))")
-            Dim databasecommand As New SqlCeCommand(CommandString, dbConnection)
-            databasecommand.CommandType = CommandType.Text
-            databasecommand.ExecuteNonQuery()
-            dbConnection.Close()
+            Try
+                dbConnection.Open()
+                ' exercise_id counts up from 0 and is assigned by the engine, so repeated saves of
+                ' identical sets give separate rows. The comment column is not written by this form
+                ' and stays empty for its rows.
+                Dim CommandString As String = ("CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))")
+                Dim databasecommand As New SqlCeCommand(CommandString, dbConnection)
+                databasecommand.CommandType = CommandType.Text
+                databasecommand.ExecuteNonQuery()
+            Finally
+                dbConnection.Close()
+            End Try
         End If
     End Sub
 

@@ -133,32 +133,36 @@ Public Class Seated_Leg_Tucks_Sheet
             ' This will create a new database
             Dim ed As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             ed.CreateDatabase()
+            ed.Dispose()
 
             objConn = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
             ' Open the database
-            objConn.Open()
+            Try
+                objConn.Open()
 
-            ' Create the Workout_ppc table
-            sSQL = "CREATE TABLE Workout_ppc " & _
-                   ("(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-                   "user_name nchar(30)," & _
-                   "date datetime," & _
-                   "exercise nchar(35)," & _
-                   "set_number int," & _
-                   "weight int," & _
-                   "reps int," & _
-                   "comment nchar(255))")
+                ' Create the Workout_ppc table
+                sSQL = "CREATE TABLE Workout_ppc " & _
+                       ("(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                       "user_name nchar(30)," & _
+                       "date datetime," & _
+                       "exercise nchar(35)," & _
+                       "set_number int," & _
+                       "weight int," & _
+                       "reps int," & _
+                       "comment nchar(255))")
 
-            ' exercise_id starts at 0 and rises by 1 per row. The nchar columns are fixed width,
-            ' so stored text comes back padded with spaces to 30, 35 or 255 characters.
-            Dim cmdTable As New SqlCeCommand(sSQL, objConn)
-            cmdTable.CommandType = CommandType.Text
-            cmdTable.ExecuteNonQuery()
+                ' exercise_id starts at 0 and rises by 1 per row. The nchar columns are fixed width,
+                ' so stored text comes back padded with spaces to 30, 35 or 255 characters.
+                Dim cmdTable As New SqlCeCommand(sSQL, objConn)
+                cmdTable.CommandType = CommandType.Text
+                cmdTable.ExecuteNonQuery()
 
 
-            ' Close the database connection
-            objConn.Close()
+                ' Close the database connection
+            Finally
+                objConn.Close()
+            End Try
         End If
     End Sub
 

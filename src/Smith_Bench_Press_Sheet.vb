@@ -167,33 +167,37 @@ Public Class Smith_Bench_Press_Sheet
             ' If not, create one
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             ' Open connection to newly created database
             Dim cn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             ' A newly created database has no tables, so the table is made at once on a new
             ' connection.
-            cn.Open()
+            Try
+                cn.Open()
 
-            ' Then build command object to create our table
-            Dim cmdText As String = "CREATE TABLE Workout_ppc " & _
-              "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-              "user_name nchar(30)," & _
-              "date datetime," & _
-              "exercise nchar(35)," & _
-              "set_number int," & _
-              "weight int," & _
-              "reps int," & _
-              "comment nchar(255))"
+                ' Then build command object to create our table
+                Dim cmdText As String = "CREATE TABLE Workout_ppc " & _
+                  "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                  "user_name nchar(30)," & _
+                  "date datetime," & _
+                  "exercise nchar(35)," & _
+                  "set_number int," & _
+                  "weight int," & _
+                  "reps int," & _
+                  "comment nchar(255))"
 
-            ' Create the command and set the type to Text
-            Dim createTableCommand As New SqlCeCommand(cmdText, cn)
-            ' IDENTITY(0,1) numbers rows from 0 upward by 1. The other columns allow nulls, and
-            ' the save never fills comment.
-            createTableCommand.CommandType = CommandType.Text
-            createTableCommand.ExecuteNonQuery()
+                ' Create the command and set the type to Text
+                Dim createTableCommand As New SqlCeCommand(cmdText, cn)
+                ' IDENTITY(0,1) numbers rows from 0 upward by 1. The other columns allow nulls, and
+                ' the save never fills comment.
+                createTableCommand.CommandType = CommandType.Text
+                createTableCommand.ExecuteNonQuery()
 
-            ' Close the connection
-            cn.Close()
+                ' Close the connection
+            Finally
+                cn.Close()
+            End Try
 
         End If
     End Sub

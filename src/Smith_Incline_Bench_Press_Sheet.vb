@@ -187,20 +187,24 @@ Public Class Smith_Incline_Bench_Press_Sheet
             ' This only creates an empty database file. The table needs a separate connection,
             ' opened below.
             engine.CreateDatabase()
+            engine.Dispose()
 
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
+            Try
+                conn.Open()
 
-            ' exercise_id numbers rows from 0 upward in steps of 1. The nchar lengths 30 and 35
-            ' match the parameter sizes used when saving. The comment column is never written by
-            ' this sheet and stays NULL.
-            Dim strSQL As String = "CREATE TABLE Workout_ppc (exercise_id int " + _
-            "IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                ' exercise_id numbers rows from 0 upward in steps of 1. The nchar lengths 30 and 35
+                ' match the parameter sizes used when saving. The comment column is never written by
+                ' this sheet and stays NULL.
+                Dim strSQL As String = "CREATE TABLE Workout_ppc (exercise_id int " + _
+                "IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            Dim cmd As New SqlCeCommand(strSQL, conn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            conn.Close()
+                Dim cmd As New SqlCeCommand(strSQL, conn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
 
         End If
 

@@ -152,25 +152,29 @@ Public Class Smith_Shrugs_Sheet
             ' This creates an empty database file. It must exist before the connection below can
             ' open it.
             d.CreateDatabase()
+            d.Dispose()
 
             'create new table
             Dim edbase As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             ' The path here must match the one in CreateDatabase's check and the one in the save
             ' handler, or rows go to a different file.
-            edbase.Open()
+            Try
+                edbase.Open()
 
-            ' IDENTITY(0,1) numbers rows from 0 upward by 1. nchar columns are fixed length, so
-            ' stored names come back padded with trailing spaces to 30 or 35 characters. Nothing
-            ' on this form writes the comment column, so it stays null.
-            Dim cmnd As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                ' IDENTITY(0,1) numbers rows from 0 upward by 1. nchar columns are fixed length, so
+                ' stored names come back padded with trailing spaces to 30 or 35 characters. Nothing
+                ' on this form writes the comment column, so it stays null.
+                Dim cmnd As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            Dim mysqlCmd7 As SqlCeCommand = New SqlCeCommand(cmnd, edbase)
+                Dim mysqlCmd7 As SqlCeCommand = New SqlCeCommand(cmnd, edbase)
 
-            mysqlCmd7.CommandType = Data.CommandType.Text
-            mysqlCmd7.ExecuteNonQuery()
-            ' The connection is closed right after the table is made. The save handler opens its
-            ' own.
-            edbase.Close()
+                mysqlCmd7.CommandType = Data.CommandType.Text
+                mysqlCmd7.ExecuteNonQuery()
+                ' The connection is closed right after the table is made. The save handler opens its
+                ' own.
+            Finally
+                edbase.Close()
+            End Try
         End If
     End Sub
     ''' <summary>

@@ -147,15 +147,19 @@ Public Class Smith_Squats_Sheet
         If IO.File.Exists("\My Documents\pww_dbase.sdf") = False Then
             Dim databaseEngine As SqlCeEngine = New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             databaseEngine.CreateDatabase()
+            databaseEngine.Dispose()
             Dim db As SqlCeConnection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            db.Open()
-            ' IDENTITY(0,1) gives the first row id 0 and counts up by 1. The save handler never
-            ' writes the comment column, so that column stays empty in those rows.
-            Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim dbCommand As SqlCeCommand = New SqlCeCommand(sql, db)
-            dbCommand.CommandType = CommandType.Text
-            dbCommand.ExecuteNonQuery()
-            db.Close()
+            Try
+                db.Open()
+                ' IDENTITY(0,1) gives the first row id 0 and counts up by 1. The save handler never
+                ' writes the comment column, so that column stays empty in those rows.
+                Dim sql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim dbCommand As SqlCeCommand = New SqlCeCommand(sql, db)
+                dbCommand.CommandType = CommandType.Text
+                dbCommand.ExecuteNonQuery()
+            Finally
+                db.Close()
+            End Try
         Else
         End If
     End Sub

@@ -143,6 +143,7 @@ Public Class Squats_Sheet
             ' below, and once the file exists that step is never reached again.
             Dim myengine As SqlCeEngine = New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             myengine.CreateDatabase()
+            myengine.Dispose()
 
             ' The nchar widths 30 and 35 must match the NChar sizes given to the Save parameters.
             ' IDENTITY(0,1) numbers rows from 0 in steps of 1. The comment column is not written
@@ -155,14 +156,17 @@ Public Class Squats_Sheet
             ' connection. Otherwise the file checked and the file written differ.
             myconnection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
-            myconnection.Open()
-            Dim mycreatecommand As SqlCeCommand
-            mycreatecommand = New SqlCeCommand(mycreateSQLstring, myconnection)
-            mycreatecommand.CommandType = CommandType.Text
-            mycreatecommand.ExecuteNonQuery()
+            Try
+                myconnection.Open()
+                Dim mycreatecommand As SqlCeCommand
+                mycreatecommand = New SqlCeCommand(mycreateSQLstring, myconnection)
+                mycreatecommand.CommandType = CommandType.Text
+                mycreatecommand.ExecuteNonQuery()
 
-            ' Closed here. Save opens its own connection for the inserts.
-            myconnection.Close()
+                ' Closed here. Save opens its own connection for the inserts.
+            Finally
+                myconnection.Close()
+            End Try
 
         End If
 

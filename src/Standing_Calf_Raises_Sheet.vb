@@ -140,24 +140,28 @@ Public Class Standing_Calf_Raises_Sheet
             ' create database
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             Dim cnPWWatis As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            cnPWWatis.Open()
-            ' exercise_id starts at 0 and rises by 1 per row. nchar columns are fixed-length, so
-            ' shorter names come back padded with spaces.
-            Dim sqlCreateExerciseTable As String = "CREATE TABLE " _
-                                                 & "Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
-                                                 & "user_name nchar(30)," _
-                                                 & "date datetime," _
-                                                 & "exercise nchar(35)," _
-                                                 & "set_number int," _
-                                                 & "weight int," _
-                                                 & "reps int," _
-                                                 & "comment nchar(255))"
-            Dim cmdCreateExerciseTable As New SqlCeCommand(sqlCreateExerciseTable, cnPWWatis)
-            cmdCreateExerciseTable.CommandType = CommandType.Text
-            cmdCreateExerciseTable.ExecuteNonQuery()
-            cnPWWatis.Close()
+            Try
+                cnPWWatis.Open()
+                ' exercise_id starts at 0 and rises by 1 per row. nchar columns are fixed-length, so
+                ' shorter names come back padded with spaces.
+                Dim sqlCreateExerciseTable As String = "CREATE TABLE " _
+                                                     & "Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
+                                                     & "user_name nchar(30)," _
+                                                     & "date datetime," _
+                                                     & "exercise nchar(35)," _
+                                                     & "set_number int," _
+                                                     & "weight int," _
+                                                     & "reps int," _
+                                                     & "comment nchar(255))"
+                Dim cmdCreateExerciseTable As New SqlCeCommand(sqlCreateExerciseTable, cnPWWatis)
+                cmdCreateExerciseTable.CommandType = CommandType.Text
+                cmdCreateExerciseTable.ExecuteNonQuery()
+            Finally
+                cnPWWatis.Close()
+            End Try
 
 
         End If

@@ -179,30 +179,34 @@ Public Class Standing_Leg_Curls_Sheet
             ' Create the database.
             Dim en As New SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             en.CreateDatabase()
+            en.Dispose()
 
             ' Create a table.
             Dim cn As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
-            cn.Open()
+            Try
+                cn.Open()
 
-            ' IDENTITY(0,1) numbers rows from 0 upward. The save handler never writes exercise_id
-            ' or comment, so comment stays null on rows saved from this screen.
-            Dim cmdText As String = _
-              "CREATE TABLE Workout_ppc " & _
-               "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-                "user_name nchar(30)," & _
-                "date datetime," & _
-                "exercise nchar(35)," & _
-                "set_number int," & _
-                "weight int," & _
-                "reps int," & _
-                "comment nchar(255))"
+                ' IDENTITY(0,1) numbers rows from 0 upward. The save handler never writes exercise_id
+                ' or comment, so comment stays null on rows saved from this screen.
+                Dim cmdText As String = _
+                  "CREATE TABLE Workout_ppc " & _
+                   "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                    "user_name nchar(30)," & _
+                    "date datetime," & _
+                    "exercise nchar(35)," & _
+                    "set_number int," & _
+                    "weight int," & _
+                    "reps int," & _
+                    "comment nchar(255))"
 
-            ' The connection is opened only for this CREATE TABLE and is closed right after it.
-            Dim cmd As New SqlServerCe.SqlCeCommand(cmdText, cn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            cn.Close()
+                ' The connection is opened only for this CREATE TABLE and is closed right after it.
+                Dim cmd As New SqlServerCe.SqlCeCommand(cmdText, cn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                cn.Close()
+            End Try
         End If
 
     End Sub

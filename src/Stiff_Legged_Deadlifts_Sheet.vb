@@ -156,17 +156,21 @@ Public Class Stiff_Legged_Deadlifts_Sheet
             ' This makes an empty database file; the table exists only after the command below
             ' runs.
             engine.CreateDatabase()
+            engine.Dispose()
 
             Dim connection As SqlCeConnection = New _
                       SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
-            connection.Open()
-            Dim command As SqlCeCommand
-            command = New SqlCeCommand(MyResult, connection)
-            command.CommandType = CommandType.Text
-            command.ExecuteNonQuery()
+            Try
+                connection.Open()
+                Dim command As SqlCeCommand
+                command = New SqlCeCommand(MyResult, connection)
+                command.CommandType = CommandType.Text
+                command.ExecuteNonQuery()
 
-            connection.Close()
+            Finally
+                connection.Close()
+            End Try
         End If
 
     End Sub

@@ -166,26 +166,30 @@ Partial Public Class T_Bar_Rows_Sheet
             ' The engine creates an empty database file. The table has to be added on a separate
             ' open connection.
             en.CreateDatabase()
+            en.Dispose()
 
             Dim conn As SqlServerCe.SqlCeConnection = _
             New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
+            Try
+                conn.Open()
 
-            ' exercise_id starts at 0 and rises by 1 with each row. The nchar widths of 30 and 35
-            ' must match the parameter sizes in the save handler. The save never fills comment, so
-            ' it stays NULL.
-            Dim sqlStr As String = "CREATE TABLE Workout_ppc " & _
-            "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-            "user_name nchar(30)," & _
-            "date datetime," & _
-            "exercise nchar(35)," & _
-            "set_number int,weight int,reps int,comment nchar(255))"
+                ' exercise_id starts at 0 and rises by 1 with each row. The nchar widths of 30 and 35
+                ' must match the parameter sizes in the save handler. The save never fills comment, so
+                ' it stays NULL.
+                Dim sqlStr As String = "CREATE TABLE Workout_ppc " & _
+                "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                "user_name nchar(30)," & _
+                "date datetime," & _
+                "exercise nchar(35)," & _
+                "set_number int,weight int,reps int,comment nchar(255))"
 
-            Dim cmd As SqlServerCe.SqlCeCommand = _
-            New SqlServerCe.SqlCeCommand(sqlStr, conn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            conn.Close()
+                Dim cmd As SqlServerCe.SqlCeCommand = _
+                New SqlServerCe.SqlCeCommand(sqlStr, conn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
         End If
 
     End Sub

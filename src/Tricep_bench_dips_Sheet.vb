@@ -163,28 +163,32 @@ Public Class Tricep_bench_dips_Sheet
         ' SqlCeEngine.CreateDatabase throws if the file already exists, which the check above
         ' prevents.
         DbEngine.CreateDatabase()
+        DbEngine.Dispose()
         Dim cn As New System.Data.SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-        cn.Open()
+        Try
+            cn.Open()
 
-        ' exercise_id counts from 0 in steps of 1. The nchar columns are fixed width, so text read
-        ' back is padded with spaces to 30, 35 or 255 characters. This form never writes the
-        ' comment column, so it stays null.
-        Dim comm As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-                "user_name nchar(30)," & _
-                "date datetime," & _
-                "exercise nchar(35)," & _
-                "set_number int," & _
-                "weight int," & _
-                "reps int," & _
-                "comment nchar(255))"
+            ' exercise_id counts from 0 in steps of 1. The nchar columns are fixed width, so text read
+            ' back is padded with spaces to 30, 35 or 255 characters. This form never writes the
+            ' comment column, so it stays null.
+            Dim comm As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                    "user_name nchar(30)," & _
+                    "date datetime," & _
+                    "exercise nchar(35)," & _
+                    "set_number int," & _
+                    "weight int," & _
+                    "reps int," & _
+                    "comment nchar(255))"
 
-        Dim cmd As New System.Data.SqlServerCe.SqlCeCommand(comm, cn)
-        cmd.CommandType = CommandType.Text
-        cmd.ExecuteNonQuery()
+            Dim cmd As New System.Data.SqlServerCe.SqlCeCommand(comm, cn)
+            cmd.CommandType = CommandType.Text
+            cmd.ExecuteNonQuery()
 
-        ' The table is created on the same connection that is closed here. The file itself is left
-        ' for the save handler to open again.
-        cn.Close()
+            ' The table is created on the same connection that is closed here. The file itself is left
+            ' for the save handler to open again.
+        Finally
+            cn.Close()
+        End Try
 
     End Sub
     ''' <summary>

@@ -142,13 +142,17 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
         If IO.File.Exists("\My Documents\pww_dbase.sdf") = False Then
             Dim en As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             en.CreateDatabase()
+            en.Dispose()
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            conn.Open()
-            Dim ct As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As New SqlCeCommand(ct, conn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            conn.Close()
+            Try
+                conn.Open()
+                Dim ct As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As New SqlCeCommand(ct, conn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                conn.Close()
+            End Try
         End If
     End Sub
 

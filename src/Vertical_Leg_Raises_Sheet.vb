@@ -149,24 +149,28 @@ Partial Public Class Vertical_Leg_Raises_Sheet
             ' The file must exist before a connection can open it, so the engine creates it first.
             Dim engine As New SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
+            engine.Dispose()
 
             Dim cn As SqlServerCe.SqlCeConnection = New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-            cn.Open()
-            ' IDENTITY(0,1) numbers rows from 0 up by 1. The nchar widths 30 and 35 match the
-            ' sizes given to the insert parameters. The save never sets comment, so it stays NULL.
-            Dim makeDbase As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
-                                    & "user_name nchar(30)," _
-                                    & "date datetime," _
-                                    & "exercise nchar(35)," _
-                                    & "set_number int," _
-                                    & "weight int," _
-                                    & "reps int," _
-                                    & "comment nchar(255))"
+            Try
+                cn.Open()
+                ' IDENTITY(0,1) numbers rows from 0 up by 1. The nchar widths 30 and 35 match the
+                ' sizes given to the insert parameters. The save never sets comment, so it stays NULL.
+                Dim makeDbase As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
+                                        & "user_name nchar(30)," _
+                                        & "date datetime," _
+                                        & "exercise nchar(35)," _
+                                        & "set_number int," _
+                                        & "weight int," _
+                                        & "reps int," _
+                                        & "comment nchar(255))"
 
-            Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(makeDbase, cn)
-            cmd.CommandType = CommandType.Text
-            cmd.ExecuteNonQuery()
-            cn.Close()
+                Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(makeDbase, cn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
+            Finally
+                cn.Close()
+            End Try
         End If
     End Sub
     ''' <summary>

@@ -126,40 +126,44 @@ Partial Public Class WorkoutWizard
             ' SqlCeEngine.CreateDatabase makes an empty database file and fails if a file is
             ' already at that path, which is why it sits inside the File.Exists test.
             en.CreateDatabase()
+            en.Dispose()
 
             Dim ConnectString As String = "Data Source=\My Documents\pww_dbase.sdf"
             Dim con As New SqlCeConnection(ConnectString)
 
             ' The new file holds no tables yet; both CREATE TABLE statements below run on this one
             ' open connection.
-            con.Open()
+            Try
+                con.Open()
 
-            'this creates the table for the workout wizard
-            Dim strSQL As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                'this creates the table for the workout wizard
+                Dim strSQL As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-            ' IDENTITY(0,1) numbers rows from 0 in steps of 1, so the first logged set gets
-            ' exercise_id 0, the next 1, and so on; 0 is a real id in this table. The nchar
-            ' columns are fixed width and padded with spaces: "Squats" stored in exercise
-            ' nchar(35) comes back as "Squats" followed by 29 spaces, so comparisons with typed
-            ' text may need trimming. weight and reps are int, so they hold whole numbers only.
-            Dim command As SqlCeCommand = New SqlCeCommand(strSQL, con)
-            ' The same command object runs both CREATE TABLE statements, so this setting applies
-            ' to the notes table as well.
-            command.CommandType = CommandType.Text
-            command.ExecuteNonQuery()
+                ' IDENTITY(0,1) numbers rows from 0 in steps of 1, so the first logged set gets
+                ' exercise_id 0, the next 1, and so on; 0 is a real id in this table. The nchar
+                ' columns are fixed width and padded with spaces: "Squats" stored in exercise
+                ' nchar(35) comes back as "Squats" followed by 29 spaces, so comparisons with typed
+                ' text may need trimming. weight and reps are int, so they hold whole numbers only.
+                Dim command As SqlCeCommand = New SqlCeCommand(strSQL, con)
+                ' The same command object runs both CREATE TABLE statements, so this setting applies
+                ' to the notes table as well.
+                command.CommandType = CommandType.Text
+                command.ExecuteNonQuery()
 
-            'this creates the table for the journal
-            strSQL = "CREATE TABLE notes (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,words nchar(255))"
-            ' Only the text changes; the command keeps its connection and type, so notes is
-            ' created in the same new file. notes has its own identity counter, also starting at 0
-            ' and independent of Workout_ppc, and words nchar(255) is space-padded the same way.
-            command.CommandText = strSQL
+                'this creates the table for the journal
+                strSQL = "CREATE TABLE notes (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,words nchar(255))"
+                ' Only the text changes; the command keeps its connection and type, so notes is
+                ' created in the same new file. notes has its own identity counter, also starting at 0
+                ' and independent of Workout_ppc, and words nchar(255) is space-padded the same way.
+                command.CommandText = strSQL
 
-            ' If this statement throws, the file already exists holding only Workout_ppc, and the
-            ' File.Exists test above skips this whole block on every later start.
-            command.ExecuteNonQuery()
-            'closing connection
-            con.Close()
+                ' If this statement throws, the file already exists holding only Workout_ppc, and the
+                ' File.Exists test above skips this whole block on every later start.
+                command.ExecuteNonQuery()
+                'closing connection
+            Finally
+                con.Close()
+            End Try
 
         End If
 

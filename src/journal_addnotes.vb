@@ -162,34 +162,38 @@ Public Class journal_addnotes
         Dim eng As SqlServerCe.SqlCeEngine = _
         New SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
         eng.CreateDatabase()
+        eng.Dispose()
 
         'Create Connection
         Dim con As SqlServerCe.SqlCeConnection = New _
         SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 
-        con.Open()
+        Try
+            con.Open()
 
-        'Create SQL Command
-        Dim sql As String
-        ' IDENTITY(0,1) numbers rows 0, 1, 2 and so on.
-        sql = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+            'Create SQL Command
+            Dim sql As String
+            ' IDENTITY(0,1) numbers rows 0, 1, 2 and so on.
+            sql = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-        'Create Command
-        Dim cmd As SqlServerCe.SqlCeCommand = New _
-        SqlServerCe.SqlCeCommand(sql, con)
-        cmd.CommandType = CommandType.Text
-        'Execute Command
-        cmd.ExecuteNonQuery()
+            'Create Command
+            Dim cmd As SqlServerCe.SqlCeCommand = New _
+            SqlServerCe.SqlCeCommand(sql, con)
+            cmd.CommandType = CommandType.Text
+            'Execute Command
+            cmd.ExecuteNonQuery()
 
-        'Create SQL Command
-        sql = "CREATE TABLE notes (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,words nchar(255))"
+            'Create SQL Command
+            sql = "CREATE TABLE notes (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,words nchar(255))"
 
-        'Create Command
-        cmd.CommandText = sql
-        'Execute Command
-        cmd.ExecuteNonQuery()
+            'Create Command
+            cmd.CommandText = sql
+            'Execute Command
+            cmd.ExecuteNonQuery()
 
-        con.Close()
+        Finally
+            con.Close()
+        End Try
     End Sub
 
     Private Sub LoadDate()

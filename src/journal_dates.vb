@@ -49,6 +49,7 @@ Public Class journal_dates
 
             ' create the database file
             objCreateEngine.CreateDatabase()
+            objCreateEngine.Dispose()
 
             ' create a connection object that will connect
             ' to the new empty database
@@ -56,26 +57,29 @@ Public Class journal_dates
                           ("Data Source=\My Documents\pww_dbase.sdf")
 
             ' open the connection so we can send SQL to it
-            objCeConnection.Open()
+            Try
+                objCeConnection.Open()
 
-            Dim strCreateTableSQL As String
-            ' build a string containing the SQL to create the table
-            strCreateTableSQL = "CREATE TABLE Workout_ppc " & _
-                       "(exercise_id int IDENTITY(0,1) Primary Key " & _
-                       "NOT NULL,user_name nchar(30),date datetime,exercise " & _
-                       "nchar(35),set_number int,weight int,reps" & _
-                       " int,comment nchar(255))"
+                Dim strCreateTableSQL As String
+                ' build a string containing the SQL to create the table
+                strCreateTableSQL = "CREATE TABLE Workout_ppc " & _
+                           "(exercise_id int IDENTITY(0,1) Primary Key " & _
+                           "NOT NULL,user_name nchar(30),date datetime,exercise " & _
+                           "nchar(35),set_number int,weight int,reps" & _
+                           " int,comment nchar(255))"
 
-            ' create a command object that will create the required table
-            Dim objCmd As New SqlServerCe.SqlCeCommand(strCreateTableSQL, _
-                                                    objCeConnection)
+                ' create a command object that will create the required table
+                Dim objCmd As New SqlServerCe.SqlCeCommand(strCreateTableSQL, _
+                                                        objCeConnection)
 
-            ' execute the SQL against the database by using our command object
-            objCmd.CommandType = CommandType.Text
-            objCmd.ExecuteNonQuery()
+                ' execute the SQL against the database by using our command object
+                objCmd.CommandType = CommandType.Text
+                objCmd.ExecuteNonQuery()
 
-            ' close the connection
-            objCeConnection.Close()
+                ' close the connection
+            Finally
+                objCeConnection.Close()
+            End Try
         End If
     End Sub
 

@@ -136,22 +136,25 @@ Partial Public Class journal_erase_exercise
 
 		' Create a table in the database by first creating a connection object and a query object.
 		Dim connection As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
-		connection.Open()
-		' IDENTITY(0,1) numbers rows from 0 upward in steps of 1.
-		Dim tsql As String = _
-			"CREATE TABLE Workout_ppc (" & _
-			"exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
-			"user_name nchar(30)," & _
-			"date datetime," & _
-			"exercise nchar(35)," & _
-			"set_number int," & _
-			"weight int," & _
-			"reps int," & _
-			"comment nchar(255))"
-		Dim com As New SqlCeCommand(tsql, connection)
-		com.CommandType = CommandType.Text
-		com.ExecuteNonQuery()
-		connection.Close()
+		Try
+			connection.Open()
+			' IDENTITY(0,1) numbers rows from 0 upward in steps of 1.
+			Dim tsql As String = _
+				"CREATE TABLE Workout_ppc (" & _
+				"exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+				"user_name nchar(30)," & _
+				"date datetime," & _
+				"exercise nchar(35)," & _
+				"set_number int," & _
+				"weight int," & _
+				"reps int," & _
+				"comment nchar(255))"
+			Dim com As New SqlCeCommand(tsql, connection)
+			com.CommandType = CommandType.Text
+			com.ExecuteNonQuery()
+		Finally
+			connection.Close()
+		End Try
 	End Sub
 
 	Private Sub LoadDate()

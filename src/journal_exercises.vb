@@ -154,15 +154,18 @@ Public Class journal_exercises
             Dim conn As New System.Data.SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             Dim cmdString As String
 
-            conn.Open()
-            ' IDENTITY(0,1) numbers rows from 0 and counts up by 1.
-            cmdString = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-            Dim cmd As System.Data.SqlServerCe.SqlCeCommand = New System.Data.SqlServerCe.SqlCeCommand(cmdString, conn)
-            cmd.CommandType = CommandType.Text
+            Try
+                conn.Open()
+                ' IDENTITY(0,1) numbers rows from 0 and counts up by 1.
+                cmdString = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim cmd As System.Data.SqlServerCe.SqlCeCommand = New System.Data.SqlServerCe.SqlCeCommand(cmdString, conn)
+                cmd.CommandType = CommandType.Text
 
-            cmd.ExecuteNonQuery()
+                cmd.ExecuteNonQuery()
 
-            conn.Close()
+            Finally
+                conn.Close()
+            End Try
 
         End If
 
