@@ -60,6 +60,8 @@ Public MustInherit Class ProgramTest
                     Return
                 End If
             Next
+            ' A box without the wanted button is closed, so the test fails on its checks instead of waiting.
+            box.Close()
         Next
     End Sub
 

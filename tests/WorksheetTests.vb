@@ -62,6 +62,37 @@ Public Class WorksheetTests
     End Sub
 
     <Fact>
+    Public Sub SquatsSheetSaveThatFailsSaysSoAndKeepsTheSets()
+        Opened(New WorkoutWizard)
+        Dim con As New SqlServerCe.SqlCeConnection("Data Source=" & DatabaseFile)
+        con.Open()
+        Call New SqlServerCe.SqlCeCommand("DROP TABLE workout_ppc", con).ExecuteNonQuery()
+        con.Close()
+        Dim sheet = Opened(New Squats_Sheet)
+        Press(sheet, "1", "next", "9", "5")
+        Answer("OK")
+        Tap(sheet.PictureBox13)
+        Answer("OK")
+        Tap(sheet.PictureBox13)
+        Assert.Equal(2, Messages.Count)
+        Assert.All(Messages, Sub(text) Assert.StartsWith("Your Squats sets could not be saved.", text))
+        Assert.Equal("95", sheet.TextBox2.Text)
+        Assert.True(sheet.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub SquatsSheetTakesOnlyDigitsFromTheKeyboard()
+        Dim sheet = Opened(New Squats_Sheet)
+        Dim letter As New KeyPressEventArgs("a"c)
+        Dim digit As New KeyPressEventArgs("7"c)
+        Dim typed As MethodInfo = GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic)
+        typed.Invoke(sheet.TextBox1, New Object() {letter})
+        typed.Invoke(sheet.TextBox1, New Object() {digit})
+        Assert.True(letter.Handled)
+        Assert.False(digit.Handled)
+    End Sub
+
+    <Fact>
     Public Sub ChinsSheetHomeShowsANewStartScreen()
         Dim start = Opened(New WorkoutWizard)
         Tap(start.anatomy)
