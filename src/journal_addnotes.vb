@@ -251,56 +251,59 @@ Public Class journal_addnotes
                             "Data Source=\My Documents\pww_dbase.sdf")
 
         con.Open()
+        Try
 
-        'Create SQL Command
-        sql = "SELECT exercise,weight,set_number,reps FROM workout_ppc WHERE "
-        sql += "(date = ?"
-        ' Rows with set_number 0 are left out, and each exercise's sets are listed together in
-        ' ascending set order.
-        sql += ") AND set_number!=0 ORDER BY exercise, set_number"
+            'Create SQL Command
+            sql = "SELECT exercise,weight,set_number,reps FROM workout_ppc WHERE "
+            sql += "(date = ?"
+            ' Rows with set_number 0 are left out, and each exercise's sets are listed together in
+            ' ascending set order.
+            sql += ") AND set_number!=0 ORDER BY exercise, set_number"
 
-        Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(sql, con)
-        cmd.Parameters.Add(New SqlServerCe.SqlCeParameter("date", SqlDbType.DateTime))
-        cmd.Parameters("date").Value = CDate(cmbDate.Text)
+            Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(sql, con)
+            cmd.Parameters.Add(New SqlServerCe.SqlCeParameter("date", SqlDbType.DateTime))
+            cmd.Parameters("date").Value = CDate(cmbDate.Text)
 
-        Dim dr As SqlServerCe.SqlCeDataReader = cmd.ExecuteReader()
+            Dim dr As SqlServerCe.SqlCeDataReader = cmd.ExecuteReader()
 
-        Dim lvi As ListViewItem
+            Dim lvi As ListViewItem
 
-        Dim r As Integer
+            Dim r As Integer
 
-        Dim result As Integer
+            Dim result As Integer
 
-        'Load Data into text box
+            'Load Data into text box
 
-        longDate = CDate(cmbDate.Text)
+            longDate = CDate(cmbDate.Text)
 
-        ' ToLongDateString formats the date in the device's current culture.
-        TextBox1.Text = longDate.ToLongDateString()
+            ' ToLongDateString formats the date in the device's current culture.
+            TextBox1.Text = longDate.ToLongDateString()
 
-        'Clear lvw list each time
-        lvwOrder.Items.Clear()
+            'Clear lvw list each time
+            lvwOrder.Items.Clear()
 
-        While dr.Read() = True
+            While dr.Read() = True
 
-            Dim ex_name As String = dr("exercise")
+                Dim ex_name As String = dr("exercise")
 
-            lvi = New ListViewItem(ex_name)
+                lvi = New ListViewItem(ex_name)
 
-            r = dr("set_number")
-            lvi.SubItems.Add(r.ToString)
+                r = dr("set_number")
+                lvi.SubItems.Add(r.ToString)
 
-            Dim d As Integer = dr("weight")
-            lvi.SubItems.Add(d.ToString)
+                Dim d As Integer = dr("weight")
+                lvi.SubItems.Add(d.ToString)
 
-            result = dr("reps")
-            lvi.SubItems.Add(result.ToString)
+                result = dr("reps")
+                lvi.SubItems.Add(result.ToString)
 
-            lvwOrder.Items.Add(lvi)
+                lvwOrder.Items.Add(lvi)
 
-        End While
-        dr.Close()
-        con.Close()
+            End While
+            dr.Close()
+        Finally
+            con.Close()
+        End Try
 
     End Sub
 

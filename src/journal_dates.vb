@@ -150,62 +150,65 @@ Public Class journal_dates
 
         ' open the connection
         objCeConnection.Open()
+        Try
 
-        Dim strSQL As String    '   Create SQL string.
-        strSQL = "SELECT exercise,weight,set_number,reps " & _
-                 "FROM workout_ppc WHERE "
-        strSQL += "(date = @date"
-        ' Rows with set number 0 are left out, and the rows come back grouped by exercise in set
-        ' order.
-        strSQL += ") AND set_number!=0 ORDER BY exercise, set_number"
+            Dim strSQL As String    '   Create SQL string.
+            strSQL = "SELECT exercise,weight,set_number,reps " & _
+                     "FROM workout_ppc WHERE "
+            strSQL += "(date = @date"
+            ' Rows with set number 0 are left out, and the rows come back grouped by exercise in set
+            ' order.
+            strSQL += ") AND set_number!=0 ORDER BY exercise, set_number"
 
-        ' create a command object
-        Dim objCmd As New SqlServerCe.SqlCeCommand( _
-                                             strSQL, objCeConnection)
-        ' The chosen date is bound as a DateTime, which matches the stored datetime exactly.
-        objCmd.Parameters.Add(New SqlServerCe.SqlCeParameter("@date", CDate(cmbDate.Text)))
+            ' create a command object
+            Dim objCmd As New SqlServerCe.SqlCeCommand( _
+                                                 strSQL, objCeConnection)
+            ' The chosen date is bound as a DateTime, which matches the stored datetime exactly.
+            objCmd.Parameters.Add(New SqlServerCe.SqlCeParameter("@date", CDate(cmbDate.Text)))
 
-        Dim dr As SqlServerCe.SqlCeDataReader
+            Dim dr As SqlServerCe.SqlCeDataReader
 
-        ' use the ExecuteReader method of the command object to
-        ' execute the SQL and return a reader to the resultset
-        dr = objCmd.ExecuteReader
+            ' use the ExecuteReader method of the command object to
+            ' execute the SQL and return a reader to the resultset
+            dr = objCmd.ExecuteReader
 
-        '--------Show User the selected date in TextBox1.
-        longDate = CDate(cmbDate.Text)
-        TextBox1.Text = longDate.ToLongDateString
+            '--------Show User the selected date in TextBox1.
+            longDate = CDate(cmbDate.Text)
+            TextBox1.Text = longDate.ToLongDateString
 
-        ' Old rows are cleared so that switching dates never mixes two days in the list.
-        lvwOrder.Items.Clear()
-        ' loop through the resultset, popluating the listview
-        Do While dr.Read
+            ' Old rows are cleared so that switching dates never mixes two days in the list.
+            lvwOrder.Items.Clear()
+            ' loop through the resultset, popluating the listview
+            Do While dr.Read
 
-            Dim ex As String
-            Dim w As Integer
-            Dim r As Integer
-            Dim se As Integer
+                Dim ex As String
+                Dim w As Integer
+                Dim r As Integer
+                Dim se As Integer
 
-            ex = CStr(dr.Item("exercise"))
-            Dim objLItem As New System.Windows.Forms.ListViewItem(ex)
+                ex = CStr(dr.Item("exercise"))
+                Dim objLItem As New System.Windows.Forms.ListViewItem(ex)
 
-            se = CInt(dr.Item("set_number"))
-            objLItem.SubItems.Add(CStr(se))
+                se = CInt(dr.Item("set_number"))
+                objLItem.SubItems.Add(CStr(se))
 
-            w = CInt(dr.Item("weight"))
-            objLItem.SubItems.Add(CStr(w))
+                w = CInt(dr.Item("weight"))
+                objLItem.SubItems.Add(CStr(w))
 
-            r = CInt(dr.Item("reps"))
-            objLItem.SubItems.Add(CStr(r))
+                r = CInt(dr.Item("reps"))
+                objLItem.SubItems.Add(CStr(r))
 
-            lvwOrder.Items.Add(objLItem)
+                lvwOrder.Items.Add(objLItem)
 
-        Loop
+            Loop
 
-        ' close the reader
-        dr.Close()
+            ' close the reader
+            dr.Close()
 
-        ' close the connection to the database
-        objCeConnection.Close()
+            ' close the connection to the database
+        Finally
+            objCeConnection.Close()
+        End Try
 
     End Sub
 

@@ -113,30 +113,33 @@ Public Class journal_viewnotes
         Dim con As SqlServerCe.SqlCeConnection = New SqlServerCe.SqlCeConnection( _
                             "Data Source=\My Documents\pww_dbase.sdf")
         con.Open()
+        Try
 
-        'Create SQL Command
-        Dim sql As String
-        sql = "SELECT words FROM notes WHERE "
-        sql += "(date = ?"
-        sql += ") "
+            'Create SQL Command
+            Dim sql As String
+            sql = "SELECT words FROM notes WHERE "
+            sql += "(date = ?"
+            sql += ") "
 
-        Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(sql, con)
-        cmd.Parameters.Add(New SqlServerCe.SqlCeParameter("date", SqlDbType.DateTime))
-        cmd.Parameters("date").Value = CDate(cmbDate.Text)
-        Dim dr As SqlServerCe.SqlCeDataReader = cmd.ExecuteReader()
+            Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(sql, con)
+            cmd.Parameters.Add(New SqlServerCe.SqlCeParameter("date", SqlDbType.DateTime))
+            cmd.Parameters("date").Value = CDate(cmbDate.Text)
+            Dim dr As SqlServerCe.SqlCeDataReader = cmd.ExecuteReader()
 
-        'Load Data into text box
-        longDate = CDate(cmbDate.Text)
-        TextBox1.Text = longDate.ToLongDateString()
+            'Load Data into text box
+            longDate = CDate(cmbDate.Text)
+            TextBox1.Text = longDate.ToLongDateString()
 
-        ' Every note saved for the date is shown, each on its own line.
-        TextBox2.Text = ""
-        While dr.Read() = True
-            If TextBox2.Text <> "" Then TextBox2.Text &= vbCrLf
-            TextBox2.Text &= dr("words")
-        End While
-        dr.Close()
-        con.Close()
+            ' Every note saved for the date is shown, each on its own line.
+            TextBox2.Text = ""
+            While dr.Read() = True
+                If TextBox2.Text <> "" Then TextBox2.Text &= vbCrLf
+                TextBox2.Text &= dr("words")
+            End While
+            dr.Close()
+        Finally
+            con.Close()
+        End Try
     End Sub
 
     Private Sub cmbDate_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbDate.SelectedIndexChanged
