@@ -139,11 +139,11 @@ Public Class Barbell_Shrugs_Sheet
         ' The table is only created together with a new file, so an existing file is expected to
         ' already hold Workout_ppc.
         If System.IO.File.Exists("\My Documents\pww_dbase.sdf") = False Then
-            Dim MyData As New System.Data.SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
+            Dim engine As New System.Data.SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             Try
-                MyData.CreateDatabase()
+                engine.CreateDatabase()
             Finally
-                MyData.Dispose()
+                engine.Dispose()
             End Try
 
             Dim cn As New System.Data.SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")

@@ -160,15 +160,15 @@ Public Class Barbell_Upright_Rows_Sheet
             Try
                 cn.Open()
 
-                Dim cmnd As String
+                Dim createTableSql As String
 
                 ' IDENTITY(0,1) numbers rows from 0 in steps of 1, so the third row saved gets id 2.
                 ' The save never fills the comment column, so it stays null.
-                cmnd = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                createTableSql = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-                Dim query As New SqlCeCommand(cmnd, cn)
-                query.CommandType = CommandType.Text
-                query.ExecuteNonQuery()
+                Dim cmd As New SqlCeCommand(createTableSql, cn)
+                cmd.CommandType = CommandType.Text
+                cmd.ExecuteNonQuery()
 
             Finally
                 cn.Close()

@@ -187,7 +187,7 @@ Partial Public Class Cable_Adductors_Sheet
                 ' exercise_id starts at 0 and counts up by 1 per row. The nchar sizes match the
                 ' parameter sizes used in the inserts: 30 for user_name and 35 for exercise. The
                 ' comment column is never filled by this form.
-                Dim mySQL7 As String = "CREATE TABLE Workout_ppc " & _
+                Dim createTableSql As String = "CREATE TABLE Workout_ppc " & _
                     "(exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
                     "user_name nchar(30)," & _
                     "date datetime," & _
@@ -197,9 +197,9 @@ Partial Public Class Cable_Adductors_Sheet
                     "reps int," & _
                     "comment nchar(255))"
 
-                Dim myCommand7 As New SqlCeCommand(mySQL7, thisConnection)
-                myCommand7.CommandType = CommandType.Text
-                myCommand7.ExecuteNonQuery()
+                Dim createTableCmd As New SqlCeCommand(createTableSql, thisConnection)
+                createTableCmd.CommandType = CommandType.Text
+                createTableCmd.ExecuteNonQuery()
 
             Finally
                 thisConnection.Close()

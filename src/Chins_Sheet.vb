@@ -1230,34 +1230,34 @@ Public Class Chins_Sheet
             thisexercise = "Chins"
             Dim cnSet1 As SqlCeConnection = Nothing
             Dim sqlString As String
-            Dim cmdInsertCustomer, cmdInsertCustomer2, cmdInsertCustomer3 As SqlCeCommand
+            Dim cmdInsertSet1, cmdInsertSet2, cmdInsertSet3 As SqlCeCommand
             Try
                 ' This is the same file that CreateDatabase checks for and creates.
                 cnSet1 = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
-                cmdInsertCustomer = cnSet1.CreateCommand
-                cmdInsertCustomer2 = cnSet1.CreateCommand
-                cmdInsertCustomer3 = cnSet1.CreateCommand
+                cmdInsertSet1 = cnSet1.CreateCommand
+                cmdInsertSet2 = cnSet1.CreateCommand
+                cmdInsertSet3 = cnSet1.CreateCommand
                 ' The ? placeholders are positional, so the parameters must be added in the same
                 ' order as the column list: user_name, date, exercise, set_number, weight, reps.
                 sqlString = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) " + _
                 "Values (?,?,?,?,?,?)"
-                cmdInsertCustomer.CommandText = sqlString
+                cmdInsertSet1.CommandText = sqlString
 
                 ' The sizes 30 and 35 match the nchar(30) and nchar(35) columns created in
                 ' CreateDatabase. Change both places together.
-                cmdInsertCustomer.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                cmdInsertCustomer.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                cmdInsertCustomer.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                cmdInsertCustomer.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                cmdInsertCustomer.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                cmdInsertCustomer.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmdInsertSet1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmdInsertSet1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmdInsertSet1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmdInsertSet1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmdInsertSet1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmdInsertSet1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
 
-                cmdInsertCustomer.Parameters("user_name").Value = user_name
-                cmdInsertCustomer.Parameters("date").Value = workout_date
-                cmdInsertCustomer.Parameters("exercise").Value = thisexercise
-                cmdInsertCustomer.Parameters("set_number").Value = exSet1
-                cmdInsertCustomer.Parameters("weight").Value = exWeight1
-                cmdInsertCustomer.Parameters("reps").Value = exReps1
+                cmdInsertSet1.Parameters("user_name").Value = user_name
+                cmdInsertSet1.Parameters("date").Value = workout_date
+                cmdInsertSet1.Parameters("exercise").Value = thisexercise
+                cmdInsertSet1.Parameters("set_number").Value = exSet1
+                cmdInsertSet1.Parameters("weight").Value = exWeight1
+                cmdInsertSet1.Parameters("reps").Value = exReps1
 
 
                 ' All three commands share this one connection. Commands can be built before it
@@ -1265,46 +1265,46 @@ Public Class Chins_Sheet
                 cnSet1.Open()
                 ' Each insert commits on its own with no transaction. If a later insert fails, the
                 ' rows already written stay in the database.
-                cmdInsertCustomer.ExecuteNonQuery()
+                cmdInsertSet1.ExecuteNonQuery()
                 '## workout 2
 
 
-                cmdInsertCustomer2.CommandText = sqlString
+                cmdInsertSet2.CommandText = sqlString
 
-                cmdInsertCustomer2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                cmdInsertCustomer2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                cmdInsertCustomer2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                cmdInsertCustomer2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                cmdInsertCustomer2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                cmdInsertCustomer2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmdInsertSet2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmdInsertSet2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmdInsertSet2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmdInsertSet2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmdInsertSet2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmdInsertSet2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
 
-                cmdInsertCustomer2.Parameters("user_name").Value = user_name
-                cmdInsertCustomer2.Parameters("date").Value = workout_date
-                cmdInsertCustomer2.Parameters("exercise").Value = thisexercise
-                cmdInsertCustomer2.Parameters("set_number").Value = exSet2
-                cmdInsertCustomer2.Parameters("weight").Value = exWeight2
-                cmdInsertCustomer2.Parameters("reps").Value = exReps2
+                cmdInsertSet2.Parameters("user_name").Value = user_name
+                cmdInsertSet2.Parameters("date").Value = workout_date
+                cmdInsertSet2.Parameters("exercise").Value = thisexercise
+                cmdInsertSet2.Parameters("set_number").Value = exSet2
+                cmdInsertSet2.Parameters("weight").Value = exWeight2
+                cmdInsertSet2.Parameters("reps").Value = exReps2
                 'cnSet1 is already open
-                cmdInsertCustomer2.ExecuteNonQuery()
+                cmdInsertSet2.ExecuteNonQuery()
 
                 '## workout 3
-                cmdInsertCustomer3.CommandText = sqlString
+                cmdInsertSet3.CommandText = sqlString
 
-                cmdInsertCustomer3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                cmdInsertCustomer3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                cmdInsertCustomer3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                cmdInsertCustomer3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                cmdInsertCustomer3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                cmdInsertCustomer3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmdInsertSet3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmdInsertSet3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmdInsertSet3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmdInsertSet3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmdInsertSet3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmdInsertSet3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
 
-                cmdInsertCustomer3.Parameters("user_name").Value = user_name
-                cmdInsertCustomer3.Parameters("date").Value = workout_date
-                cmdInsertCustomer3.Parameters("exercise").Value = thisexercise
-                cmdInsertCustomer3.Parameters("set_number").Value = exSet3
-                cmdInsertCustomer3.Parameters("weight").Value = exWeight3
-                cmdInsertCustomer3.Parameters("reps").Value = exReps3
+                cmdInsertSet3.Parameters("user_name").Value = user_name
+                cmdInsertSet3.Parameters("date").Value = workout_date
+                cmdInsertSet3.Parameters("exercise").Value = thisexercise
+                cmdInsertSet3.Parameters("set_number").Value = exSet3
+                cmdInsertSet3.Parameters("weight").Value = exWeight3
+                cmdInsertSet3.Parameters("reps").Value = exReps3
 
-                cmdInsertCustomer3.ExecuteNonQuery()
+                cmdInsertSet3.ExecuteNonQuery()
 
             Catch sqlException As SqlCeException
                 MsgBox("Your " & thisexercise & " sets could not be saved. " & sqlException.Message, MsgBoxStyle.Exclamation, "Workout Wizard")

@@ -127,9 +127,9 @@ Public Class Dumbbell_Concentration_Curls_Sheet
         ' handler. All copies must name the same file.
         If File.Exists("\My Documents\pww_dbase.sdf") = False Then
             ' create the database file and create a table in it            
-            Dim sdf As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
-            sdf.CreateDatabase()
-            sdf.Dispose()
+            Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
+            engine.CreateDatabase()
+            engine.Dispose()
 
             Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             Try

@@ -136,17 +136,17 @@ Partial Public Class Dumbbell_Leg_Curls_Sheet
             ' This path must match the one in the save connection string.
             Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf") 'creates database
             engine.CreateDatabase() 'creates database
-            Dim sqlConsoleConnection1 As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf") 'define connection
-            sqlConsoleConnection1.Open() 'opens connection
+            Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf") 'define connection
+            conn.Open() 'opens connection
 
             ' IDENTITY(0,1) numbers rows from 0 upward by 1. The nchar sizes here must match the
             ' parameter sizes used when saving.
             sTableQuery = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))" 'creates workout table in the new database
-            Dim cmdCreateTable As New SqlCeCommand(sTableQuery, sqlConsoleConnection1)
+            Dim cmdCreateTable As New SqlCeCommand(sTableQuery, conn)
             cmdCreateTable.CommandType = CommandType.Text
             cmdCreateTable.ExecuteNonQuery()
 
-            sqlConsoleConnection1.Close()
+            conn.Close()
         End If
     End Sub
     ''' <summary>

@@ -166,7 +166,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
     ''' </summary>
     Private Sub CreateDatabase()
 
-        Dim db_conn_string As String
+        Dim createTableSql As String
         If Not (System.IO.File.Exists("\My Documents\pww_dbase.sdf")) Then
             Dim eng As New SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             eng.CreateDatabase()
@@ -178,7 +178,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
                 ' IDENTITY(0,1) numbers rows from 0 upward in steps of 1. The nchar lengths of 30 and
                 ' 35 must stay equal to the parameter sizes in the save handler. The inserts never set
                 ' the comment column, so saved rows leave it NULL.
-                db_conn_string = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
+                createTableSql = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
                 "user_name nchar(30)," & _
                 "date datetime," & _
                 "exercise nchar(35)," & _
@@ -187,7 +187,7 @@ Public Class Dumbbell_Preacher_Curls_Sheet
                 "reps int," & _
                 "comment nchar(255))"
 
-                Dim cmd As SqlCeCommand = New SqlCeCommand(db_conn_string, conn)
+                Dim cmd As SqlCeCommand = New SqlCeCommand(createTableSql, conn)
                 cmd.CommandType = CommandType.Text
                 cmd.ExecuteNonQuery()
 

@@ -158,11 +158,11 @@ Public Class Dumbbell_Upright_Rows_Sheet
         Dim dbcheck As String = "\My Documents\pww_dbase.sdf"
         If Not System.IO.File.Exists(dbcheck) Then
             'create a database named pww_dbase and put it in My Documents
-            Dim enginee As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
+            Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             ' CreateDatabase makes an empty database file. The table is added afterwards over a
             ' separate connection.
-            enginee.CreateDatabase()
-            enginee.Dispose()
+            engine.CreateDatabase()
+            engine.Dispose()
             'create the workout table for that database, name it Workout_ppc
             Dim cnn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             Try

@@ -1047,7 +1047,7 @@ Partial Public Class Floor_Crunches_Sheet
         ' nothing until this handler resets it at the end.
         If savecounter = 0 Then
             savecounter = 1
-            Dim dbmsg As Microsoft.VisualBasic.MsgBoxResult
+            Dim response As Microsoft.VisualBasic.MsgBoxResult
             ' The grid is read row by row. TextBox1, 2, 3 hold set, weight and reps of the first
             ' row. TextBox4b, 5, 6 hold the second row. TextBox7b, 8, 9 hold the third row. Empty
             ' boxes give 0.
@@ -1145,11 +1145,11 @@ Partial Public Class Floor_Crunches_Sheet
             End Try
             ' With YesNoCancel, Yes clears the grid for more sets. No hides this form. Cancel
             ' keeps the entered values on screen.
-            dbmsg = MsgBox("Your " & thisexercise & " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel, "Workout Wizard")
+            response = MsgBox("Your " & thisexercise & " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel, "Workout Wizard")
 
             ' Every box and its cached value is reset, so the next save starts from zeros. Focus
             ' returns to the first set-number box.
-            If dbmsg = MsgBoxResult.Yes Then
+            If response = MsgBoxResult.Yes Then
                 TextBox1.Text = ""
                 textbox1Value = 0
                 TextBox2.Text = ""
@@ -1171,7 +1171,7 @@ Partial Public Class Floor_Crunches_Sheet
                 TextBox1.Focus()
             End If
             ' Hide keeps this form instance and its field values. It does not close or dispose it.
-            If dbmsg = MsgBoxResult.No Then
+            If response = MsgBoxResult.No Then
                 Me.Hide()
             End If
             ' The guard is released only after the user has answered the message box.

@@ -145,19 +145,19 @@ Partial Class Incline_Bench_Press_Sheet
             engine.CreateDatabase()
             engine.Dispose()
 
-            Dim foo As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
+            Dim conn As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             Try
-                foo.Open()
+                conn.Open()
 
                 ' IDENTITY(0,1) numbers the first row 0 and each later row one higher. user_name and
                 ' exercise are fixed-length, so values read back are padded with spaces to 30 and 35
                 ' characters.
                 Dim tblstring As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-                Dim tblcmd As New SqlServerCe.SqlCeCommand(tblstring, foo)
+                Dim tblcmd As New SqlServerCe.SqlCeCommand(tblstring, conn)
                 tblcmd.CommandType = System.Data.CommandType.Text
                 tblcmd.ExecuteNonQuery()
             Finally
-                foo.Close()
+                conn.Close()
             End Try
         End If
     End Sub

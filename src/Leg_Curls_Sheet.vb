@@ -1063,8 +1063,8 @@ Public Class Leg_Curls_Sheet
                 Dim cmd As SqlCeCommand = conn.CreateCommand()
                 ' There is one command per set, each with its own parameter list, so the values of
                 ' one row cannot leak into another.
-                Dim cmm As SqlCeCommand = conn.CreateCommand()
-                Dim cmz As SqlCeCommand = conn.CreateCommand()
+                Dim cmd2 As SqlCeCommand = conn.CreateCommand()
+                Dim cmd3 As SqlCeCommand = conn.CreateCommand()
                 ' Set the command SQL
                 cmd.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
                 cmd.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
@@ -1089,42 +1089,42 @@ Public Class Leg_Curls_Sheet
 
                 ' Same statement and parameter layout as the first insert, here for the second
                 ' set. Keep all three in step if the table changes.
-                cmm.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
-                cmm.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                cmm.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                cmm.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                cmm.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                cmm.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                cmm.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmd2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                cmd2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmd2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmd2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmd2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmd2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmd2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
 
-                cmm.Parameters("user_name").Value = user_name
-                cmm.Parameters("date").Value = workout_date
-                cmm.Parameters("exercise").Value = thisexercise
-                cmm.Parameters("set_number").Value = exSet2
-                cmm.Parameters("weight").Value = exWeight2
-                cmm.Parameters("reps").Value = exReps2
+                cmd2.Parameters("user_name").Value = user_name
+                cmd2.Parameters("date").Value = workout_date
+                cmd2.Parameters("exercise").Value = thisexercise
+                cmd2.Parameters("set_number").Value = exSet2
+                cmd2.Parameters("weight").Value = exWeight2
+                cmd2.Parameters("reps").Value = exReps2
 
                 ' Executing the command
-                cmm.ExecuteNonQuery()
+                cmd2.ExecuteNonQuery()
 
                 ' Same layout again for the third set.
-                cmz.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
-                cmz.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                cmz.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                cmz.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                cmz.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                cmz.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                cmz.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmd3.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                cmd3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmd3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmd3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmd3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmd3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmd3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
 
-                cmz.Parameters("user_name").Value = user_name
-                cmz.Parameters("date").Value = workout_date
-                cmz.Parameters("exercise").Value = thisexercise
-                cmz.Parameters("set_number").Value = exSet3
-                cmz.Parameters("weight").Value = exWeight3
-                cmz.Parameters("reps").Value = exReps3
+                cmd3.Parameters("user_name").Value = user_name
+                cmd3.Parameters("date").Value = workout_date
+                cmd3.Parameters("exercise").Value = thisexercise
+                cmd3.Parameters("set_number").Value = exSet3
+                cmd3.Parameters("weight").Value = exWeight3
+                cmd3.Parameters("reps").Value = exReps3
 
                 ' Executing the command
-                cmz.ExecuteNonQuery()
+                cmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
                 MsgBox("Your " & thisexercise & " sets could not all be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")

@@ -154,27 +154,27 @@ Partial Public Class Leg_Extensions_Sheet
 
         Else
             ' This creates an empty database file at the same path the save connects to.
-            Dim CreateDBase As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
-            CreateDBase.CreateDatabase()
-            CreateDBase.Dispose()
+            Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
+            engine.CreateDatabase()
+            engine.Dispose()
 
-            Dim CreateTable As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
+            Dim conn As New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             Try
-                CreateTable.Open()
+                conn.Open()
 
                 ' exercise_id counts up from 0 by 1. The save fills neither exercise_id nor comment,
                 ' so comment stays null. nchar columns are fixed length, so shorter values are stored
                 ' padded with spaces.
-                Dim CreateCmd As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim createTableSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-                Dim CreateTableCmd As New SqlCeCommand(CreateCmd, CreateTable)
+                Dim CreateTableCmd As New SqlCeCommand(createTableSql, conn)
 
                 CreateTableCmd.CommandType = CommandType.Text
                 CreateTableCmd.ExecuteNonQuery()
 
                 ' This connection is used only to create the table; the save opens its own.
             Finally
-                CreateTable.Close()
+                conn.Close()
             End Try
 
 

@@ -152,9 +152,9 @@ Public Class Lying_Dumbbell_Curls_Sheet
                 ' this sheet's insert, so it is left null.
                 create_table = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," & _
                      "user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-                Dim askfortable As New SqlCeCommand(create_table, MyConn)
-                askfortable.CommandType = CommandType.Text
-                askfortable.ExecuteNonQuery()
+                Dim createTableCmd As New SqlCeCommand(create_table, MyConn)
+                createTableCmd.CommandType = CommandType.Text
+                createTableCmd.ExecuteNonQuery()
             Finally
                 MyConn.Close()
             End Try

@@ -141,7 +141,7 @@ Partial Class Lying_Leg_Raises_Sheet
     ''' </summary>
     Private Sub CreateDatabase()
         Dim engine As SqlCeEngine
-        Dim strConn As SqlCeConnection
+        Dim connection As SqlCeConnection
         Dim sqlQuery As String
         ' Only the file's existence is checked. If the file exists, the table is assumed to exist
         ' as well.
@@ -151,19 +151,19 @@ Partial Class Lying_Leg_Raises_Sheet
             engine = New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             engine.CreateDatabase()
             engine.Dispose()
-            strConn = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
+            connection = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             Try
-                strConn.Open()
+                connection.Open()
                 ' exercise_id starts at 0 and goes up by 1 per row. Saving fills every column except
                 ' comment.
                 sqlQuery = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-                Dim sc As SqlCeCommand = New SqlCeCommand(sqlQuery, strConn)
+                Dim sc As SqlCeCommand = New SqlCeCommand(sqlQuery, connection)
                 sc.CommandType = CommandType.Text
                 sc.ExecuteNonQuery()
                 ' Closed here so the file is not held open when the save handler opens its own
                 ' connection.
             Finally
-                strConn.Close()
+                connection.Close()
             End Try
         End If
     End Sub

@@ -176,10 +176,10 @@ Public Class Lying_Side_Lateral_Raises_Sheet
             en.CreateDatabase()
             en.Dispose()
 
-            Dim conADOX As SqlServerCe.SqlCeConnection
-            conADOX = New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
+            Dim conn As SqlServerCe.SqlCeConnection
+            conn = New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             Try
-                conADOX.Open()
+                conn.Open()
 
                 ' exercise_id counts from 0 in steps of 1. The nchar sizes 30 and 35 match the
                 ' parameter sizes used on save. The comment column is never filled by this sheet and
@@ -193,11 +193,11 @@ Public Class Lying_Side_Lateral_Raises_Sheet
                       "weight int," & _
                       "reps int," & _
                       "comment nchar(255))"
-                Dim Command As New SqlServerCe.SqlCeCommand(strSQLCE, conADOX)
+                Dim Command As New SqlServerCe.SqlCeCommand(strSQLCE, conn)
                 Command.CommandType = CommandType.Text
                 Command.ExecuteNonQuery()
             Finally
-                conADOX.Close()
+                conn.Close()
             End Try
         End If
 

@@ -1203,9 +1203,9 @@ Public Class Machine_Pullovers_Sheet
     Private Sub PictureBox13_Clicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox13.Click
         Dim response As MsgBoxResult
         Dim sqlceconnect As SqlCeConnection
-        Dim select1 As SqlCeCommand
-        Dim select2 As SqlCeCommand
-        Dim select3 As SqlCeCommand
+        Dim insertSet1 As SqlCeCommand
+        Dim insertSet2 As SqlCeCommand
+        Dim insertSet3 As SqlCeCommand
         Dim qerror As SqlCeException
 
         ' This runs on every save press, before the savecounter check. It creates the file and
@@ -1235,26 +1235,26 @@ Public Class Machine_Pullovers_Sheet
             sqlceconnect = Nothing      'sets variable to NULL to initialize it in db access
             Try
                 sqlceconnect = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
-                select1 = sqlceconnect.CreateCommand()
-                select2 = sqlceconnect.CreateCommand()
-                select3 = sqlceconnect.CreateCommand()
+                insertSet1 = sqlceconnect.CreateCommand()
+                insertSet2 = sqlceconnect.CreateCommand()
+                insertSet3 = sqlceconnect.CreateCommand()
 
                 'Setup for insert set 1 command
-                select1.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
-                select1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                select1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                select1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                select1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                select1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                select1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                insertSet1.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                insertSet1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                insertSet1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                insertSet1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                insertSet1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                insertSet1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                insertSet1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
                 ' user_name, date and exercise are the same on all three rows; only set_number,
                 ' weight and reps differ between them.
-                select1.Parameters.Item("user_name").Value = user_name
-                select1.Parameters.Item("date").Value = workout_date
-                select1.Parameters.Item("exercise").Value = thisexercise
-                select1.Parameters.Item("set_number").Value = exSet1
-                select1.Parameters.Item("weight").Value = exWeight1
-                select1.Parameters.Item("reps").Value = exReps1
+                insertSet1.Parameters.Item("user_name").Value = user_name
+                insertSet1.Parameters.Item("date").Value = workout_date
+                insertSet1.Parameters.Item("exercise").Value = thisexercise
+                insertSet1.Parameters.Item("set_number").Value = exSet1
+                insertSet1.Parameters.Item("weight").Value = exWeight1
+                insertSet1.Parameters.Item("reps").Value = exReps1
 
                 ' The connection opens only after set 1's command is built, and it stays open for
                 ' all three inserts. The Finally block below closes it.
@@ -1262,41 +1262,41 @@ Public Class Machine_Pullovers_Sheet
                 ' Each insert runs on its own with no transaction. If one fails, rows already
                 ' inserted stay in the table and the later sets are not written. When all succeed,
                 ' every save writes exactly three rows, including sets left at 0.
-                select1.ExecuteNonQuery()
+                insertSet1.ExecuteNonQuery()
 
                 'Setup for insert set 2 command
-                select2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
-                select2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                select2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                select2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                select2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                select2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                select2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
-                select2.Parameters.Item("user_name").Value = user_name
-                select2.Parameters.Item("date").Value = workout_date
-                select2.Parameters.Item("exercise").Value = thisexercise
-                select2.Parameters.Item("set_number").Value = exSet2
-                select2.Parameters.Item("weight").Value = exWeight2
-                select2.Parameters.Item("reps").Value = exReps2
+                insertSet2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                insertSet2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                insertSet2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                insertSet2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                insertSet2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                insertSet2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                insertSet2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                insertSet2.Parameters.Item("user_name").Value = user_name
+                insertSet2.Parameters.Item("date").Value = workout_date
+                insertSet2.Parameters.Item("exercise").Value = thisexercise
+                insertSet2.Parameters.Item("set_number").Value = exSet2
+                insertSet2.Parameters.Item("weight").Value = exWeight2
+                insertSet2.Parameters.Item("reps").Value = exReps2
 
-                select2.ExecuteNonQuery()
+                insertSet2.ExecuteNonQuery()
 
                 'Setup for insert set 3 command
-                select3.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
-                select3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                select3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                select3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                select3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                select3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                select3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
-                select3.Parameters.Item("user_name").Value = user_name
-                select3.Parameters.Item("date").Value = workout_date
-                select3.Parameters.Item("exercise").Value = thisexercise
-                select3.Parameters.Item("set_number").Value = exSet3
-                select3.Parameters.Item("weight").Value = exWeight3
-                select3.Parameters.Item("reps").Value = exReps3
+                insertSet3.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                insertSet3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                insertSet3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                insertSet3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                insertSet3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                insertSet3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                insertSet3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                insertSet3.Parameters.Item("user_name").Value = user_name
+                insertSet3.Parameters.Item("date").Value = workout_date
+                insertSet3.Parameters.Item("exercise").Value = thisexercise
+                insertSet3.Parameters.Item("set_number").Value = exSet3
+                insertSet3.Parameters.Item("weight").Value = exWeight3
+                insertSet3.Parameters.Item("reps").Value = exReps3
 
-                select3.ExecuteNonQuery()
+                insertSet3.ExecuteNonQuery()
 
             Catch qerror
                 MsgBox("Your " & thisexercise & " sets could not be saved. " & qerror.Message, MsgBoxStyle.Exclamation, "Workout Wizard")

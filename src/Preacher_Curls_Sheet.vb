@@ -168,10 +168,10 @@ Public Class Preacher_Curls_Sheet
                 wu_conn.Open()
                 ' exercise_id counts from 0 in steps of 1. The comment column is never filled by this
                 ' screen and stays null.
-                Dim wu_dept As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
-                Dim wu_cmdicate As New SqlCeCommand(wu_dept, wu_conn)
-                wu_cmdicate.CommandType = CommandType.Text
-                wu_cmdicate.ExecuteNonQuery()
+                Dim createTableSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim createTableCmd As New SqlCeCommand(createTableSql, wu_conn)
+                createTableCmd.CommandType = CommandType.Text
+                createTableCmd.ExecuteNonQuery()
             Finally
                 wu_conn.Close()
             End Try
@@ -1326,66 +1326,66 @@ Public Class Preacher_Curls_Sheet
             Try
 
                 wuConn = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
-                Dim wuCmdicate1 As SqlCeCommand = wuConn.CreateCommand
-                Dim wuCmdicate2 As SqlCeCommand = wuConn.CreateCommand
-                Dim wuCmdicate3 As SqlCeCommand = wuConn.CreateCommand
+                Dim insertCmd1 As SqlCeCommand = wuConn.CreateCommand
+                Dim insertCmd2 As SqlCeCommand = wuConn.CreateCommand
+                Dim insertCmd3 As SqlCeCommand = wuConn.CreateCommand
 
                 ' All three inserts run on every save, even for rows left empty; those are stored
                 ' as set 0, weight 0, reps 0. The table is created as Workout_ppc and inserted as
                 ' workout_ppc, so the two names are matched without regard to case.
-                wuCmdicate1.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                insertCmd1.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
                 ' The ? placeholders are filled by position, so the Add order must match the
                 ' column list: user_name, date, exercise, set_number, weight, reps.
-                wuCmdicate1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NVarChar, 30))
-                wuCmdicate1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                wuCmdicate1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NVarChar, 35))
-                wuCmdicate1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                wuCmdicate1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                wuCmdicate1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
-                wuCmdicate1.Parameters("user_name").Value = user_name
-                wuCmdicate1.Parameters("date").Value = workout_date
-                wuCmdicate1.Parameters("exercise").Value = thisexercise
-                wuCmdicate1.Parameters("set_number").Value = exSet1
-                wuCmdicate1.Parameters("weight").Value = exWeight1
-                wuCmdicate1.Parameters("reps").Value = exReps1
+                insertCmd1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NVarChar, 30))
+                insertCmd1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                insertCmd1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NVarChar, 35))
+                insertCmd1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                insertCmd1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                insertCmd1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                insertCmd1.Parameters("user_name").Value = user_name
+                insertCmd1.Parameters("date").Value = workout_date
+                insertCmd1.Parameters("exercise").Value = thisexercise
+                insertCmd1.Parameters("set_number").Value = exSet1
+                insertCmd1.Parameters("weight").Value = exWeight1
+                insertCmd1.Parameters("reps").Value = exReps1
 
 
                 ' The connection is opened once, after the first command is built, and shared by
                 ' all three inserts. The inserts run in no transaction, so rows written before a
                 ' failure remain in the table.
                 wuConn.Open()
-                wuCmdicate1.ExecuteNonQuery()
+                insertCmd1.ExecuteNonQuery()
 
 
-                wuCmdicate2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
-                wuCmdicate2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NVarChar, 30))
-                wuCmdicate2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                wuCmdicate2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NVarChar, 35))
-                wuCmdicate2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                wuCmdicate2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                wuCmdicate2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
-                wuCmdicate2.Parameters("user_name").Value = user_name
-                wuCmdicate2.Parameters("date").Value = workout_date
-                wuCmdicate2.Parameters("exercise").Value = thisexercise
-                wuCmdicate2.Parameters("set_number").Value = exSet2
-                wuCmdicate2.Parameters("weight").Value = exWeight2
-                wuCmdicate2.Parameters("reps").Value = exReps2
-                wuCmdicate2.ExecuteNonQuery()
+                insertCmd2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                insertCmd2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NVarChar, 30))
+                insertCmd2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                insertCmd2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NVarChar, 35))
+                insertCmd2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                insertCmd2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                insertCmd2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                insertCmd2.Parameters("user_name").Value = user_name
+                insertCmd2.Parameters("date").Value = workout_date
+                insertCmd2.Parameters("exercise").Value = thisexercise
+                insertCmd2.Parameters("set_number").Value = exSet2
+                insertCmd2.Parameters("weight").Value = exWeight2
+                insertCmd2.Parameters("reps").Value = exReps2
+                insertCmd2.ExecuteNonQuery()
 
-                wuCmdicate3.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
-                wuCmdicate3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NVarChar, 30))
-                wuCmdicate3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                wuCmdicate3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NVarChar, 35))
-                wuCmdicate3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                wuCmdicate3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                wuCmdicate3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
-                wuCmdicate3.Parameters("user_name").Value = user_name
-                wuCmdicate3.Parameters("date").Value = workout_date
-                wuCmdicate3.Parameters("exercise").Value = thisexercise
-                wuCmdicate3.Parameters("set_number").Value = exSet3
-                wuCmdicate3.Parameters("weight").Value = exWeight3
-                wuCmdicate3.Parameters("reps").Value = exReps3
-                wuCmdicate3.ExecuteNonQuery()
+                insertCmd3.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                insertCmd3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NVarChar, 30))
+                insertCmd3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                insertCmd3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NVarChar, 35))
+                insertCmd3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                insertCmd3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                insertCmd3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                insertCmd3.Parameters("user_name").Value = user_name
+                insertCmd3.Parameters("date").Value = workout_date
+                insertCmd3.Parameters("exercise").Value = thisexercise
+                insertCmd3.Parameters("set_number").Value = exSet3
+                insertCmd3.Parameters("weight").Value = exWeight3
+                insertCmd3.Parameters("reps").Value = exReps3
+                insertCmd3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
                 MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")

@@ -1120,7 +1120,7 @@ Public Class Rear_Dumbbell_Raises_Sheet
             ' 20 characters, which fits the nchar(35) column. nchar pads it with spaces to 35.
             thisexercise = "Rear Dumbbell Raises"
 
-            Dim sqlString1, sqlString2, sqlString3 As System.Data.SqlServerCe.SqlCeCommand
+            Dim cmdSet1, cmdSet2, cmdSet3 As System.Data.SqlServerCe.SqlCeCommand
 
             'declare connection here
             Dim sqlConnection1 As SqlCeConnection = Nothing
@@ -1142,67 +1142,67 @@ Public Class Rear_Dumbbell_Raises_Sheet
                  ("Data Source =\My Documents\pww_dbase.sdf")
 
                 ' Three commands on one connection, one per row of the grid.
-                sqlString1 = sqlConnection1.CreateCommand
-                sqlString2 = sqlConnection1.CreateCommand
-                sqlString3 = sqlConnection1.CreateCommand
+                cmdSet1 = sqlConnection1.CreateCommand
+                cmdSet2 = sqlConnection1.CreateCommand
+                cmdSet3 = sqlConnection1.CreateCommand
 
                 ' The ? markers are positional, so the parameters must be added in the same order
                 ' as the column list. The names only serve the Item lookups below.
-                sqlString1.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                cmdSet1.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
                 ' Sizes match the nchar(30) and nchar(35) columns created in CreateDatabase.
-                sqlString1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                sqlString1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                sqlString1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                sqlString1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                sqlString1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                sqlString1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
-                sqlString1.Parameters.Item("user_name").Value = user_name
-                sqlString1.Parameters.Item("date").Value = workout_date
-                sqlString1.Parameters.Item("exercise").Value = thisexercise
-                sqlString1.Parameters.Item("set_number").Value = exSet1
-                sqlString1.Parameters.Item("weight").Value = exWeight1
-                sqlString1.Parameters.Item("reps").Value = exReps1
+                cmdSet1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmdSet1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmdSet1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmdSet1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmdSet1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmdSet1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmdSet1.Parameters.Item("user_name").Value = user_name
+                cmdSet1.Parameters.Item("date").Value = workout_date
+                cmdSet1.Parameters.Item("exercise").Value = thisexercise
+                cmdSet1.Parameters.Item("set_number").Value = exSet1
+                cmdSet1.Parameters.Item("weight").Value = exWeight1
+                cmdSet1.Parameters.Item("reps").Value = exReps1
 
 
                 ' The connection is opened once, here, and all three inserts run on it in order.
                 ' No transaction joins them, so rows already inserted stay if a later insert
                 ' fails.
                 sqlConnection1.Open()
-                sqlString1.ExecuteNonQuery()
+                cmdSet1.ExecuteNonQuery()
 
                 ' Second row of the grid: TextBox4b, TextBox5 and TextBox6.
-                sqlString2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
-                sqlString2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                sqlString2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                sqlString2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                sqlString2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                sqlString2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                sqlString2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
-                sqlString2.Parameters.Item("user_name").Value = user_name
-                sqlString2.Parameters.Item("date").Value = workout_date
-                sqlString2.Parameters.Item("exercise").Value = thisexercise
-                sqlString2.Parameters.Item("set_number").Value = exSet2
-                sqlString2.Parameters.Item("weight").Value = exWeight2
-                sqlString2.Parameters.Item("reps").Value = exReps2
+                cmdSet2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                cmdSet2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmdSet2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmdSet2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmdSet2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmdSet2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmdSet2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmdSet2.Parameters.Item("user_name").Value = user_name
+                cmdSet2.Parameters.Item("date").Value = workout_date
+                cmdSet2.Parameters.Item("exercise").Value = thisexercise
+                cmdSet2.Parameters.Item("set_number").Value = exSet2
+                cmdSet2.Parameters.Item("weight").Value = exWeight2
+                cmdSet2.Parameters.Item("reps").Value = exReps2
 
-                sqlString2.ExecuteNonQuery()
+                cmdSet2.ExecuteNonQuery()
 
                 ' Third row of the grid: TextBox7b, TextBox8 and TextBox9.
-                sqlString3.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
-                sqlString3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                sqlString3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                sqlString3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                sqlString3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                sqlString3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                sqlString3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
-                sqlString3.Parameters.Item("user_name").Value = user_name
-                sqlString3.Parameters.Item("date").Value = workout_date
-                sqlString3.Parameters.Item("exercise").Value = thisexercise
-                sqlString3.Parameters.Item("set_number").Value = exSet3
-                sqlString3.Parameters.Item("weight").Value = exWeight3
-                sqlString3.Parameters.Item("reps").Value = exReps3
+                cmdSet3.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                cmdSet3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmdSet3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmdSet3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmdSet3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmdSet3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmdSet3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmdSet3.Parameters.Item("user_name").Value = user_name
+                cmdSet3.Parameters.Item("date").Value = workout_date
+                cmdSet3.Parameters.Item("exercise").Value = thisexercise
+                cmdSet3.Parameters.Item("set_number").Value = exSet3
+                cmdSet3.Parameters.Item("weight").Value = exWeight3
+                cmdSet3.Parameters.Item("reps").Value = exReps3
 
-                sqlString3.ExecuteNonQuery()
+                cmdSet3.ExecuteNonQuery()
 
             Catch ex As SqlCeException
                 MsgBox("Your " + thisexercise + " sets could not be saved. " + ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")

@@ -938,79 +938,79 @@ Partial Public Class Rear_Leg_Scissors_Sheet
             user_name = "xxx"
             thisexercise = "Rear Leg Scissors"
             'rear leg scissors
-            Dim ctl3bConnection As SqlCeConnection = Nothing
+            Dim conn As SqlCeConnection = Nothing
 
             Try
                 ' This must name the same file as CreateDatabase, or the inserts go to a database
                 ' without the table.
-                ctl3bConnection = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
+                conn = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
 
-                Dim ctl3b1 As SqlCeCommand = ctl3bConnection.CreateCommand()
-                Dim ctl3b2 As SqlCeCommand = ctl3bConnection.CreateCommand()
-                Dim ctl3b3 As SqlCeCommand = ctl3bConnection.CreateCommand()
+                Dim cmd1 As SqlCeCommand = conn.CreateCommand()
+                Dim cmd2 As SqlCeCommand = conn.CreateCommand()
+                Dim cmd3 As SqlCeCommand = conn.CreateCommand()
 
                 ' The ? placeholders bind by position, so the six parameters must be added in the
                 ' same order as the column list.
-                ctl3b1.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                cmd1.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
 
                 ' Sizes 30 and 35 match the nchar columns created in CreateDatabase.
-                ctl3b1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                ctl3b1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                ctl3b1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                ctl3b1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                ctl3b1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                ctl3b1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmd1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmd1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmd1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmd1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmd1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmd1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
 
                 ' make each of the parameters point to a textbox
-                ctl3b1.Parameters("user_name").Value = user_name
-                ctl3b1.Parameters("date").Value = workout_date
-                ctl3b1.Parameters("exercise").Value = thisexercise
-                ctl3b1.Parameters("set_number").Value = exSet1
-                ctl3b1.Parameters("weight").Value = exWeight1
-                ctl3b1.Parameters("reps").Value = exReps1
+                cmd1.Parameters("user_name").Value = user_name
+                cmd1.Parameters("date").Value = workout_date
+                cmd1.Parameters("exercise").Value = thisexercise
+                cmd1.Parameters("set_number").Value = exSet1
+                cmd1.Parameters("weight").Value = exWeight1
+                cmd1.Parameters("reps").Value = exReps1
 
                 ' The connection is opened once here, and the second and third inserts reuse it.
                 ' The three inserts are not in a transaction. If one of them throws, rows already
                 ' inserted stay and the later ones are skipped.
-                ctl3bConnection.Open()
-                ctl3b1.ExecuteNonQuery()
+                conn.Open()
+                cmd1.ExecuteNonQuery()
 
                 ' Three rows are always written, one per set, even when a set's boxes are empty.
-                ctl3b2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                cmd2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
 
-                ctl3b2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                ctl3b2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                ctl3b2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                ctl3b2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                ctl3b2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                ctl3b2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
-
-                ' make each of the parameters point to a textbox
-                ctl3b2.Parameters("user_name").Value = user_name
-                ctl3b2.Parameters("date").Value = workout_date
-                ctl3b2.Parameters("exercise").Value = thisexercise
-                ctl3b2.Parameters("set_number").Value = exSet2
-                ctl3b2.Parameters("weight").Value = exWeight2
-                ctl3b2.Parameters("reps").Value = exReps2
-                ctl3b2.ExecuteNonQuery()
-
-                ctl3b3.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
-
-                ctl3b3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                ctl3b3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                ctl3b3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                ctl3b3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                ctl3b3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                ctl3b3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmd2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmd2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmd2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmd2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmd2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmd2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
 
                 ' make each of the parameters point to a textbox
-                ctl3b3.Parameters("user_name").Value = user_name
-                ctl3b3.Parameters("date").Value = workout_date
-                ctl3b3.Parameters("exercise").Value = thisexercise
-                ctl3b3.Parameters("set_number").Value = exSet3
-                ctl3b3.Parameters("weight").Value = exWeight3
-                ctl3b3.Parameters("reps").Value = exReps3
-                ctl3b3.ExecuteNonQuery()
+                cmd2.Parameters("user_name").Value = user_name
+                cmd2.Parameters("date").Value = workout_date
+                cmd2.Parameters("exercise").Value = thisexercise
+                cmd2.Parameters("set_number").Value = exSet2
+                cmd2.Parameters("weight").Value = exWeight2
+                cmd2.Parameters("reps").Value = exReps2
+                cmd2.ExecuteNonQuery()
+
+                cmd3.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+
+                cmd3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmd3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmd3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmd3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmd3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmd3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+
+                ' make each of the parameters point to a textbox
+                cmd3.Parameters("user_name").Value = user_name
+                cmd3.Parameters("date").Value = workout_date
+                cmd3.Parameters("exercise").Value = thisexercise
+                cmd3.Parameters("set_number").Value = exSet3
+                cmd3.Parameters("weight").Value = exWeight3
+                cmd3.Parameters("reps").Value = exReps3
+                cmd3.ExecuteNonQuery()
 
             Catch tryCatchException As SqlCeException
                 MsgBox("Your " & thisexercise & " sets could not be saved. " & tryCatchException.Message, MsgBoxStyle.Critical, "Workout Wizard")
@@ -1021,8 +1021,8 @@ Partial Public Class Rear_Leg_Scissors_Sheet
 
                 ' A value of 1 is ConnectionState.Open. The connection is closed whether or not
                 ' the inserts succeeded.
-                If (ctl3bConnection.State = 1) Then
-                    ctl3bConnection.Close()
+                If (conn.State = 1) Then
+                    conn.Close()
                 End If
             End Try
 

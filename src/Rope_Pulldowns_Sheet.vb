@@ -1044,7 +1044,7 @@ Public Class Rope_Pulldowns_Sheet
             ' Date.Today has no time part, so every row saved on the same day has the same date
             ' value.
             workout_date = Date.Today
-            Dim setwindow As MsgBoxResult
+            Dim response As MsgBoxResult
             Dim myDate As Date = workout_date
             ' Every row gets this same user name.
             user_name = "xxx"
@@ -1135,8 +1135,8 @@ Public Class Rope_Pulldowns_Sheet
             End Try
             ' Yes clears the sheet for more sets, No hides the form, and Cancel leaves the entered
             ' values on screen. In every case savecounter goes back to 0.
-            setwindow = MsgBox("Your " + thisexercise + " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel, "Workout Wizard")
-            If (setwindow = MsgBoxResult.Yes) Then
+            response = MsgBox("Your " + thisexercise + " sets have been saved. Will you be adding more sets for this exercise?", MsgBoxStyle.YesNoCancel, "Workout Wizard")
+            If (response = MsgBoxResult.Yes) Then
 
                 TextBox1.Text = ""
                 textbox1Value = 0
@@ -1158,7 +1158,7 @@ Public Class Rope_Pulldowns_Sheet
                 textbox9Value = 0
                 TextBox1.Focus()
             End If
-            If (setwindow = MsgBoxResult.No) Then
+            If (response = MsgBoxResult.No) Then
                 ' The form is hidden, not closed, so its fields and text remain if it is shown
                 ' again.
                 Me.Hide()

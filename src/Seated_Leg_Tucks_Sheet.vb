@@ -131,9 +131,9 @@ Public Class Seated_Leg_Tucks_Sheet
         ' root.
         If System.IO.File.Exists("\My Documents\pww_dbase.sdf") = False Then
             ' This will create a new database
-            Dim ed As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
-            ed.CreateDatabase()
-            ed.Dispose()
+            Dim engine As New SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
+            engine.CreateDatabase()
+            engine.Dispose()
 
             objConn = New SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
 

@@ -1374,8 +1374,8 @@ Public Class Side_Dumbbell_Raises_Sheet
                 'Perform the insert
                 cmd3.ExecuteNonQuery()
 
-            Catch cfExeception As SqlCeException
-                MsgBox("Your " & thisexercise & " sets could not be saved. " & cfExeception.Message, MsgBoxStyle.OkOnly, "Workout Wizard")
+            Catch ex As SqlCeException
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.OkOnly, "Workout Wizard")
                 savecounter = 0
                 Return
 

@@ -148,32 +148,32 @@ Public Class Smith_Shrugs_Sheet
             'Do Nothing
         Else
             'database does not exist, create a new one, both file and table
-            Dim d As New SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
+            Dim engine As New SqlServerCe.SqlCeEngine("data source=\My Documents\pww_dbase.sdf")
             ' This creates an empty database file. It must exist before the connection below can
             ' open it.
-            d.CreateDatabase()
-            d.Dispose()
+            engine.CreateDatabase()
+            engine.Dispose()
 
             'create new table
-            Dim edbase As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
+            Dim conn As New SqlServerCe.SqlCeConnection("Data Source=\My Documents\pww_dbase.sdf")
             ' The path here must match the one in CreateDatabase's check and the one in the save
             ' handler, or rows go to a different file.
             Try
-                edbase.Open()
+                conn.Open()
 
                 ' IDENTITY(0,1) numbers rows from 0 upward by 1. nchar columns are fixed length, so
                 ' stored names come back padded with trailing spaces to 30 or 35 characters. Nothing
                 ' on this form writes the comment column, so it stays null.
-                Dim cmnd As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
+                Dim createTableSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL,user_name nchar(30),date datetime,exercise nchar(35),set_number int,weight int,reps int,comment nchar(255))"
 
-                Dim mysqlCmd7 As SqlCeCommand = New SqlCeCommand(cmnd, edbase)
+                Dim createTableCmd As SqlCeCommand = New SqlCeCommand(createTableSql, conn)
 
-                mysqlCmd7.CommandType = Data.CommandType.Text
-                mysqlCmd7.ExecuteNonQuery()
+                createTableCmd.CommandType = Data.CommandType.Text
+                createTableCmd.ExecuteNonQuery()
                 ' The connection is closed right after the table is made. The save handler opens its
                 ' own.
             Finally
-                edbase.Close()
+                conn.Close()
             End Try
         End If
     End Sub
@@ -1082,91 +1082,91 @@ Public Class Smith_Shrugs_Sheet
             thisexercise = "Smith Shrugs"
 
             ' Declared outside the Try so the Finally block can reach it.
-            Dim ABLconn As SqlCeConnection = Nothing
+            Dim conn As SqlCeConnection = Nothing
             Try
 
                 'create the connection
-                ABLconn = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
+                conn = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
                 'create the command object for ins, set, wghts and sets
-                Dim ABLcmdIns As SqlCeCommand = ABLconn.CreateCommand
-                Dim ABLcmdSet1 As SqlCeCommand = ABLconn.CreateCommand
-                Dim ABLcmdSet2 As SqlCeCommand = ABLconn.CreateCommand
+                Dim cmdSet1 As SqlCeCommand = conn.CreateCommand
+                Dim cmdSet2 As SqlCeCommand = conn.CreateCommand
+                Dim cmdSet3 As SqlCeCommand = conn.CreateCommand
 
                 'command text for ins, set, wghts, settimes
-                ABLcmdIns.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                cmdSet1.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
                 'name the parameters, data type, data length
-                ABLcmdIns.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmdSet1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
                 ' The ? markers are bound by position, so these Add calls must stay in the column
                 ' order of the INSERT. The names are used only for the value lookups below.
-                ABLcmdIns.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                ABLcmdIns.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                ABLcmdIns.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                ABLcmdIns.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                ABLcmdIns.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmdSet1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmdSet1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmdSet1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmdSet1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmdSet1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
                 'parameter assignment, add user input t each parameter
-                ABLcmdIns.Parameters("user_name").Value = user_name
-                ABLcmdIns.Parameters("date").Value = workout_date
-                ABLcmdIns.Parameters("exercise").Value = thisexercise
+                cmdSet1.Parameters("user_name").Value = user_name
+                cmdSet1.Parameters("date").Value = workout_date
+                cmdSet1.Parameters("exercise").Value = thisexercise
                 ' Every save inserts all three rows. A set row left blank is stored with set
                 ' number, weight and reps all 0.
-                ABLcmdIns.Parameters("set_number").Value = exSet1
-                ABLcmdIns.Parameters("weight").Value = exWeight1
-                ABLcmdIns.Parameters("reps").Value = exReps1
+                cmdSet1.Parameters("set_number").Value = exSet1
+                cmdSet1.Parameters("weight").Value = exWeight1
+                cmdSet1.Parameters("reps").Value = exReps1
 
                 ' The connection opens once, after the first command is set up. All three inserts
                 ' run on it in order: set 1, set 2, set 3.
-                ABLconn.Open()
+                conn.Open()
 
-                ABLcmdIns.ExecuteNonQuery()
+                cmdSet1.ExecuteNonQuery()
 
                 'command text for ins, set, wghts, settimes
-                ABLcmdSet1.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                cmdSet2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
                 'name the parameters, data type, data length
-                ABLcmdSet1.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                ABLcmdSet1.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                ABLcmdSet1.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                ABLcmdSet1.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                ABLcmdSet1.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                ABLcmdSet1.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmdSet2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmdSet2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmdSet2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmdSet2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmdSet2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmdSet2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
                 'parameter assignment, add user input t each parameter
-                ABLcmdSet1.Parameters("user_name").Value = user_name
-                ABLcmdSet1.Parameters("date").Value = workout_date
-                ABLcmdSet1.Parameters("exercise").Value = thisexercise
-                ABLcmdSet1.Parameters("set_number").Value = exSet2
-                ABLcmdSet1.Parameters("weight").Value = exWeight2
-                ABLcmdSet1.Parameters("reps").Value = exReps2
+                cmdSet2.Parameters("user_name").Value = user_name
+                cmdSet2.Parameters("date").Value = workout_date
+                cmdSet2.Parameters("exercise").Value = thisexercise
+                cmdSet2.Parameters("set_number").Value = exSet2
+                cmdSet2.Parameters("weight").Value = exWeight2
+                cmdSet2.Parameters("reps").Value = exReps2
 
                 ' No transaction wraps the inserts. If one throws, the rows already written stay
                 ' and the later ones are not attempted.
-                ABLcmdSet1.ExecuteNonQuery()
+                cmdSet2.ExecuteNonQuery()
 
                 'command text for ins, set, wghts, settimes
-                ABLcmdSet2.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
+                cmdSet3.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
                 'name the parameters, data type, data length
-                ABLcmdSet2.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
-                ABLcmdSet2.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
-                ABLcmdSet2.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
-                ABLcmdSet2.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
-                ABLcmdSet2.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
-                ABLcmdSet2.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
+                cmdSet3.Parameters.Add(New SqlCeParameter("user_name", SqlDbType.NChar, 30))
+                cmdSet3.Parameters.Add(New SqlCeParameter("date", SqlDbType.DateTime))
+                cmdSet3.Parameters.Add(New SqlCeParameter("exercise", SqlDbType.NChar, 35))
+                cmdSet3.Parameters.Add(New SqlCeParameter("set_number", SqlDbType.Int))
+                cmdSet3.Parameters.Add(New SqlCeParameter("weight", SqlDbType.Int))
+                cmdSet3.Parameters.Add(New SqlCeParameter("reps", SqlDbType.Int))
                 'parameter assignment, add user input t each parameter
-                ABLcmdSet2.Parameters("user_name").Value = user_name
-                ABLcmdSet2.Parameters("date").Value = workout_date
-                ABLcmdSet2.Parameters("exercise").Value = thisexercise
-                ABLcmdSet2.Parameters("set_number").Value = exSet3
-                ABLcmdSet2.Parameters("weight").Value = exWeight3
-                ABLcmdSet2.Parameters("reps").Value = exReps3
+                cmdSet3.Parameters("user_name").Value = user_name
+                cmdSet3.Parameters("date").Value = workout_date
+                cmdSet3.Parameters("exercise").Value = thisexercise
+                cmdSet3.Parameters("set_number").Value = exSet3
+                cmdSet3.Parameters("weight").Value = exWeight3
+                cmdSet3.Parameters("reps").Value = exReps3
 
-                ABLcmdSet2.ExecuteNonQuery()
+                cmdSet3.ExecuteNonQuery()
 
-            Catch ABLexcp As SqlCeException
-                MsgBox("Your " + thisexercise + " sets could not be saved. " + ABLexcp.Message, MsgBoxStyle.Critical, "Workout Wizard")
+            Catch ex As SqlCeException
+                MsgBox("Your " + thisexercise + " sets could not be saved. " + ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
                 savecounter = 0
                 Exit Sub
             Finally
                 ' The connection is closed only if Open succeeded and left it open.
-                If ABLconn.State = System.Data.ConnectionState.Open Then
-                    ABLconn.Close()
+                If conn.State = System.Data.ConnectionState.Open Then
+                    conn.Close()
                 End If
             End Try
 

@@ -1089,13 +1089,13 @@ Public Class Stiff_Legged_Deadlifts_Sheet
             thisexercise = "Stiff-Legged Deadlifts"
 
 
-            Dim saveExer As SqlCeConnection = Nothing
+            Dim conn As SqlCeConnection = Nothing
             Dim msgmessage As MsgBoxResult
             Try
-                saveExer = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
-                Dim exerCmd As SqlCeCommand = saveExer.CreateCommand()
-                Dim exerCmd2 As SqlCeCommand = saveExer.CreateCommand()
-                Dim exerCmd3 As SqlCeCommand = saveExer.CreateCommand()
+                conn = New SqlCeConnection("Data Source =\My Documents\pww_dbase.sdf")
+                Dim exerCmd As SqlCeCommand = conn.CreateCommand()
+                Dim exerCmd2 As SqlCeCommand = conn.CreateCommand()
+                Dim exerCmd3 As SqlCeCommand = conn.CreateCommand()
                 ' The ? markers are filled by position, so parameters must be added in the same
                 ' order as the column list. The names are used only to set the values below.
                 exerCmd.CommandText = "Insert Into workout_ppc(user_name,date,exercise,set_number,weight,reps) Values (?,?,?,?,?,?)"
@@ -1114,7 +1114,7 @@ Public Class Stiff_Legged_Deadlifts_Sheet
                 ' Opened once for all three inserts. They run as separate statements with no
                 ' transaction: if one throws, rows already inserted stay and the later inserts are
                 ' not run.
-                saveExer.Open()
+                conn.Open()
                 exerCmd.ExecuteNonQuery()
                 ' Same statement and parameter order as the first insert, with the second row's
                 ' values.
@@ -1154,8 +1154,8 @@ Public Class Stiff_Legged_Deadlifts_Sheet
 
             Finally
                 ' Closes the connection whether or not an insert threw.
-                If saveExer.State = ConnectionState.Open Then
-                    saveExer.Close()
+                If conn.State = ConnectionState.Open Then
+                    conn.Close()
                 End If
             End Try
             ' Yes clears the sheet for another three sets. No hides the form. Cancel leaves the

@@ -156,7 +156,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
                 cn.Open()
                 ' IDENTITY(0,1) numbers rows from 0 up by 1. The nchar widths 30 and 35 match the
                 ' sizes given to the insert parameters. The save never sets comment, so it stays NULL.
-                Dim makeDbase As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
+                Dim createTableSql As String = "CREATE TABLE Workout_ppc (exercise_id int IDENTITY(0,1) Primary Key NOT NULL," _
                                         & "user_name nchar(30)," _
                                         & "date datetime," _
                                         & "exercise nchar(35)," _
@@ -165,7 +165,7 @@ Partial Public Class Vertical_Leg_Raises_Sheet
                                         & "reps int," _
                                         & "comment nchar(255))"
 
-                Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(makeDbase, cn)
+                Dim cmd As SqlServerCe.SqlCeCommand = New SqlServerCe.SqlCeCommand(createTableSql, cn)
                 cmd.CommandType = CommandType.Text
                 cmd.ExecuteNonQuery()
             Finally

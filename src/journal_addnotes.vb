@@ -10,7 +10,7 @@ Public Class journal_addnotes
 
     End Sub
 
-    Private dateCoverter1 As String
+    Private dateText As String
     Private longDate As Date
 
     Private savecounter As Integer = 0
@@ -217,8 +217,8 @@ Public Class journal_addnotes
             ' The date goes through a String in the current culture and is parsed back by CDate in
             ' showDate, so the lookup matches only if that round trip keeps the stored value, time
             ' included.
-            dateCoverter1 = dr("date")
-            cmbDate.Items.Add(dateCoverter1)
+            dateText = dr("date")
+            cmbDate.Items.Add(dateText)
         Loop
         dr.Close()
 

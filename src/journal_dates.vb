@@ -11,7 +11,7 @@ Public Class journal_dates
 
     End Sub
 
-    Dim dateCoverter1 As String
+    Dim dateText As String
     Dim longDate As Date
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
@@ -110,9 +110,9 @@ Public Class journal_dates
 
         Do While dr.Read
             ' The date becomes text in the current culture; showDate parses this same text back.
-            dateCoverter1 = CStr(dr.Item("date"))
+            dateText = CStr(dr.Item("date"))
 
-            cmbDate.Items.Add(dateCoverter1)
+            cmbDate.Items.Add(dateText)
 
         Loop
 
@@ -181,13 +181,13 @@ Public Class journal_dates
             ' loop through the resultset, popluating the listview
             Do While dr.Read
 
-                Dim ex As String
+                Dim exercise As String
                 Dim w As Integer
                 Dim r As Integer
                 Dim se As Integer
 
-                ex = CStr(dr.Item("exercise"))
-                Dim objLItem As New System.Windows.Forms.ListViewItem(ex)
+                exercise = CStr(dr.Item("exercise"))
+                Dim objLItem As New System.Windows.Forms.ListViewItem(exercise)
 
                 se = CInt(dr.Item("set_number"))
                 objLItem.SubItems.Add(CStr(se))

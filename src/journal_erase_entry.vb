@@ -11,7 +11,7 @@ Public Class journal_erase_entry
     End Sub
 
     Dim testdateholder As String
-    Dim dateCoverter1 As String
+    Dim dateText As String
     Dim longDate As Date
     Dim longDate2 As Date
 
@@ -182,9 +182,9 @@ Public Class journal_erase_entry
         Do While dr.Read
             ' The date becomes text in the current culture; showDate and the delete both use this
             ' same text.
-            dateCoverter1 = CStr(dr.Item("date"))
+            dateText = CStr(dr.Item("date"))
 
-            cmbDate.Items.Add(dateCoverter1)
+            cmbDate.Items.Add(dateText)
 
         Loop
 
@@ -255,13 +255,13 @@ Public Class journal_erase_entry
             ' loop through the resultset, popluating the listview
             Do While dr.Read
 
-                Dim ex As String
+                Dim exercise As String
                 Dim w As Integer
                 Dim r As Integer
                 Dim se As Integer
 
-                ex = CStr(dr.Item("exercise"))
-                Dim objLItem As New System.Windows.Forms.ListViewItem(ex)
+                exercise = CStr(dr.Item("exercise"))
+                Dim objLItem As New System.Windows.Forms.ListViewItem(exercise)
 
                 se = CInt(dr.Item("set_number"))
                 objLItem.SubItems.Add(CStr(se))

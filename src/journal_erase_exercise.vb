@@ -7,7 +7,7 @@ Partial Public Class journal_erase_exercise
     Inherits System.Windows.Forms.Form
 
     Private testdateholder As String
-    Private dateCoverter1 As String
+    Private itemText As String
     Private longDate As Date
     Private longDate2 As Date
 
@@ -174,8 +174,8 @@ Partial Public Class journal_erase_exercise
 		While dataReader.Read()
 			' The datetime becomes a string in the current culture. The date handlers parse it
 			' back with CDate, so the list and the parse must use the same culture.
-			dateCoverter1 = dataReader("date")
-			cmbDate.Items.Add(dateCoverter1)
+			itemText = dataReader("date")
+			cmbDate.Items.Add(itemText)
 		End While
 
 		' Clean up after the program
@@ -335,8 +335,8 @@ Partial Public Class journal_erase_exercise
 		cmbExercise.Items.Clear()
 
 		While dataReader.Read()
-			dateCoverter1 = dataReader("exercise")
-			cmbExercise.Items.Add(dateCoverter1)
+			itemText = dataReader("exercise")
+			cmbExercise.Items.Add(itemText)
 		End While
 
 		' Clean up after the program

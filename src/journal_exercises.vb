@@ -115,7 +115,7 @@ Public Class journal_exercises
 #Region " Variables "
 
     Private testdateholder As String
-    Private dateCoverter1 As String
+    Private exerciseName As String
 
     Private longDate As DateTime
     Private longDate2 As DateTime
@@ -185,9 +185,9 @@ Public Class journal_exercises
         cmbDate.Items.Clear()
         While rdr.Read()
 
-            dateCoverter1 = rdr("exercise")
+            exerciseName = rdr("exercise")
 
-            cmbDate.Items.Add(dateCoverter1)
+            cmbDate.Items.Add(exerciseName)
 
         End While
         rdr.Close()

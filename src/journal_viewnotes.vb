@@ -11,7 +11,7 @@ Public Class journal_viewnotes
 
     End Sub
 
-    Private dateCoverter1 As String
+    Private dateText As String
     Private longDate As Date
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
@@ -100,8 +100,8 @@ Public Class journal_viewnotes
         Do While dr.Read = True
             ' The date becomes text in the current culture and is parsed back by CDate in
             ' showNotes.
-            dateCoverter1 = dr("date")
-            cmbDate.Items.Add(dateCoverter1)
+            dateText = dr("date")
+            cmbDate.Items.Add(dateText)
         Loop
         dr.Close()
 
