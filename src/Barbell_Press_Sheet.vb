@@ -163,8 +163,8 @@ Public Class Barbell_Press_Sheet
                 Dim dbcommand As New SqlCeCommand(sqlString, connection)
                 dbcommand.CommandType = Data.CommandType.Text
                 dbcommand.ExecuteNonQuery()
-                ' There is no Try here, so an exception escapes to the caller. In PictureBox13_Clicked
-                ' this call sits before the save's Try block.
+                ' Nothing here catches an exception, so it escapes to the caller once the connection is
+                ' closed. In PictureBox13_Clicked this call sits before the save's Try block.
             Finally
                 connection.Close()
             End Try

@@ -166,8 +166,8 @@ Partial Public Class Deadlifts_Sheet
                 Dim sqlCmnd As New SqlCeCommand(SqlStmnt, sqlConn)
                 sqlCmnd.CommandType = CommandType.Text
                 sqlCmnd.ExecuteNonQuery() 'create the table
-                ' The connection closes after the table is created. Save opens its own connection.
             Finally
+                ' The connection closes after the table is created. Save opens its own connection.
                 sqlConn.Close()
             End Try
         End If

@@ -169,8 +169,8 @@ Public Class Hack_Squats_Sheet
                 cmd.CommandType = CommandType.Text
                 cmd.ExecuteNonQuery()
 
-                ' Close the connection.
             Finally
+                ' Close the connection.
                 c.Close()
             End Try
         End If

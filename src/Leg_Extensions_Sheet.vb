@@ -172,8 +172,8 @@ Partial Public Class Leg_Extensions_Sheet
                 CreateTableCmd.CommandType = CommandType.Text
                 CreateTableCmd.ExecuteNonQuery()
 
-                ' This connection is used only to create the table; the save opens its own.
             Finally
+                ' This connection is used only to create the table; the save opens its own.
                 conn.Close()
             End Try
 

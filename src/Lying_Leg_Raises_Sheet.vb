@@ -160,9 +160,9 @@ Partial Class Lying_Leg_Raises_Sheet
                 Dim sc As SqlCeCommand = New SqlCeCommand(sqlQuery, connection)
                 sc.CommandType = CommandType.Text
                 sc.ExecuteNonQuery()
+            Finally
                 ' Closed here so the file is not held open when the save handler opens its own
                 ' connection.
-            Finally
                 connection.Close()
             End Try
         End If

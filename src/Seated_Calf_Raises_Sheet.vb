@@ -159,9 +159,9 @@ Public Class Seated_Calf_Raises_Sheet
                 Dim cmd As New SqlCeCommand(cmdText, conn)
                 cmd.CommandType = CommandType.Text
                 cmd.ExecuteNonQuery()
+            Finally
                 ' The connection is closed before the save handler opens its own connection to the
                 ' same file.
-            Finally
                 conn.Close()
             End Try
         End If

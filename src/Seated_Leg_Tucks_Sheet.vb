@@ -159,8 +159,8 @@ Public Class Seated_Leg_Tucks_Sheet
                 cmdTable.ExecuteNonQuery()
 
 
-                ' Close the database connection
             Finally
+                ' Close the database connection
                 objConn.Close()
             End Try
         End If

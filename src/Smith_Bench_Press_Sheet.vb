@@ -194,8 +194,8 @@ Public Class Smith_Bench_Press_Sheet
                 createTableCommand.CommandType = CommandType.Text
                 createTableCommand.ExecuteNonQuery()
 
-                ' Close the connection
             Finally
+                ' Close the connection
                 cn.Close()
             End Try
 

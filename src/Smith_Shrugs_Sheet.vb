@@ -170,9 +170,9 @@ Public Class Smith_Shrugs_Sheet
 
                 createTableCmd.CommandType = Data.CommandType.Text
                 createTableCmd.ExecuteNonQuery()
+            Finally
                 ' The connection is closed right after the table is made. The save handler opens its
                 ' own.
-            Finally
                 conn.Close()
             End Try
         End If

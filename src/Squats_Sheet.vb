@@ -163,8 +163,8 @@ Public Class Squats_Sheet
                 mycreatecommand.CommandType = CommandType.Text
                 mycreatecommand.ExecuteNonQuery()
 
-                ' Closed here. Save opens its own connection for the inserts.
             Finally
+                ' Closed here. Save opens its own connection for the inserts.
                 myconnection.Close()
             End Try
 

@@ -184,9 +184,9 @@ Public Class Tricep_bench_dips_Sheet
             cmd.CommandType = CommandType.Text
             cmd.ExecuteNonQuery()
 
+        Finally
             ' The table is created on the same connection that is closed here. The file itself is left
             ' for the save handler to open again.
-        Finally
             cn.Close()
         End Try
 

@@ -160,8 +160,8 @@ Partial Public Class WorkoutWizard
                 ' If this statement throws, the file already exists holding only Workout_ppc, and the
                 ' File.Exists test above skips this whole block on every later start.
                 command.ExecuteNonQuery()
-                'closing connection
             Finally
+                'closing connection
                 con.Close()
             End Try
 

@@ -76,8 +76,8 @@ Public Class journal_dates
                 objCmd.CommandType = CommandType.Text
                 objCmd.ExecuteNonQuery()
 
-                ' close the connection
             Finally
+                ' close the connection
                 objCeConnection.Close()
             End Try
         End If
@@ -205,8 +205,8 @@ Public Class journal_dates
             ' close the reader
             dr.Close()
 
-            ' close the connection to the database
         Finally
+            ' close the connection to the database
             objCeConnection.Close()
         End Try
 

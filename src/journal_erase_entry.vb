@@ -146,8 +146,8 @@ Public Class journal_erase_entry
                 objCmd.CommandType = CommandType.Text
                 objCmd.ExecuteNonQuery()
 
-                ' close the connection
             Finally
+                ' close the connection
                 objCeConnection.Close()
             End Try
         End If
@@ -279,8 +279,8 @@ Public Class journal_erase_entry
             ' close the reader
             dr.Close()
 
-            ' close the connection to the database
         Finally
+            ' close the connection to the database
             objCeConnection.Close()
         End Try
 
