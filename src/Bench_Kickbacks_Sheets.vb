@@ -1031,8 +1031,7 @@ Partial Public Class Bench_Kickbacks_Sheets
 
             Catch ex As SqlCeException
                 ' The user is told the sets were not saved, and the fields are left as they are.
-                Dim error1 As SqlCeException = ex
-                MsgBox("Your " & thisexercise & " sets could not be saved. " & error1.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
                 savecounter = 0
                 Return
 

@@ -1149,8 +1149,7 @@ Public Class Bent_Knee_Leg_Raises_Sheet
                 ' A SqlCeException stops the inserts at the failing row. Rows already inserted
                 ' stay, since no transaction wraps them. The error is shown and the save ends
                 ' without the saved message.
-                Dim trycatch As SqlCeException = CEx
-                MsgBox("Your " & thisexercise & " sets could not be saved. " & trycatch.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & CEx.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
                 savecounter = 0
                 Exit Sub
             Finally

@@ -1121,7 +1121,6 @@ Partial Public Class Dumbbell_Squats_Sheet
             user_name = "xxx"
             thisexercise = "Dumbbell Squats"
 
-            Dim exception As SqlCeException
             Dim con As SqlCeConnection
             con = Nothing
             Try
@@ -1190,8 +1189,7 @@ Partial Public Class Dumbbell_Squats_Sheet
                 ' A SqlCeException stops any inserts after the one that failed. Rows already
                 ' inserted stay in the table, because no transaction wraps the three inserts. The
                 ' error is shown and the save ends without the prompt below.
-                exception = CType(ex, SqlCeException)
-                MsgBox("Your " & thisexercise & " sets could not be saved. " & exception.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
                 savecounter = 0
                 Exit Sub
             Finally

@@ -1097,8 +1097,7 @@ Public Class Good_Mornings_Sheet
                 cmd2.ExecuteNonQuery()
 
             Catch exp As SqlCeException
-                Dim err As SqlCeException = exp
-                MsgBox("Your " & thisexercise & " sets could not be saved. " & err.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & exp.Message, MsgBoxStyle.Critical, "Workout Wizard")
                 savecounter = 0
                 Exit Sub
             Finally

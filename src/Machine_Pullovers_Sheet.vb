@@ -1206,7 +1206,6 @@ Public Class Machine_Pullovers_Sheet
         Dim insertSet1 As SqlCeCommand
         Dim insertSet2 As SqlCeCommand
         Dim insertSet3 As SqlCeCommand
-        Dim qerror As SqlCeException
 
         ' This runs on every save press, before the savecounter check. It creates the file and
         ' table only when the file is missing.
@@ -1298,7 +1297,7 @@ Public Class Machine_Pullovers_Sheet
 
                 insertSet3.ExecuteNonQuery()
 
-            Catch qerror
+            Catch qerror As SqlCeException
                 MsgBox("Your " & thisexercise & " sets could not be saved. " & qerror.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
                 savecounter = 0
                 Exit Sub

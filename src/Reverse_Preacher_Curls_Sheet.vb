@@ -1454,8 +1454,7 @@ Public Class Reverse_Preacher_Curls_Sheet
                 cmd3.ExecuteNonQuery() 'Execute the sql statement
 
             Catch ex As SqlCeException
-                Dim sqlEx As SqlCeException = ex ' unexpected error occured
-                MsgBox(sqlEx.Message, MsgBoxStyle.Critical, "Workout Wizard")
+                MsgBox(ex.Message, MsgBoxStyle.Critical, "Workout Wizard")
                 savecounter = 0
                 Exit Sub
             Finally

@@ -1099,8 +1099,7 @@ Public Class Smith_Squats_Sheet
             Catch ex As Data.SqlServerCe.SqlCeException
                 ' The exception is reported and the save stops here, so the "saved" message below
                 ' is not shown. The entered values stay in place.
-                Dim errors As SqlCeException = ex
-                MsgBox("Your " & thisexercise & " sets could not be saved. " & errors.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.Exclamation, "Workout Wizard")
                 savecounter = 0
                 Return
             Finally

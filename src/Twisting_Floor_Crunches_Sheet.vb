@@ -1175,8 +1175,7 @@ Partial Public Class Twisting_Floor_Crunches_Sheet
 
             Catch ex As SqlCeException
                 ' The error is shown to the user, and the saved message below is skipped.
-                Dim x As SqlCeException = ex
-                MsgBox("Your " & thisexercise & " sets could not be saved. " & x.Message, MsgBoxStyle.OkOnly, "Workout Wizard")
+                MsgBox("Your " & thisexercise & " sets could not be saved. " & ex.Message, MsgBoxStyle.OkOnly, "Workout Wizard")
                 savecounter = 0
                 Exit Sub
 

@@ -97,7 +97,7 @@ Public Class journal_addnotes
     Private Sub Worsheetbtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Worsheetbtn.Click
 
         ' This check keeps the CDate call below from getting empty or non-date text.
-        If cmbDate.Text = "" Or Not IsDate(cmbDate.Text) Then
+        If Not IsDate(cmbDate.Text) Then
             MsgBox("Sorry, notes can only be added to specific dates. Please go back and select a date or save a worksheet.", , "Workout Wizard")
         Else
             notes_panel.BringToFront()

@@ -303,7 +303,7 @@ Public Class journal_erase_entry
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' An empty combo, or text that is not a date, stops here before any connection is opened.
-        If cmbDate.Text = "" Or Not IsDate(cmbDate.Text) Then
+        If Not IsDate(cmbDate.Text) Then
             MsgBox("Please select the date that you wish to delete.", , "Workout Wizard")
         Else
             Dim btnclick As MsgBoxResult

@@ -273,10 +273,10 @@ Partial Public Class journal_erase_exercise
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         'This routine "erases" entries for the selected exercise and date chosen by the user.
-        If cmbDate.Text = "" Or Not IsDate(cmbDate.Text) Or cmbExercise.Text = "" Then
+        If Not IsDate(cmbDate.Text) Or cmbExercise.Text = "" Then
 
             ' When both boxes are empty, only the date message is shown.
-            If cmbDate.Text = "" Or Not IsDate(cmbDate.Text) Then
+            If Not IsDate(cmbDate.Text) Then
                 MsgBox("Please select the date that you wish to delete.", MsgBoxStyle.OkOnly, "Workout Wizard")
             ElseIf cmbExercise.Text = "" Then
                 MsgBox("Please select the exercise that you wish to delete.", MsgBoxStyle.OkOnly, "Workout Wizard")
