@@ -62,6 +62,7 @@ Public MustInherit Class ProgramTest
             Next
             ' A box without the wanted button is closed, so the test fails on its checks instead of waiting.
             box.Close()
+            Return
         Next
     End Sub
 

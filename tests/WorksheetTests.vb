@@ -62,7 +62,7 @@ Public Class WorksheetTests
     End Sub
 
     <Fact>
-    Public Sub SquatsSheetSaveThatFailsSaysSoAndKeepsTheSets()
+    Public Sub SquatsAndChinsSheetSavesThatFailSaySoAndKeepTheSets()
         Opened(New WorkoutWizard)
         Dim con As New SqlServerCe.SqlCeConnection("Data Source=" & DatabaseFile)
         con.Open()
@@ -78,6 +78,10 @@ Public Class WorksheetTests
         Assert.All(Messages, Sub(text) Assert.StartsWith("Your Squats sets could not be saved.", text))
         Assert.Equal("95", sheet.TextBox2.Text)
         Assert.True(sheet.Visible)
+        Dim chins = Opened(New Chins_Sheet)
+        Answer("OK")
+        Tap(chins.PictureBox13)
+        Assert.StartsWith("Your Chins sets could not be saved.", Messages.Last())
     End Sub
 
     <Fact>
